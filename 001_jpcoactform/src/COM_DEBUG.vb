@@ -3,7 +3,7 @@ Public Class COM_DEBUG
 
     Private Shared P_Debag_MODE = 0
 
-    Public Shared APP_EXEPATH As String = System.Reflection.Assembly.GetExecutingAssembly.Location
+    Public Shared APP_EXEPATH As String = Replace(System.Reflection.Assembly.GetExecutingAssembly.Location, "/", "\")
     ''' <summary>
     ''' The executable path must contain "\bin\"; the folder above it plus "\Log" is the log
     ''' directory.

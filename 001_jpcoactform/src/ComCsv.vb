@@ -140,7 +140,7 @@ Public Class ComCsv
             If cnt1 = 0 Then
                 For ii = 0 To pCC_FieldCount - 1
                     wTarget = False
-                    If pCC_Default_01 = Trim(Left(pCC_DataField(ii), Len(pCC_DataField(ii)) - 1)) Then
+                    If pCC_Default_01 = Trim(Strings.Left(pCC_DataField(ii), Len(pCC_DataField(ii)) - 1)) Then
                         wTarget = True
                     End If
 
@@ -286,9 +286,9 @@ Public Class ComCsv
         cmd = pCONN.CreateCommand
 
         For ii = 0 To wItemCnt - 1
-            wKkk = Trim(Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1))
+            wKkk = Trim(Strings.Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1))
 
-            Select Case Trim(Right(plst1.Items(ii), 1))
+            Select Case Trim(Strings.Right(plst1.Items(ii), 1))
                 Case "1"
                     wKeya3 = wKeya3 & sqlValue1 & wKkk
                     sqlValue1 = ","
@@ -298,9 +298,9 @@ Public Class ComCsv
             End Select
 
             For jj = 0 To UBound(pCC_DataField)
-                If wKkk = Trim(Left(pCC_DataField(jj), Len(pCC_DataField(jj)) - 1)) Then
+                If wKkk = Trim(Strings.Left(pCC_DataField(jj), Len(pCC_DataField(jj)) - 1)) Then
                     wSqlValue(0, ii) = wKkk
-                    wSqlValue(1, ii) = Trim(Right(plst1.Items(ii), 1))
+                    wSqlValue(1, ii) = Trim(Strings.Right(plst1.Items(ii), 1))
                     wSqlValue(2, ii) = pCC_DataType(jj)
                     wSqlValue(3, ii) = pCC_ColumnSize(jj)
                     Exit For
@@ -576,8 +576,8 @@ Public Class ComCsv
             Dim wLeft As String
             Dim wRight As String
 
-            wLeft = Left(wStr0, 1)
-            wRight = Right(wStr0, 1)
+            wLeft = Strings.Left(wStr0, 1)
+            wRight = Strings.Right(wStr0, 1)
 
             If wLeft = wRight And wLeft = wKugiriPre And Len(wStr0) > 1 Then
                 Return True
@@ -650,7 +650,7 @@ Public Class ComCsv
                         wStr0 = Mid(wLine, 1, wRet)
                     End If
                     wStr1 = Mid(wStr0, 1, 1)
-                    wStr2 = Right(wStr0, 1)
+                    wStr2 = Strings.Right(wStr0, 1)
                     If (wStr1 = wStr2 And wStr1 = wKugiri2) Or (wStr1 = wStr2 And wStr1 = wKugiri1) Then
                         wStr0 = Mid(wStr0, 2, Len(wStr0) - 2)
                     End If
@@ -818,8 +818,8 @@ Public Class ComCsv
         Dim wStr3 As String
 
         For ii = 0 To wItemCnt - 1
-            wStr1 = Trim(Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1))
-            wStr3 = Trim(Right(plst1.Items(ii), 1))
+            wStr1 = Trim(Strings.Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1))
+            wStr3 = Trim(Strings.Right(plst1.Items(ii), 1))
 
             Select Case wStr3
                 Case "1"
@@ -834,9 +834,9 @@ Public Class ComCsv
             wSign = ","
 
             For jj = 0 To UBound(pCC_DataField)
-                If wStr1 = Trim(Left(pCC_DataField(jj), Len(pCC_DataField(jj)) - 1)) Then
+                If wStr1 = Trim(Strings.Left(pCC_DataField(jj), Len(pCC_DataField(jj)) - 1)) Then
                     wCsvField(0, ii) = wStr1
-                    wCsvField(1, ii) = Trim(Right(plst1.Items(ii), 1))
+                    wCsvField(1, ii) = Trim(Strings.Right(plst1.Items(ii), 1))
                     wCsvField(2, ii) = pCC_DataType(jj)
                     Exit For
                 End If
@@ -1058,7 +1058,7 @@ Public Class ComCsv
 
         'フラグ==1 移動不可チェック
         If pFlg = 1 Then
-            If pCC_Default_01 = Trim(Left(wItem, Len(wItem) - 1)) Then
+            If pCC_Default_01 = Trim(Strings.Left(wItem, Len(wItem) - 1)) Then
                 MsgBox("選択した項目は移動できません。", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -1103,14 +1103,14 @@ Public Class ComCsv
             '項目の移動
             For ii = 0 To wCnt1 - 1
                 '移動不可ではない項目を移動
-                If pCC_Default_01 <> Trim(Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1)) Then
+                If pCC_Default_01 <> Trim(Strings.Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1)) Then
                     plst2.Items.Add(plst1.Items(ii))
                 End If
             Next
 
             '移動した項目を削除
             For ii = wCnt1 - 1 To 0 Step -1
-                If pCC_Default_01 <> Trim(Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1)) Then
+                If pCC_Default_01 <> Trim(Strings.Left(plst1.Items(ii), Len(plst1.Items(ii)) - 1)) Then
                     plst1.Items.Remove(plst1.Items(ii))
                 End If
             Next

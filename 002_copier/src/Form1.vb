@@ -17,7 +17,7 @@ Public Class Form1
         Dim path2 As String
         Dim path3 As String
 
-        path1 = System.Environment.CommandLine
+        path1 = """" & Application.StartupPath & "\"   'exe のフォルダ (Windows / Mono とも)
         path1 = path1.Substring(1, path1.LastIndexOf("\") - 1)
 
         path2 = """" & path1 & "\parts\parts.lzh"" "
@@ -66,7 +66,7 @@ Public Class Form1
         End
     End Sub
 #Region " 解凍ルーチン "
-    Declare Function Unlha Lib "unlha32" Alias "Unlha" (ByVal hWindows As IntPtr, ByVal CmdLine As String, ByVal Console As String, ByVal size As Long) As Long
+    Declare Function Unlha Lib "unlha32" Alias "Unlha" (ByVal hWindows As IntPtr, ByVal CmdLine As String, ByVal Console As String, ByVal size As Integer) As Integer
     Public Function LHA(ByVal hwd As IntPtr, ByVal para As String) As Boolean
         Dim Out As String
         Dim LHAStatus As Long

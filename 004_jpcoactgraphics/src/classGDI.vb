@@ -48,7 +48,7 @@ Public Class classGDI
   Public Rad As Double = PI / 180
   Public RADDO As Double = 180 / PI
 
-  Private Gr As Graphics
+  Private Gr As System.Drawing.Graphics
   Private Pn As New Pen(Color.Black, 1)
   Private Brush As Brush = Brushes.SpringGreen
   Private BrushText As Brush = Brushes.Black
@@ -64,7 +64,7 @@ Public Class classGDI
   Public Sub New()
   End Sub
 
-  Public Sub New(ByRef pObj As Graphics)
+  Public Sub New(ByRef pObj As System.Drawing.Graphics)
     Gr = pObj
   End Sub
   ''' <summary>
@@ -74,11 +74,11 @@ Public Class classGDI
     Gr = pObj.CreateGraphics
   End Sub
   Public Sub New(ByRef pObj As Image)
-    Gr = Graphics.FromImage(pObj)
+    Gr = System.Drawing.Graphics.FromImage(pObj)
     Gr.FillRectangle(Brushes.White, Gr.VisibleClipBounds) '背景色Ｗｈｉｔｅ
   End Sub
   Public Sub New(ByRef pObj As Image, ByVal pBrush As Brush)
-    Gr = Graphics.FromImage(pObj)
+    Gr = System.Drawing.Graphics.FromImage(pObj)
     Gr.FillRectangle(pBrush, Gr.VisibleClipBounds) '背景色
   End Sub
   '
