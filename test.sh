@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# Builds everything and runs every test under Mono; the last line is "N passed, N failed".
+set -o pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+bash build.sh || exit 1
+out=$(mktemp)
+mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/JpcoTests/bin/JpcoTests.dll -parallel none 2>&1 | tee "$out"
+rc=$?
+total=$(grep -oP 'Total: \K[0-9]+' "$out" | tail -1)
+failed=$(grep -oP 'Failed: \K[0-9]+' "$out" | tail -1)
+errors=$(grep -oP 'Errors: \K[0-9]+' "$out" | tail -1)
+failed=$(( ${failed:-0} + ${errors:-0} ))
+[ -z "$total" ] && { echo "0 passed, 1 failed"; exit 1; }
+echo "$(( total - failed )) passed, $failed failed"
+[ "$rc" -eq 0 ] && [ "$failed" -eq 0 ]
