@@ -8,3 +8,4 @@ mkdir -p app
 cp -rn 006_jpco/app/. app/
 mkdir -p app/bin/Temp app/Data/DB app/Data/図面 app/Data/間取図 app/Data/案内図 app/Data/部品 \
          app/Data/部屋 app/Data/建具 app/Data/住宅設備 app/Template/賃貸
+stubs/unlha32/build.sh app/bin

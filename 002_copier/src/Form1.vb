@@ -17,7 +17,7 @@ Public Class Form1
         Dim path2 As String
         Dim path3 As String
 
-        path1 = """" & Application.StartupPath & "\"   'exe のフォルダ (Windows / Mono とも)
+        path1 = """" & Application.StartupPath & "\"   'exe のフォルダ
         path1 = path1.Substring(1, path1.LastIndexOf("\") - 1)
 
         path2 = """" & path1 & "\parts\parts.lzh"" "

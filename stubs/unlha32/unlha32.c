@@ -27,6 +27,7 @@
 #include <stdlib.h>
 #include <string.h>
 #include <sys/stat.h>
+#include <unistd.h>
 #include <lhasa.h>
 
 #define UNLHA_ERR_COMMAND 0x8001 /* command line not understood */
@@ -291,6 +292,7 @@ int Unlha(void *hwnd, const char *cmdline, char *output, unsigned int size)
 			}
 			if (result == 0 && !lha_reader_extract(reader, target, NULL, NULL)) {
 				report(output, size, "unlha32: %s: cannot extract %s (damaged archive?)\n", archive, rel);
+				unlink(target); /* leave no half-written file */
 				result = UNLHA_ERR_EXTRACT;
 			}
 		}
