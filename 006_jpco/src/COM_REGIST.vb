@@ -1,4 +1,4 @@
-Imports System.Data.OleDb       '2007.02.23
+Imports System.Data.Odbc       '2007.02.23
 ''' <summary>
 ''' Reads and writes registration fields in the table "system" of a Jet .mdb file. The connection
 ''' opened in the constructor stays open until close is called.
@@ -9,9 +9,9 @@ Public Class COM_REGIST
     Private _Kind As String = "NORMAL"
 
     '2007.02.23 Ｍｄｂ接続に使うオブジェクトカルちゃーを作る
-    Private _oCONN As New OleDbConnection
-    Private _oCMD As OleDbCommand
-    Private _oRs As OleDbDataReader
+    Private _oCONN As New OdbcConnection
+    Private _oCMD As OdbcCommand
+    Private _oRs As OdbcDataReader
 
     '対象テーブル名称　・・・システム
     '
@@ -33,13 +33,11 @@ Public Class COM_REGIST
 
         '    'ｍｄｂに接続
         Dim oDB_PASS As String = "<database-password>"
-        ' The Jet 4.0 OLE DB provider exists only as a 32-bit provider, so the process must run as
-        ' x86.
-        Dim oCONN_STR As String = "Provider=""Microsoft.Jet.OLEDB.4.0"";"
+        ' The same ODBC route as the program's database.
+        Dim oCONN_STR As String = "Driver={Microsoft Access Driver (*.mdb)};"
 
-        ' The path is quoted so that spaces in it survive the connection string.
-        oCONN_STR = oCONN_STR & "Data Source=""" & _ConfigFileName & """;"
-        oCONN_STR = oCONN_STR & "Jet OLEDB:Database Password=" & oDB_PASS
+        oCONN_STR = oCONN_STR & "DBQ=" & _ConfigFileName & ";"
+        oCONN_STR = oCONN_STR & "PWD=" & oDB_PASS
 
         _oCONN.ConnectionString = oCONN_STR
         ' Open throws on a missing file or a wrong password, so construction fails.

@@ -270,7 +270,55 @@ Partial Public Class MDIForm1
         pd.Dispose()
         sWinSW = False
     End Sub
-    Private Function getPaperSize(ByVal PS As System.Drawing.Printing.PaperSize) As String
+
+    ''' <summary>
+    ''' Prints the active canvas on one page. The paper (PaperInfo.iMaxWidth by iMaxHeight canvas
+    ''' units) is scaled to fit inside the page margins, keeping its proportions, and drawn off
+    ''' screen by drawCanbus_core as the canvas paints itself, without the background grid, the
+    ''' underlay and the selection handles. It is drawn into a picture of twice the page units
+    ''' (200 dpi) first, because the drawing routines release the Graphics they draw on.
+    ''' </summary>
+    Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Const DOTS_PER_UNIT As Single = 2
+        e.HasMorePages = False
+
+        Dim vCBus As MainCanbus = CType(chkOpenCanbus(), MainCanbus)
+        If IsNothing(vCBus) Then Exit Sub
+        Dim rPage As Rectangle = e.MarginBounds
+        Dim fW As Single = vCBus.PaperInfo.iMaxWidth
+        Dim fH As Single = vCBus.PaperInfo.iMaxHeight
+        If fW <= 0 Or fH <= 0 Or rPage.Width <= 0 Or rPage.Height <= 0 Then Exit Sub
+
+        ' Page units (1/100 inch) per canvas unit.
+        Dim fZoom As Single = Math.Min(rPage.Width / fW, rPage.Height / fH)
+        Dim bmp As New Bitmap(Math.Max(CInt(fW * fZoom * DOTS_PER_UNIT), 1), Math.Max(CInt(fH * fZoom * DOTS_PER_UNIT), 1))
+        Dim img As Image = bmp
+        Dim GDI As jp.co.act.graphics.classGDI = Nothing
+        Dim keepZoom As Single = vCBus.ZoomEtc
+        Dim keepOffset As PointF = vCBus.OffsetP
+        Try
+            GDI = New jp.co.act.graphics.classGDI(img)
+            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
+            GDI.setBrush(Color.White)
+            vCBus.ZoomEtc = fZoom * DOTS_PER_UNIT
+            ' drawCanbus_core puts the paper's corner at (OffsetP + margin) * ZoomEtc; the picture
+            ' holds the paper alone.
+            vCBus.OffsetP = New PointF(-vCBus.PaperInfo.iMarginLeft, -vCBus.PaperInfo.iMarginTop)
+            Dim wGDI As jp.co.act.graphics.classGDI = GDI
+            GDI = Nothing
+            drawCanbus_core(vCBus, vCBus.DefNo, vCBus.Def, wGDI, False)
+            e.Graphics.DrawImage(bmp, rPage.Left, rPage.Top, fW * fZoom, fH * fZoom)
+        Catch ex As Exception
+            Trace.WriteLine("pd_PrintPage: " & ex.Message)
+        Finally
+            If Not IsNothing(GDI) Then GDI.freeGDI()
+            sDrawProc = False
+            vCBus.ZoomEtc = keepZoom
+            vCBus.OffsetP = keepOffset
+            bmp.Dispose()
+        End Try
+    End Sub
+    Private Overloads Function getPaperSize(ByVal PS As System.Drawing.Printing.PaperSize) As String
         Dim RtnString As String = ""
         ' Both B4 kinds map to "B4". Any kind not listed returns "", which the callers treat as
         ' "A4".

@@ -181,6 +181,254 @@ Partial Class MDIForm1
         ' sized again.
         resizeMain()
     End Sub
+
+    ''' <summary>
+    ''' Follows the selection on canvas pObj. The commands that act on selected parts are enabled
+    ''' only while a part is selected: cut, copy, delete, text, colour, fill, line type, corners,
+    ''' order and fixing. Grouping needs two or more parts, rotating exactly one; paste needs
+    ''' something in the copy buffer, and undo and redo follow the undo table as in setMenuItem.
+    ''' The same state goes to the tool bar buttons and to the canvas's own pop-up menu, whose map
+    ''' and room entries are shown only on a map and a room plan canvas.
+    ''' </summary>
+    Public Sub setMenuSelItem(ByVal pObj As MainCanbus)
+        If IsNothing(pObj) Then Exit Sub
+
+        ' G_CurParts keeps one spare trailing slot, so UBound is the number of selected parts.
+        Dim iSel As Integer = UBound(pObj.G_CurParts)
+        Dim bSel As Boolean = (iSel > 0)
+        Dim bOne As Boolean = (iSel = 1)
+        Dim bMulti As Boolean = (iSel > 1)
+        Dim bPaste As Boolean = (CopyDef.Length > 0)
+        Dim bUndo As Boolean = (pObj.SavPos > 0)
+        Dim bRedo As Boolean = False
+        If pObj.SavPos + 1 <= UBound(pObj.AndoTBL) Then
+            bRedo = Not IsNothing(pObj.AndoTBL(pObj.SavPos + 1))
+        End If
+
+        mnuUndo.Enabled = bUndo
+        mnuRedo.Enabled = bRedo
+        undo.Enabled = bUndo
+        redo.Enabled = bRedo
+
+        mnuCut.Enabled = bSel
+        mnuCopy.Enabled = bSel
+        mnuPaste.Enabled = bPaste
+        mnuDel.Enabled = bSel
+        mnuEditText.Enabled = bSel
+        mnuEditColor.Enabled = bSel
+        mnuEditPaint.Enabled = bSel
+        mnuEditLine.Enabled = bSel
+        mnuRound.Enabled = bSel
+        mnuGroup.Enabled = bSel
+        mnuGroupOn.Enabled = bMulti
+        mnuGroupOff.Enabled = bSel
+        mnuReverse.Enabled = bSel
+        mnuRotate.Enabled = bOne
+        ' Unfixing clears every part, so it needs no selection.
+        mnuFixOn.Enabled = bSel
+
+        copyParts.Enabled = bSel
+        cutParts.Enabled = bSel
+        pasteParts.Enabled = bPaste
+        colorLine.Enabled = bSel
+        colorBack.Enabled = bSel
+        Draw.Enabled = bSel
+        Line.Enabled = bSel
+        Round.Enabled = bSel
+        front.Enabled = bSel
+        back.Enabled = bSel
+        groupOn.Enabled = bMulti
+        groupOff.Enabled = bSel
+        rotate.Enabled = bOne
+        RotateH.Enabled = bOne
+        RotateV.Enabled = bOne
+        Rotate180.Enabled = bOne
+        Rotate90l.Enabled = bOne
+        Rotate90r.Enabled = bOne
+
+        pObj.mnuCut.Enabled = bSel
+        pObj.mnuCopy.Enabled = bSel
+        pObj.mnuPaste.Enabled = bPaste
+        pObj.mnuDel.Enabled = bSel
+        pObj.mnuEditText.Enabled = bSel
+        pObj.mnuEditColor.Enabled = bSel
+        pObj.mnuEditPaint.Enabled = bSel
+        pObj.mnuEditLine.Enabled = bSel
+        pObj.mnuRound.Enabled = bSel
+        pObj.mnuGroup.Enabled = bSel
+        pObj.mnuGroupOn.Enabled = bMulti
+        pObj.mnuGroupOff.Enabled = bSel
+        pObj.mnuReverse.Enabled = bSel
+        pObj.mnuRotate.Enabled = bOne
+        pObj.mnuFixOn.Enabled = bSel
+
+        Dim bMap As Boolean = (pObj.G_CurCbus = 3)
+        Dim bRoom As Boolean = (pObj.G_CurCbus = 2)
+        pObj.PartitionMap.Visible = bMap
+        pObj.mnuMapW.Visible = bMap
+        pObj.PartitionRoom.Visible = bRoom
+        pObj.mnuInsPoll.Visible = bRoom
+        pObj.mnuInsWall.Visible = bRoom
+        pObj.mnuWallW.Visible = bRoom
+        pObj.mnuWallOff.Visible = bRoom
+        pObj.mnuScale.Visible = bRoom
+        pObj.mnuSetPosWall.Visible = bRoom
+        pObj.mnuHeyaMarge.Visible = bRoom
+        pObj.mnuDivName.Visible = bRoom
+        pObj.mnuConnDraw.Visible = bRoom
+        pObj.mnuConnDrawOff.Visible = bRoom
+        pObj.mnuM2.Visible = bRoom
+    End Sub
+
+    ''' <summary>
+    ''' Shows the insert group of tool bar 1 that belongs to a canvas of type pType, as
+    ''' setPosGrpRoom measures them: the room plan group for room plans (2) and the part-making
+    ''' canvas (4), the map group for maps (3), and the flyer group otherwise. The parts palette
+    ''' below it is laid out again.
+    ''' </summary>
+    Public Sub setToolbar1(ByVal pType As Short)
+        GrpInsZumen.Visible = False
+        GrpInsRoom.Visible = False
+        GrpInsMap.Visible = False
+        Select Case pType
+            Case 2, 4
+                GrpInsRoom.Visible = True
+            Case 3
+                GrpInsMap.Visible = True
+            Case Else
+                GrpInsZumen.Visible = True
+        End Select
+        setDspGrpRoom(pType)
+    End Sub
+
+    ''' <summary>
+    ''' Opens group pNo of the base group box (0 text, 1 figures, 2 common parts) and closes the
+    ''' others, those of the room plan box too: only the open group's buttons show under its head
+    ''' button, and the box and the groups below it follow its new height. A negative pNo closes
+    ''' every group of the box.
+    ''' </summary>
+    Public Sub setGrpBase(ByVal pNo As Integer)
+        bBase0 = (pNo = 0)
+        bBase1 = (pNo = 1)
+        bBase2 = (pNo = 2)
+        layoutGrp(GrpBase, _
+                  New Control() {selBase0, selBase1, selBase2}, _
+                  New Control()() { _
+                    New Control() {selBase0_1, selFont, selFontSize, selForeColor, selBase0_2, selBase0_3, selBase0_4, selBase0_5, selBase0_6, selBase0_7, selBase0_8}, _
+                    New Control() {selBase1_1, selBase1_2, selBase1_3, selBase1_4, selBase1_5, selBase1_6}, _
+                    New Control() {selBase2_1, selBase2_2, selBase2_3, selBase2_4, selBase2_5, selBase2_6}}, _
+                  pNo)
+        ' One group of tool bar 1 is open at a time, so the palette's part kind (see pbSum_core)
+        ' follows the group last opened.
+        If pNo >= 0 And getOpenGrp(New Boolean() {bRoom0, bRoom1, bRoom2, bRoom3, bRoom4}) >= 0 Then setGrpInsRoom(-1)
+    End Sub
+
+    ''' <summary>
+    ''' True lays the base group box out for the first time with every group closed; False lays it
+    ''' out again with the group that is open now.
+    ''' </summary>
+    Public Sub setGrpBase(ByVal pInit As Boolean)
+        If pInit Then
+            setGrpBase(-1)
+        Else
+            setGrpBase(getOpenGrp(New Boolean() {bBase0, bBase1, bBase2}))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens group pNo of the room plan group box (0 hand-drawn rooms, 1 room parts, 2 fittings,
+    ''' 3 equipment) and closes the others, those of the base box too, as setGrpBase does. The open
+    ''' group also tells pbSum_core which kind of part a palette picture inserts. A negative pNo, or
+    ''' 4 (a group with no head button), closes every group of the box.
+    ''' </summary>
+    Public Sub setGrpInsRoom(ByVal pNo As Integer)
+        bRoom0 = (pNo = 0)
+        bRoom1 = (pNo = 1)
+        bRoom2 = (pNo = 2)
+        bRoom3 = (pNo = 3)
+        bRoom4 = (pNo = 4)
+        layoutGrp(GrpInsRoom, _
+                  New Control() {selTop0, selTop1, selTop2, selTop3}, _
+                  New Control()() { _
+                    New Control() {selTop0_1, selTop0_2, selTop0_3, selTop0_4, selTop0_5}, _
+                    New Control() {selTop1_1, selTop1_2, selTop1_3, selTop1_4, selTop1_5, selTop1_6, selTop1_7}, _
+                    New Control() {selTop2_1, selTop2_2, selTop2_3, selTop2_4, selTop2_5, selTop2_6, selTop2_7, selTop2_8}, _
+                    New Control() {selTop3_1, selTop3_2, selTop3_3, selTop3_4, selTop3_5, selTop3_6, selTop3_7, selTop3_8, selTop3_9, selTop3_10}}, _
+                  pNo)
+        If pNo >= 0 And getOpenGrp(New Boolean() {bBase0, bBase1, bBase2}) >= 0 Then setGrpBase(-1)
+    End Sub
+
+    ''' <summary>
+    ''' True lays the room plan group box out for the first time with every group closed; False
+    ''' lays it out again with the group that is open now.
+    ''' </summary>
+    Public Sub setGrpInsRoom(ByVal pInit As Boolean)
+        If pInit Then
+            setGrpInsRoom(-1)
+        Else
+            setGrpInsRoom(getOpenGrp(New Boolean() {bRoom0, bRoom1, bRoom2, bRoom3, bRoom4}))
+        End If
+    End Sub
+
+    Private Function getOpenGrp(ByVal pOpen() As Boolean) As Integer
+        Dim i As Integer
+        For i = 0 To UBound(pOpen)
+            If pOpen(i) Then Return i
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>
+    ''' Design-time Top of every head and member button that layoutGrp has arranged.
+    ''' </summary>
+    Private grpDesignTop As Hashtable
+
+    ''' <summary>
+    ''' Stacks the head buttons of pGrp from the first head's design position, 4 pixels apart. Under
+    ''' the open group's head its member buttons keep their design offsets from the head; the
+    ''' members of a closed group are parked below the box's bottom edge, where the box clips them,
+    ''' so their own Visible setting (two fitting buttons are hidden by design) is left alone. A
+    ''' member on the head's own row, such as the text input button, always stays beside its head.
+    ''' The box then fits the stack, and the groups under it are placed again.
+    ''' </summary>
+    Private Sub layoutGrp(ByVal pGrp As GroupBox, ByVal pHeads() As Control, ByVal pMembers()() As Control, ByVal pOpen As Integer)
+        Const GAP As Integer = 4
+        Const PARK As Integer = 10000
+        Dim g As Integer
+        Dim c As Control
+        Dim iTop As Integer
+        Dim iBottom As Integer
+        Dim iDesignHead As Integer
+
+        If IsNothing(grpDesignTop) Then grpDesignTop = New Hashtable
+        For g = 0 To UBound(pHeads)
+            If Not grpDesignTop.ContainsKey(pHeads(g)) Then grpDesignTop(pHeads(g)) = pHeads(g).Top
+            For Each c In pMembers(g)
+                If Not grpDesignTop.ContainsKey(c) Then grpDesignTop(c) = c.Top
+            Next
+        Next
+
+        pGrp.SuspendLayout()
+        iTop = CInt(grpDesignTop(pHeads(0)))
+        For g = 0 To UBound(pHeads)
+            iDesignHead = CInt(grpDesignTop(pHeads(g)))
+            pHeads(g).Top = iTop
+            iBottom = iTop + pHeads(g).Height
+            For Each c In pMembers(g)
+                If g = pOpen Or CInt(grpDesignTop(c)) < iDesignHead + pHeads(g).Height Then
+                    c.Top = iTop + (CInt(grpDesignTop(c)) - iDesignHead)
+                    If c.Top + c.Height > iBottom Then iBottom = c.Top + c.Height
+                Else
+                    c.Top = PARK
+                End If
+            Next
+            iTop = iBottom + GAP
+        Next
+        pGrp.Height = iTop - GAP + 8
+        pGrp.ResumeLayout()
+
+        setPosGrpRoom()
+    End Sub
     Private Sub resizeMain()
         Dim iSizeW As Integer
         Dim iSizeH As Integer

@@ -269,7 +269,7 @@ Partial Public Class MDIForm1
 
         objWork = chkOpenCanbus()
         If IsNothing(objWork) Then Exit Sub
-        Call setDbdata(objWork)
+        Call MyBase.setDbdata(objWork)
         objWork.refresh()
     End Sub
 
@@ -540,6 +540,76 @@ Partial Public Class MDIForm1
                 pnlParts.Controls.AddRange(pbSum)
 
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' Draws the thumbnail of part file files(pNo) into its picture box: pbSum(pNo) in image mode,
+    ''' the single preview pbSum(0) in list mode. The label above it gets the file name, and the
+    ''' box's Tag gets the file path, one separator and the part's width and height in canvas units
+    ''' as two 5-digit numbers, which pbSum_Click and lstParts_SelectedIndexChanged read back. The
+    ''' part is read with getPartsDef into CurDef and painted off screen by drawCurParts, with this
+    ''' form as the frame: setSelImageList has set PaperInfo's margins, and ZoomEtc and OffsetP are
+    ''' set here to fit the part. CurDef and the other values the reader changes are put back, so a
+    ''' part being inserted is not disturbed.
+    ''' </summary>
+    Private Sub drawImage(ByVal pCanbus As Object, ByVal pNo As Integer)
+        If IsNothing(files) OrElse pNo < 0 OrElse pNo >= files.Count Then Exit Sub
+        Dim iBox As Integer = pNo
+        If Not chkImgMode.Checked Then iBox = 0
+        If IsNothing(pbSum) OrElse iBox > UBound(pbSum) OrElse IsNothing(pbSum(iBox)) Then Exit Sub
+
+        Dim pb As PictureBox = pbSum(iBox)
+        Dim sFile As String = CStr(files(pNo))
+        Dim wWidth As Single = 0
+        Dim wHeight As Single = 0
+        Dim bmp As New Bitmap(Math.Max(pb.Width, 1), Math.Max(pb.Height, 1))
+        Dim img As Image = bmp
+        Dim GDI As classGDI = Nothing
+        Dim keepDef(,) As Object = CurDef.Def
+        Dim keepCtr As Integer = CurCtr
+        Dim keepSize As String = sSize
+        Dim keepOrent As Boolean = sOrent
+        Dim keepRotate As Boolean = RotateSW
+        Dim objReader As Object = pCanbus
+        If IsNothing(objReader) Then objReader = Me
+
+        Try
+            GDI = New classGDI(img)
+            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
+            GDI.setBrush(Color.White)
+            If getPartsDef(objReader, sFile) Then
+                Dim wArea() As PointF = getDefArea(CurDef.Def, False, 10000, 10000)
+                wWidth = Math.Abs(wArea(1).X - wArea(0).X)
+                wHeight = Math.Abs(wArea(1).Y - wArea(0).Y)
+                If wWidth > 0 And wHeight > 0 Then
+                    Dim fW As Single = Math.Min(PaperInfo.iMaxWidth, pb.Width - PaperInfo.iMarginLeft - PaperInfo.iMarginRight)
+                    Dim fH As Single = Math.Min(PaperInfo.iMaxHeight, pb.Height - PaperInfo.iMarginTop - PaperInfo.iMarginBottom)
+                    ZoomEtc = Math.Min(fW / wWidth, fH / wHeight)
+                    OffsetP = New Point(CInt(-wArea(0).X), CInt(-wArea(0).Y))
+                    ' drawCanbus_core releases the GDI when it is done.
+                    Dim wGDI As classGDI = GDI
+                    GDI = Nothing
+                    drawCurParts(Me, wGDI)
+                End If
+            End If
+        Catch ex As Exception
+            Trace.WriteLine("drawImage " & sFile & ": " & ex.Message)
+        Finally
+            If Not IsNothing(GDI) Then GDI.freeGDI()
+            sDrawProc = False
+            CurDef.Def = keepDef
+            CurCtr = keepCtr
+            sSize = keepSize
+            sOrent = keepOrent
+            RotateSW = keepRotate
+        End Try
+
+        If Not IsNothing(pb.Image) Then pb.Image.Dispose()
+        pb.Image = bmp
+        pb.Tag = sFile & "," & Format(CInt(wWidth), "00000") & Format(CInt(wHeight), "00000")
+        If Not IsNothing(lblSum) AndAlso iBox <= UBound(lblSum) AndAlso Not IsNothing(lblSum(iBox)) Then
+            lblSum(iBox).Text = getFileName(sFile)
+        End If
     End Sub
 
     Private Sub toolBarMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -238,6 +238,121 @@ Partial Public Class MDIForm1
         ' 下地イメージの取得をする
         setUnderPic()
     End Sub
+
+    ''' <summary>
+    ''' Inserts an underlay (下絵) on the active canvas. selUnderPic asks which kind: a picture file,
+    ''' chosen with getPictureInfo("UP") and then placed by a click or a drag on the canvas
+    ''' (setUnderPic(canvas, True) arms the "UP" tool), or the silhouette of the plan shown, which
+    ''' is drawn pale into a picture under Temp and inserted at once over the plan's own area. A
+    ''' canvas shows one underlay, so an existing one is removed first, after the user agrees.
+    ''' </summary>
+    Public Overloads Sub setUnderPic()
+        Dim objCbus As MainCanbus = CType(chkOpenCanbus(), MainCanbus)
+        If IsNothing(objCbus) Then Exit Sub
+
+        Dim frm As New selUnderPic(objCbus)
+        frm.ShowInTaskbar = False
+        frm.ShowDialog(Me)
+        Dim iKind As Integer = frm.getKindPic()
+        frm.Dispose()
+        If iKind <> 1 And iKind <> 2 Then Exit Sub
+
+        Dim sFile As String = ""
+        If iKind = 1 Then
+            sFile = getPictureInfo("UP")
+            If sFile.Length = 0 Then Exit Sub
+        End If
+
+        If objCbus.bUnderSW Then
+            If MsgBox("挿入済みの下絵を削除して、新しい下絵に入れ替えます。よろしいですか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "下絵の挿入") <> MsgBoxResult.Ok Then Exit Sub
+            setUnderPic(objCbus, False)
+        End If
+
+        If iKind = 1 Then
+            sFilename = sFile
+            setUnderPic(objCbus, True)
+            setCursorAll(drawCursor)
+            Exit Sub
+        End If
+
+        ' The silhouette: every part of the canvas, drawn pale, over the area the parts cover.
+        Dim wArea() As PointF = getDefArea(objCbus.Def, False, objCbus.getCanbusWidth, objCbus.getCanbusHeight)
+        Dim wWidth As Single = Math.Abs(wArea(1).X - wArea(0).X)
+        Dim wHeight As Single = Math.Abs(wArea(1).Y - wArea(0).Y)
+        If UBound(objCbus.Def, 2) <= 0 Or wWidth <= 0 Or wHeight <= 0 Then
+            MsgBox("シルエットにする部品がありません。", MsgBoxStyle.Exclamation, "下絵の挿入")
+            Exit Sub
+        End If
+        sFile = saveSilhouette(objCbus, wArea(0), wWidth, wHeight)
+        If sFile.Length = 0 Then Exit Sub
+
+        sFilename = sFile
+        X1 = getScrPosFromDef_X(objCbus, objCbus.Zoom, wArea(0).X)
+        Y1 = getScrPosFromDef_Y(objCbus, objCbus.Zoom, wArea(0).Y)
+        X2 = getScrPosFromDef_X(objCbus, objCbus.Zoom, wArea(1).X)
+        Y2 = getScrPosFromDef_Y(objCbus, objCbus.Zoom, wArea(1).Y)
+        DrawParts = "UP"
+        Dim wRet As String = setCanbusInfo(objCbus, "ADD", False)
+        DrawParts = ""
+        If wRet <> "" Then
+            MsgBox(wRet, MsgBoxStyle.Exclamation, "下絵の挿入")
+            Exit Sub
+        End If
+        PrcAndo(Me, objCbus, "SAVE")
+        objCbus.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Draws the parts of pObj off screen at zoom 1, pArea's corner at the picture's origin, and
+    ''' saves them as a pale PNG under Temp (alpha 0.3 over white). Returns the file's path, or ""
+    ''' when it could not be written.
+    ''' </summary>
+    Private Function saveSilhouette(ByVal pObj As MainCanbus, ByVal pArea As PointF, ByVal pWidth As Single, ByVal pHeight As Single) As String
+        Dim sPath As String = RootPath & "\Temp"
+        Dim sFile As String = sPath & "\_underpic" & Format(Now, "yyyyMMddHHmmss") & ".png"
+        Dim bmp As New Bitmap(CInt(Math.Ceiling(pWidth)) + 1, CInt(Math.Ceiling(pHeight)) + 1)
+        Dim img As Image = bmp
+        Dim pale As Bitmap = Nothing
+        Dim GDI As classGDI = Nothing
+        Dim keepZoom As Single = pObj.ZoomEtc
+        Dim keepOffset As PointF = pObj.OffsetP
+        Try
+            GDI = New classGDI(img)
+            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
+            GDI.setBrush(Color.White)
+            pObj.ZoomEtc = 1
+            ' drawCanbus_core puts canvas point p at (OffsetP + margin + p) * ZoomEtc.
+            pObj.OffsetP = New PointF(-pArea.X - pObj.PaperInfo.iMarginLeft, -pArea.Y - pObj.PaperInfo.iMarginTop)
+            Dim wGDI As classGDI = GDI
+            GDI = Nothing
+            drawCanbus_core(pObj, pObj.DefNo, pObj.Def, wGDI, False)
+
+            pale = New Bitmap(bmp.Width, bmp.Height)
+            Dim gr As Graphics = Graphics.FromImage(pale)
+            Dim cm As New System.Drawing.Imaging.ColorMatrix()
+            cm.Matrix33 = 0.3
+            Dim ia As New System.Drawing.Imaging.ImageAttributes()
+            ia.SetColorMatrix(cm)
+            gr.Clear(Color.White)
+            gr.DrawImage(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, ia)
+            ia.Dispose()
+            gr.Dispose()
+
+            If Not IO.Directory.Exists(sPath) Then IO.Directory.CreateDirectory(sPath)
+            pale.Save(sFile, System.Drawing.Imaging.ImageFormat.Png)
+        Catch ex As Exception
+            MsgBox("下絵を作成できませんでした。" & ex.Message, MsgBoxStyle.Exclamation, "下絵の挿入")
+            sFile = ""
+        Finally
+            If Not IsNothing(GDI) Then GDI.freeGDI()
+            sDrawProc = False
+            pObj.ZoomEtc = keepZoom
+            pObj.OffsetP = keepOffset
+            If Not IsNothing(pale) Then pale.Dispose()
+            bmp.Dispose()
+        End Try
+        Return sFile
+    End Function
 #End Region
 #Region "印刷プレビュー" 'Preview_Click
     'メニューをクリック
@@ -552,6 +667,44 @@ Partial Public Class MDIForm1
             setCursorAll(drawCursor)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Lets the user pick a picture file and returns its full path, or "" when cancelled or when the
+    ''' file cannot be read as a picture. pKind "PI" is a picture put on a flyer, "UP" an underlay
+    ''' (下絵) traced over on a canvas; it sets the dialog's title. The dialog opens in ImagePath,
+    ''' the picture folder.
+    ''' </summary>
+    Private Function getPictureInfo(ByVal pKind As String) As String
+        Dim dlg As New OpenFileDialog()
+        Try
+            If pKind = "UP" Then
+                dlg.Title = "下絵にする画像ファイルを選択してください"
+            Else
+                dlg.Title = "挿入する画像ファイルを選択してください"
+            End If
+            dlg.Filter = "画像ファイル(*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tif;*.tiff)|*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tif;*.tiff|すべてのファイル(*.*)|*.*"
+            dlg.FilterIndex = 1
+            If Not IsNothing(ImagePath) AndAlso IO.Directory.Exists(ImagePath) Then
+                dlg.InitialDirectory = ImagePath
+            End If
+            dlg.RestoreDirectory = True
+            dlg.CheckFileExists = True
+            If dlg.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Return ""
+
+            ' The part is drawn from this file later, so a file that is not a picture is refused
+            ' here.
+            Try
+                Dim objImg As System.Drawing.Image = System.Drawing.Image.FromFile(dlg.FileName)
+                objImg.Dispose()
+            Catch ex As Exception
+                MsgBox("選択したファイルは画像として読み込めません。", MsgBoxStyle.Exclamation, "画像の選択")
+                Return ""
+            End Try
+            Return dlg.FileName
+        Finally
+            dlg.Dispose()
+        End Try
+    End Function
 
 #End Region
 

@@ -12,6 +12,16 @@ Imports System.Drawing.Drawing2D
 Partial Public Class MDIForm1
     Inherits SuperLinks
 
+    Public Sub New()
+        MyBase.New()
+
+        ' この呼び出しは、Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+        ' The part files listed in the parts palette (setSelImageList clears and refills it).
+        files = New ArrayList()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()

@@ -406,6 +406,7 @@ Partial Public Class MDIForm1
             ' gives DBQ=D:\Share\DB\SuperV3.mdb.
             dbConnSring = "Driver={Microsoft Access Driver (*.mdb)};" & _
                                   "DBQ=" & jp.co.act.common.COM_FUNC.NVLDir(objCOM_INI.getTextNode("DB", "CONN_STRING"), DbPath) & "\SuperV3.mdb"
+            jp.co.act.form.ComBase.pCB_ConnString = dbConnSring
         End If
 
 

@@ -300,6 +300,314 @@ Public Class MainCanbus
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Every drawing operation starts here; MouseMove follows the drag and MouseUp finishes it (a
+    ''' polyline is finished by DoubleClick). The press sets DrawMode and DrawFlg, the start point
+    ''' X1, Y1 (X2, Y2 start there too) and, for moving and resizing, pointFocus, the corners of
+    ''' what is dragged, in client coordinates; FocusPosS is the client-to-screen offset that
+    ''' MouseMove and DoubleClick use for the rubber-band marks.
+    ''' - While rotating (RotateSW) the click turns the part toward the pointer and ends rotating.
+    ''' - With a drawing tool armed (DrawSW) the part is added from the grid-snapped click ("ADD").
+    '''   A polyline (HD, SW, ZG, RS, RZ) takes one vertex in PointH per click, and the pop-up menu
+    '''   is off until DoubleClick ends it. Text ("TX") opens the inline text box at the click;
+    '''   btnEntText adds it.
+    ''' - On a handle of the single selected part the part is resized: "ZOOM_S" and "ZOOM_E" for the
+    '''   ends of a line or window, "ZOOM_WD" for a window's middle handle, and "ZOOM_NW", "ZOOM_SW",
+    '''   "ZOOM_SE", "ZOOM_NE" for the corners of other parts.
+    ''' - On a part it is selected (Shift or Ctrl adds it to the selection) and the selection is
+    '''   dragged ("MOVE"). Fixed parts (Def(15) = 1) and the underlay cannot be picked, as in
+    '''   MouseUp's frame selection.
+    ''' - Elsewhere the selection is cleared (kept with Shift or Ctrl) and a frame is dragged to
+    '''   select ("SELECT").
+    ''' The right button cancels a rotation or an unfinished polyline; otherwise it selects the part
+    ''' under the pointer, if it is not selected yet, for the pop-up menu.
+    ''' </summary>
+    Private Sub MainCanbus_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Dim wCnt As Integer
+        Dim wHit As Integer
+        Dim bAdd As Boolean
+        Dim bGrid As Boolean = Me._Owner.mnuOnGrid.Checked
+
+        sRightSW = (e.Button = MouseButtons.Right)
+        FocusPosS.X = e.X - System.Windows.Forms.Cursor.Position.X
+        FocusPosS.Y = e.Y - System.Windows.Forms.Cursor.Position.Y
+
+        If e.Button = MouseButtons.Right Then
+            If RotateSW = True Then
+                drawFocus(Me, "INI", "ROTATE", New classGDI(Me), FocusPoint)
+                RotateSW = False
+                Me._Owner.StatusBarPosition.Text = ""
+            ElseIf DrawFlg = True And chkPolyParts(DrawParts) Then
+                ' The unfinished polyline is dropped; the repaint takes its marks off the screen.
+                ReDim PointH(0)
+                DrawFlg = False
+                DrawMode = ""
+                FocusSW = False
+                Me.ContextMenu = MenuEdit
+                Me.Refresh()
+            ElseIf DrawFlg = False And DrawSW = False Then
+                wHit = getPartsAtPos(e.X, e.Y)
+                If wHit >= 0 AndAlso chkSelectedParts(wHit) = False Then
+                    setSelectParts(wHit, False)
+                End If
+            End If
+            Exit Sub
+        End If
+        If e.Button <> MouseButtons.Left Then Exit Sub
+
+        If RotateSW = True Then
+            setRotateFree(e.X, e.Y)
+            Exit Sub
+        End If
+
+        ' A click elsewhere drops a text box that was not entered.
+        If Me.inText.Visible = True Then
+            Me.inText.Visible = False
+            Me.btnEntText.Visible = False
+        End If
+
+        ' The second press of a double click belongs to DoubleClick, which ends a polyline or
+        ' opens the part's dialog.
+        If e.Clicks > 1 Then Exit Sub
+
+        If DrawSW = True And DrawParts <> "" Then
+            X1 = onGridPosFocusX(setCursorPosX(e.X), bGrid)
+            Y1 = onGridPosFocusY(setCursorPosY(e.Y), bGrid)
+            X2 = X1
+            Y2 = Y1
+            If chkPolyParts(DrawParts) Then
+                If DrawFlg = False Or PointH.Length <= 1 Then
+                    drawFocus(Me, "INI", DrawMode, New classGDI(Me), FocusPoint)
+                    clearSelectParts()
+                    ReDim PointH(1)
+                    Me.ContextMenu = Nothing
+                Else
+                    ' The rubber band up to this vertex stays on the screen as a drawn segment;
+                    ' DoubleClick erases the segments when the part is stored.
+                    FocusSW = False
+                    ReDim Preserve PointH(PointH.Length)
+                End If
+                PointH(UBound(PointH)) = New System.Drawing.PointF(X1, Y1)
+                DrawMode = "ADD"
+                DrawFlg = True
+            ElseIf DrawParts = "TX" Then
+                drawFocus(Me, "INI", DrawMode, New classGDI(Me), FocusPoint)
+                clearSelectParts()
+                Me.inText.Text = ""
+                Me.inText.Location = New Point(CInt(X1), CInt(Y1))
+                Me.btnEntText.Location = New Point(Me.inText.Right, Me.inText.Top)
+                Me.inText.Visible = True
+                Me.btnEntText.Visible = True
+                Me.inText.Focus()
+                DrawMode = ""
+                DrawFlg = False
+            Else
+                ' Takes the preview box of a picture-like part off the screen.
+                drawFocus(Me, "INI", DrawMode, New classGDI(Me), FocusPoint)
+                clearSelectParts()
+                DrawMode = "ADD"
+                DrawFlg = True
+            End If
+            Exit Sub
+        End If
+
+        drawFocus(Me, "INI", DrawMode, New classGDI(Me), FocusPoint)
+        X1 = e.X
+        Y1 = e.Y
+        X2 = X1
+        Y2 = Y1
+
+        ' Resizing: a handle of the single selected part.
+        If UBound(G_CurParts) = 1 Then
+            For wCnt = 0 To 3
+                If IsNothing(G_CurReGion(wCnt, 0)) = False Then
+                    If G_CurReGion(wCnt, 0).IsVisible(e.X, e.Y) = True Then
+                        If chkPartsLine(-1) = True Then
+                            If wCnt = 0 Then DrawMode = "ZOOM_S" Else DrawMode = "ZOOM_E"
+                        ElseIf chkPartsWind(-1) = True Then
+                            Select Case wCnt
+                                Case 0
+                                    DrawMode = "ZOOM_S"
+                                Case 1
+                                    DrawMode = "ZOOM_WD"
+                                    X1 = getScrPosFromDef_X(Me, Zoom, NVL(Def(31, G_CurParts(0)), 0))
+                                    Y1 = getScrPosFromDef_Y(Me, Zoom, NVL(Def(32, G_CurParts(0)), 0))
+                                Case Else
+                                    DrawMode = "ZOOM_E"
+                            End Select
+                        Else
+                            Select Case wCnt
+                                Case 0
+                                    DrawMode = "ZOOM_NW"
+                                Case 1
+                                    DrawMode = "ZOOM_SW"
+                                Case 2
+                                    DrawMode = "ZOOM_SE"
+                                Case Else
+                                    DrawMode = "ZOOM_NE"
+                            End Select
+                        End If
+                        pointFocus(0).X = getScrPosFromDef_X(Me, Zoom, Def(3, G_CurParts(0)))
+                        pointFocus(0).Y = getScrPosFromDef_Y(Me, Zoom, Def(4, G_CurParts(0)))
+                        pointFocus(1).X = getScrPosFromDef_X(Me, Zoom, Def(5, G_CurParts(0)))
+                        pointFocus(1).Y = getScrPosFromDef_Y(Me, Zoom, Def(6, G_CurParts(0)))
+                        X2 = X1
+                        Y2 = Y1
+                        DrawFlg = True
+                        Exit Sub
+                    End If
+                End If
+            Next
+        End If
+
+        bAdd = ((Control.ModifierKeys And (Keys.Shift Or Keys.Control)) <> Keys.None)
+        wHit = getPartsAtPos(e.X, e.Y)
+        If wHit >= 0 Then
+            ' Moving: a part, with the rest of the selection when it is already selected.
+            If chkSelectedParts(wHit) = False Then
+                setSelectParts(wHit, bAdd)
+            End If
+            Dim wArea() As PointF = getDefArea(setSelectDef(Def, G_CurParts), False, getCanbusWidth, getCanbusHeight)
+            pointFocus(0).X = getScrPosFromDef_X(Me, Zoom, wArea(0).X)
+            pointFocus(0).Y = getScrPosFromDef_Y(Me, Zoom, wArea(0).Y)
+            pointFocus(1).X = getScrPosFromDef_X(Me, Zoom, wArea(1).X)
+            pointFocus(1).Y = getScrPosFromDef_Y(Me, Zoom, wArea(1).Y)
+            X1 = onGridPosFocusX(e.X, bGrid)
+            Y1 = onGridPosFocusY(e.Y, bGrid)
+            X2 = X1
+            Y2 = Y1
+            DrawMode = "MOVE"
+            DrawFlg = True
+        Else
+            ' Frame selection.
+            If bAdd = False Then clearSelectParts()
+            DrawMode = "SELECT"
+            DrawFlg = True
+        End If
+        _Owner.setMenuSelItem(Me)
+    End Sub
+
+    ''' <summary>
+    ''' When nothing is being dragged, the pointer leaving the canvas takes the preview box of a
+    ''' picture-like part off the screen, so that it is not left behind, and clears the size
+    ''' readouts.
+    ''' </summary>
+    Private Sub MainCanbus_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        If DrawFlg = True Or RotateSW = True Then Exit Sub
+        drawFocus(Me, "INI", DrawMode, New classGDI(Me), FocusPoint)
+        Me._Owner.StatusBarSize.Text = ""
+        Me._Owner.StatusBarScale.Text = ""
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' True for the parts drawn vertex by vertex and finished by DoubleClick.
+    ''' </summary>
+    Private Function chkPolyParts(ByVal pParts As String) As Boolean
+        Select Case pParts
+            Case "HD", "SW", "ZG", "RS", "RZ"
+                Return True
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The Def column of the topmost part whose drawn region holds the client point, or -1. Parts
+    ''' are tried in reverse drawing order (DefNo), as MouseUp's frame selection walks them; fixed
+    ''' parts and the underlay are skipped.
+    ''' </summary>
+    Private Function getPartsAtPos(ByVal pX As Single, ByVal pY As Single) As Integer
+        Dim xIndex As Integer
+        Dim wNo As Integer
+        If IsNothing(hRgn) Then Return -1
+        For xIndex = Math.Min(UBound(Def, 2) - 1, UBound(DefNo)) To 0 Step -1
+            wNo = DefNo(xIndex)
+            If wNo >= 0 And wNo <= UBound(hRgn) Then
+                If IsNothing(hRgn(wNo)) = False Then
+                    If hRgn(wNo).IsVisible(pX, pY) = True And NVL(Def(15, wNo), 0) <> 1 Then
+                        If getDefType("R", Def, wNo) <> "UP" Then Return wNo
+                    End If
+                End If
+            End If
+        Next
+        Return -1
+    End Function
+
+    Private Function chkSelectedParts(ByVal pNo As Integer) As Boolean
+        Dim i As Integer
+        For i = 0 To UBound(G_CurParts) - 1
+            If IsNothing(G_CurParts(i)) = False AndAlso CInt(G_CurParts(i)) = pNo Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Selects part pNo, added to the selection when pAdd is set, and repaints the handles.
+    ''' </summary>
+    Private Sub setSelectParts(ByVal pNo As Integer, ByVal pAdd As Boolean)
+        Dim wRgn As Region
+        If pAdd = True Then
+            wRgn = drawSelecter(False, Nothing, Me, Def, Nothing)
+        Else
+            wRgn = iniCurParts(Me)
+        End If
+        setSelParts(Me, pNo)
+        wRgn = drawSelecter(False, Nothing, Me, Def, wRgn)
+        If IsNothing(wRgn) = False Then
+            wRgn.Union(getRedrawRegion(Me, Def, G_CurParts, Zoom))
+            hRgn = drawCanbus(Me, New classGDI(Me), wRgn)
+            wRgn.Dispose()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Clears the selection and repaints where its handles were.
+    ''' </summary>
+    Private Sub clearSelectParts()
+        If UBound(G_CurParts) <= 0 Then Exit Sub
+        Dim wRgn As Region = iniCurParts(Me)
+        If IsNothing(wRgn) = False Then
+            hRgn = drawCanbus(Me, New classGDI(Me), wRgn)
+            wRgn.Dispose()
+        End If
+        _Owner.setMenuSelItem(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Ends free rotation (started by setRotateFreePoints): the selected part is turned so that it
+    ''' points from its pivot toward the client point, the angle getRotateAngle gives and MouseMove
+    ''' shows, stored whole in Def(16).
+    ''' </summary>
+    Private Sub setRotateFree(ByVal pX As Single, ByVal pY As Single)
+        Dim wPos As Integer
+        Dim wAngle As Single
+        Dim wRgn As Region
+
+        drawFocus(Me, "INI", "ROTATE", New classGDI(Me), FocusPoint)
+        RotateSW = False
+        Me._Owner.StatusBarPosition.Text = ""
+        If UBound(G_CurParts) <> 1 Then Exit Sub
+
+        wPos = CInt(G_CurParts(0))
+        wAngle = getRotateAngle(Def, wPos, New PointF(getDefFromScrPos_X(Me, Zoom, pX), getDefFromScrPos_Y(Me, Zoom, pY)))
+        wRgn = drawSelecter(False, Nothing, Me, Def, Nothing)
+        wRgn.Union(getRedrawRegion(Me, Def, G_CurParts, Zoom))
+
+        Def(16, wPos) = CSng(Math.Round(wAngle) Mod 360)
+        setDrawPoints(Def, wPos)
+        ' A room's name text is measured again for the turned room, as setRotatePoints does.
+        If getDefType("R", Def, wPos) = "XY" Then
+            editTextInfo(Me, wPos, setTextInfoRoom(Me, wPos))
+        End If
+        PrcAndo(Me._Owner, Me, "SAVE")
+
+        wRgn.Union(getRedrawRegion(Me, Def, G_CurParts, Zoom))
+        wRgn = drawSelecter(False, Nothing, Me, Def, wRgn)
+        hRgn = drawCanbus(Me, New classGDI(Me), wRgn)
+        wRgn.Dispose()
+        _Owner.setMenuSelItem(Me)
+    End Sub
+
     Private Sub MainCanbus_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         'マウス座標が描画エリア内かつ描画中にマウスカーソルを変更する
         If DrawSW = True Then
@@ -1289,7 +1597,7 @@ Public Class MainCanbus
         Me.inText.Text = Replace(Me.inText.Text, Chr(34), "'")
 
         TextInfo.TargetText = Me.inText.Text
-        TextInfo.FontName = font
+        TextInfo.FontName = [global].font
         TextInfo.FontSize = fontSize
         TextInfo.FontColor = fontColor
         TextInfo.FontTate = "0"

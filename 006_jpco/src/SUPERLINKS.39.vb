@@ -157,7 +157,7 @@ Partial Public Class SuperLinks
         ' reads 6.64㎡／2坪. The factor is rounded before multiplying, and two men units make one
         ' tsubo.
         TextInfo.TargetText = Format(men * Math.Round(dan ^ 2 / 1000000 * 2, 2), "0.##") & "㎡／" & Format(men / 2, "0.##") & "坪"
-        TextInfo.FontName = font
+        TextInfo.FontName = [global].font
         TextInfo.FontSize = fontSize
         TextInfo.FontColor = fontColor
         TextInfo.FontTate = "0"

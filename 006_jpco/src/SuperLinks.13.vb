@@ -8,7 +8,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class SuperLinks
 	Inherits comMDIForm
 
-    Function drawParts(ByVal pObj As Object, ByVal GDI As jp.co.act.graphics.classGDI)
+    Function drawCurParts(ByVal pObj As Object, ByVal GDI As jp.co.act.graphics.classGDI) 'CurDef（読み込んだ部品）を描く
         drawCanbus_core(pObj, Nothing, CurDef.Def, GDI, False)
     End Function
 

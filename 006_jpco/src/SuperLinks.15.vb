@@ -21,7 +21,7 @@ Partial Public Class SuperLinks
 					 , ByVal pPos As Integer) As Region
 
 		' 描画
-		Dim vPenClr As Integer = getDefColor("L", pPos, pDef, bColor)
+		Dim vPenClr As Color = getDefColor("L", pPos, pDef, bColor)
 		GDI.setPenColor(vPenClr)
 		GDI.setPenStyle(DashStyle.Solid)
 		GDI.setPenCap(LineCap.Square, LineCap.Square, 1)
@@ -106,7 +106,7 @@ Partial Public Class SuperLinks
 					 , ByVal pPos As Integer) As Region
 
 		' 描画
-		Dim vPenClr As Integer = getDefColor("L", pPos, pDef, bColor)
+		Dim vPenClr As Color = getDefColor("L", pPos, pDef, bColor)
 		GDI.setPenColor(vPenClr)
 		' drawMapRV ends with the pen dashed, so each method sets the style to Solid before
 		' drawing.
@@ -192,7 +192,7 @@ Partial Public Class SuperLinks
 					 , ByVal pPos As Integer) As Region
 
 		' 描画
-		Dim vPenClr As Integer = getDefColor("L", pPos, pDef, bColor)
+		Dim vPenClr As Color = getDefColor("L", pPos, pDef, bColor)
 		GDI.setPenColor(vPenClr)
 		GDI.setPenStyle(DashStyle.Solid)
 		GDI.setPenCap(LineCap.Square, LineCap.Square, 1)
@@ -288,7 +288,7 @@ Partial Public Class SuperLinks
 					 , ByVal pPos As Integer) As Region
 
 		' 描画
-		Dim vPenClr As Integer = getDefColor("L", pPos, pDef, bColor)
+		Dim vPenClr As Color = getDefColor("L", pPos, pDef, bColor)
 		GDI.setPenColor(vPenClr)
 		GDI.setPenStyle(DashStyle.Solid)
 		GDI.setPenCap(LineCap.Square, LineCap.Square, 1)

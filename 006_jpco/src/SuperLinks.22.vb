@@ -144,6 +144,65 @@ Partial Public Class SuperLinks
 
 	End Function
 
+    ''' <summary>
+    ''' Draws a CI part: an ellipse in its frame, columns 50-57 (start, end, start x with end y, end
+    ''' x with start y, so a rotated part keeps its turned frame), with the line colour, style and
+    ''' width of column 18 and the fill of setFillBrush.
+    ''' </summary>
+    Public Function drawCircle(ByVal GDI As jp.co.act.graphics.classGDI, ByVal RegionSW As Boolean, ByVal pLoc As PointF, ByVal pZoom As Single, ByVal pDef As Object, ByVal pPos As Integer) As System.Drawing.Region
+
+        setDrawFrame(pDef, pPos, pZoom)
+        setDrawPen(GDI, RegionSW, pDef, pPos, pZoom)
+        setFillBrush(GDI, pDef, pPos, pZoom)
+
+        Return GDI.drawCircle(RegionSW, pLoc, p1, p2, p3, p4)
+
+    End Function
+
+    ''' <summary>
+    ''' Draws a CR part: a curve across its frame (columns 50-57, as for drawCircle) that bends
+    ''' toward the corner given by column 28, the drag direction stored when the part was made ("1"
+    ''' right-down, "2" right-up, "3" left-up, "4" left-down).
+    ''' </summary>
+    Public Function drawCurve(ByVal GDI As jp.co.act.graphics.classGDI, ByVal RegionSW As Boolean, ByVal pLoc As PointF, ByVal pZoom As Single, ByVal pDef As Object, ByVal pPos As Integer) As System.Drawing.Region
+
+        setDrawFrame(pDef, pPos, pZoom)
+        setDrawPen(GDI, RegionSW, pDef, pPos, pZoom)
+        setFillBrush(GDI, pDef, pPos, pZoom)
+
+        Return GDI.drawCurve(RegionSW, pLoc, p1, p2, p3, p4, CShort(NVL(pDef(28, pPos), "1")))
+
+    End Function
+
+    ''' <summary>
+    ''' The frame of row pPos, zoomed, into p1 to p4, in the order drawRect and drawPict use.
+    ''' </summary>
+    Private Sub setDrawFrame(ByVal pDef As Object, ByVal pPos As Integer, ByVal pZoom As Single)
+        p1.X = pDef(50, pPos) * pZoom
+        p1.Y = pDef(51, pPos) * pZoom
+        p2.X = pDef(52, pPos) * pZoom
+        p2.Y = pDef(53, pPos) * pZoom
+        p3.X = pDef(54, pPos) * pZoom
+        p3.Y = pDef(55, pPos) * pZoom
+        p4.X = pDef(56, pPos) * pZoom
+        p4.Y = pDef(57, pPos) * pZoom
+    End Sub
+
+    ''' <summary>
+    ''' The outline pen of row pPos, set as drawRect sets it: no outline while a DB frame is drawn
+    ''' off screen.
+    ''' </summary>
+    Private Sub setDrawPen(ByVal GDI As jp.co.act.graphics.classGDI, ByVal RegionSW As Boolean, ByVal pDef As Object, ByVal pPos As Integer, ByVal pZoom As Single)
+        If RegionSW Or Not p_DrawPartsDB = "DB" Then
+            GDI.setPenColor(getDefColor("L", pPos, pDef, bColor))
+            GDI.setPenStyle(getDefLineStyle(pPos, pDef))
+            GDI.setPenCap(1, 1, 1)
+            GDI.setPenWidth(Me.getPenWidth(NVL(pDef(18, pPos), 0)) * pZoom * Gzoom)
+        Else
+            GDI.setPenWidth(0)
+        End If
+    End Sub
+
 
     Public Sub drawFocus(ByVal pObj As MainCanbus, ByVal pMode As String, ByVal pDrawMode As String, ByVal GDI As jp.co.act.graphics.classGDI, ByVal pPos As Point())
 

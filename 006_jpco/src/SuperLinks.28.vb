@@ -5,6 +5,12 @@ Imports jp.co.act.common.COM_FUNC
 Partial Public Class SuperLinks
 	Inherits comMDIForm
 
+    ''' <summary>
+    ''' Number of fields in a Ver3.0 part record. CurDef.Def is dimensioned (PRAMCNT, n), rows 0 to
+    ''' 60 like MainCanbus.Def, and a record fills rows 0 to PRAMCNT - 1.
+    ''' </summary>
+    Private Const PRAMCNT As Integer = 60
+
 	''' <summary>
 	''' Returns False only when the file cannot be opened or its first line is empty. Otherwise it
 	''' returns True, even if some records failed to parse.
@@ -357,6 +363,40 @@ exit_while:
         getPartsDef = IsErr   'required as a function
         '
     End Function
+
+    ''' <summary>
+    ''' Reads one record of a Ver1 file, which has no "VerX.X" header: every line, the first one
+    ''' included, is a record. Its fields are laid out as in Ver2.0 (at most 41 values separated by
+    ''' commas); a value in double quotes may hold commas, and the quotes are dropped. The values go
+    ''' into column CurCtr of CurDef.Def as strings, with the same defaults as the later versions, so
+    ''' that getPartsDefV2 can convert the record like a Ver2.0 one.
+    ''' </summary>
+    Private Sub getPartsDefV1(ByVal inLine As String)
+        Const V1_PRAMCNT As Integer = 41
+        Dim i As Integer
+        Dim iCol As Integer = 0
+        Dim bQuote As Boolean = False
+        Dim sField As New System.Text.StringBuilder
+
+        For i = 0 To Len(inLine) - 1
+            Dim c As Char = inLine.Chars(i)
+            If c = """"c Then
+                bQuote = Not bQuote
+            ElseIf c = ","c And Not bQuote Then
+                If iCol < V1_PRAMCNT Then CurDef.Def(iCol, CurCtr) = sField.ToString()
+                iCol = iCol + 1
+                sField.Length = 0
+            Else
+                sField.Append(c)
+            End If
+        Next
+        If iCol < V1_PRAMCNT Then CurDef.Def(iCol, CurCtr) = sField.ToString()
+
+        CurDef.Def(29, CurCtr) = 0 ' Default dummy value
+        If IsNothing(CurDef.Def(26, CurCtr)) Then CurDef.Def(26, CurCtr) = 1 '  "X" scaling multipliers
+        If IsNothing(CurDef.Def(27, CurCtr)) Then CurDef.Def(27, CurCtr) = 1 '  "Y" scaling multipliers
+        If IsNothing(CurDef.Def(28, CurCtr)) Then CurDef.Def(28, CurCtr) = 0 '  "rotation" angle
+    End Sub
 
 
 End Class

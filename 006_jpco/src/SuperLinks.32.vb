@@ -52,6 +52,12 @@ Inherits comMDIForm
             getSpan = pInfo.fGridSpan / 2 * pZoom
         End If
     End Function
+    ''' <summary>
+    ''' One grid span of the paper in canvas units (zoom 1), the step of a keyboard move.
+    ''' </summary>
+    Public Function getSpan(ByVal pInfo As strPaperInfo) As Single
+        Return getSpan(pInfo, 1)
+    End Function
     Public Function getPaperSize(ByVal pSize As String, ByVal pRand As Boolean) As System.Drawing.Size
         Select Case pSize
             Case "A5" : getPaperSize.Width = 780 : getPaperSize.Height = 550
@@ -155,14 +161,14 @@ Inherits comMDIForm
             If Strings.Right(pDef(0, Cn), 2) <> "SZ" Then
                 On Error Resume Next
                 ' A colour that cannot be built counts as 0.
-                setChooseColor(0) = RGB(pDef(19, Cn), pDef(20, Cn), pDef(21, Cn))
-                If Err.Number <> 0 Then setChooseColor(0) = 0
+                setChooseColor.SetValue(RGB(pDef(19, Cn), pDef(20, Cn), pDef(21, Cn)), 0)
+                If Err.Number <> 0 Then setChooseColor.SetValue(0, 0)
                 On Error Resume Next
-                setChooseColor(1) = RGB(pDef(22, Cn), pDef(23, Cn), pDef(24, Cn))
-                If Err.Number <> 0 Then setChooseColor(1) = 0
+                setChooseColor.SetValue(RGB(pDef(22, Cn), pDef(23, Cn), pDef(24, Cn)), 1)
+                If Err.Number <> 0 Then setChooseColor.SetValue(0, 1)
                 On Error Resume Next
-                setChooseColor(2) = RGB(pDef(30, Cn), pDef(31, Cn), pDef(32, Cn))
-                If Err.Number <> 0 Then setChooseColor(2) = 0
+                setChooseColor.SetValue(RGB(pDef(30, Cn), pDef(31, Cn), pDef(32, Cn)), 2)
+                If Err.Number <> 0 Then setChooseColor.SetValue(0, 2)
                 For i = 0 To 2
                     mFlags = True
                     For i2 = 0 To 47

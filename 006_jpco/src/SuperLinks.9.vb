@@ -15,7 +15,7 @@ Imports VB = Microsoft.VisualBasic
 
 Partial Public Class SuperLinks
 	Inherits comMDIForm
-    Public Function setMovePoints(ByVal pObj As jp.co.act.classGDI.MainCanbus, ByVal pDef As Object, ByVal pPos As Integer, ByVal pLoc As System.Drawing.PointF) As Integer
+    Public Function setMovePoints(ByVal pObj As MainCanbus, ByVal pDef As Object, ByVal pPos As Integer, ByVal pLoc As System.Drawing.PointF) As Integer
 
         Dim I As Integer
         Dim iAngle As Single

@@ -725,7 +725,7 @@ Partial Public Class SuperLinks
                                 pObj.Def(28, iEndNo) = 0
                                 pObj.Def(33, iEndNo) = "1111"
                             Case "TX"
-                                editTextInfo(pObj, iEndNo, TextInfo)
+                                editTextInfo(pObj, iEndNo, [global].TextInfo)
 
                                 ' The Win32 colour is split into R, G and B in columns 30 to 32.
                                 pObj.Def(30, iEndNo) = ColorTranslator.FromWin32(fontColor).R

@@ -15,9 +15,9 @@ Partial Public Class frmBaibaiTatemono
     ''' </summary>
     Private p_HeyaRecCnt As Long
 
-    Private p_TblName As String
+    Private p_TblName As String = "売買_建物"
 
-    Private p_cmbCCB As ComComb
+    Private p_cmbCCB As New ComComb()
 
     ''' <summary>
     ''' Typed as the base Form, so it can hold any form. Members of a derived form need a cast
@@ -31,6 +31,40 @@ Partial Public Class frmBaibaiTatemono
     ''' declaration and would not compile.
     ''' </summary>
     Private Components As System.ComponentModel.IContainer
+
+    Sub New()
+
+        ' この呼び出しは Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+    End Sub
+
+    ''' <summary>
+    ''' Stores frm in p_Form. The parameterless constructor leaves p_Form untouched.
+    ''' </summary>
+    Sub New(ByVal frm As Form)
+
+        ' この呼び出しは Windows フォーム デザイナで必要です。
+        InitializeComponent()
+        p_Form = frm
+
+    End Sub
+
+    ''' <summary>
+    ''' disposing is True only when Dispose is called explicitly. During finalization the component
+    ''' release is skipped, but the base call still runs.
+    ''' </summary>
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            ' components can be Nothing, so it is checked before being disposed.
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        ' Runs whether or not disposing is True, so the base form always releases its own
+        ' resources.
+        MyBase.Dispose(disposing)
+    End Sub
 
 
     ''' <summary>

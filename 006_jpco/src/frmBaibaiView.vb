@@ -146,7 +146,7 @@ Public Class frmBaibaiView
 
     Private Sub ExecuteSearch(ByVal pMode As Integer)
 
-        COM_DEBUG.PutLog("COM_DB:CONNECT：" & Me.pCB_ConnString)
+        jp.co.act.form.COM_DEBUG.PutLog("COM_DB:CONNECT：" & Me.pCB_ConnString)
         'DB接続
         Dim db As New COM_DB(dbConnSring)
 

@@ -30,7 +30,7 @@ Partial Public Class frmChintaiTatemono
         '背景色の設定
         Me.BackColor = baseScreenColor
 
-        COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_000")
+        jp.co.act.form.COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_000")
 
         '画面にコントロールのカーソルを砂時計にする
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -79,14 +79,14 @@ Partial Public Class frmChintaiTatemono
 
 
         '項目をクリア（ただし、共通、テーブルコード、枝番を除く）し、モードによって表示・非表示。
-        COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_004_SetData_000")
+        jp.co.act.form.COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_004_SetData_000")
 
         Wk_ErrMSG = SetData(myMode, Me.p_TblName, p_UpdDateWhere, db.CONN)
         If Wk_ErrMSG <> "" Then
             MsgBox(Wk_ErrMSG, 48)
         End If
 
-        COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_004_SetData_999")
+        jp.co.act.form.COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_004_SetData_999")
 
         ' Only update mode loads the room grid; insert mode has no saved code yet, so it only
         ' takes a new code.
@@ -130,7 +130,7 @@ Partial Public Class frmChintaiTatemono
         '画面にコントロールのカーソルを元に戻す
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
-        COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_999")
+        jp.co.act.form.COM_DEBUG.PutLog("○frmChintaiTatemono_Load○_999")
 
     End Sub
 

@@ -20,7 +20,7 @@ Public Class frmMstJisya
     Private _bMentSW As Boolean = False
 
     Private Sub frmMstJisya_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.BackColor = global.baseScreenColor
+        Me.BackColor = [global].baseScreenColor
 
         PutLog("frmMstJisya_Load:GetFormOject_000：")
         'Controlが配置されているフォームのコントロールに付与奇Nameを設定する
@@ -273,22 +273,22 @@ Public Class frmMstJisya
     End Sub
     ' 住所検索ボタンクリック
     Private Sub butAddr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAddr所在地.Click
-        Dim oform As New frmAddress
+        Dim oform As New jp.co.act.form.frmAddress
         Call DispAddress(郵便番号, 所在地_都道府県, 所在地１, 所在地２, oform)
     End Sub
     ' 宅建協会：住所検索ボタンクリック
     Private Sub butAddr宅建協会_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAddr宅建協会.Click
-        Dim oform As New frmAddress
+        Dim oform As New jp.co.act.form.frmAddress
         Call DispAddress(宅建_郵便番号, 宅建所在地_都道府県, 宅建所在地１, 宅建所在地２, oform)
     End Sub
     ' 本部：住所検索ボタンクリック
     Private Sub butAddr本部_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAddr本部.Click
-        Dim oform As New frmAddress
+        Dim oform As New jp.co.act.form.frmAddress
         Call DispAddress(本部_郵便番号, 本部所在地_都道府県, 本部所在地１, 本部所在地２, oform)
     End Sub
     ' 弁済：住所検索ボタンクリック
     Private Sub burAddr弁済_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles burAddr弁済.Click
-        Dim oform As New frmAddress
+        Dim oform As New jp.co.act.form.frmAddress
         Call DispAddress(弁済_郵便番号, 弁済所在地_都道府県, 弁済所在地１, 弁済所在地２, oform)
     End Sub
 #Region "日付関連処理"
@@ -385,10 +385,10 @@ Public Class frmMstJisya
         ' checked from the end field.
         If p_Time = 1 Then Exit Sub
         If Trim(txtSt.Text) <> "" Then
-            iFrom = Left(txtSt.Text, 2) & Right(txtSt.Text, 2)
+            iFrom = Strings.Left(txtSt.Text, 2) & Strings.Right(txtSt.Text, 2)
         End If
         If Trim(txtEd.Text) <> "" Then
-            iTo = Left(txtEd.Text, 2) & Right(txtEd.Text, 2)
+            iTo = Strings.Left(txtEd.Text, 2) & Strings.Right(txtEd.Text, 2)
         End If
         If iFrom = "0" And iTo = "0" Then Exit Sub
         ' And binds tighter than Or, and neither short-circuits. So an end not after the start

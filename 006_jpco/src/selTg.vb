@@ -19,6 +19,19 @@ Public Class selTg
     Public ZoomEtc As Single
     Public OffsetP As Point
 
+    ''' <summary>
+    ''' pOwner is the main window (MDIForm1); selectFile sets its draw cursor through it.
+    ''' </summary>
+    Public Sub New(ByVal pOwner As Object)
+        MyBase.New()
+
+        'この呼び出しは Windows フォーム デザイナで必要です。
+        InitializeComponent()
+
+        'InitializeComponent() 呼び出しの後で初期化を追加します。
+        _Owner = pOwner
+    End Sub
+
     Private Sub selectFile(ByVal pId As Integer)
 
         Dim i As Integer

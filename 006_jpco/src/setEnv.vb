@@ -387,6 +387,7 @@ Public Class setEnv
         [global].DbPath = Me.DbPath.Text
         ' DbPath holds a folder with no trailing backslash, and the file name is fixed.
         dbConnSring = "Driver={Microsoft Access Driver (*.mdb)};DBQ=" & [global].DbPath & "\SuperV3.mdb"
+        jp.co.act.form.ComBase.pCB_ConnString = dbConnSring
         roomMaxFontsize = selFontSize.Text
         roomPresize = selSizePre.SelectedIndex
         baseScreenColor = cBaseColor

@@ -314,4 +314,117 @@ Public Class setLineInfo
 
     End Sub
 
+    ''' <summary>
+    ''' Draws the line chosen in the dialog into the sample label, at zoom 1, the way
+    ''' SuperLinks.drawLine draws a line part: the width and the kind, start and end digits are
+    ''' read as btnOk_Click stores them in Def(18) and Def(17); widths up to 1 draw 0.5 wide; kinds
+    ''' 1 to 5 are solid, dot, dash, dash-dot and dash-dot-dot lines with the start and end shapes
+    ''' as pen caps; kind 6 is the double line, two thin lines the width apart (at least 2), without
+    ''' end shapes. 線なし draws nothing.
+    ''' </summary>
+    Private Sub drawSample()
+        ' The radio buttons raise this while InitializeComponent is still creating them.
+        If sample Is Nothing Or selWidth0 Is Nothing Or selKind1 Is Nothing Or selS1 Is Nothing _
+           Or selE1 Is Nothing Or widthOther Is Nothing Then
+            Exit Sub
+        End If
+        If sample.ClientSize.Width <= 0 Or sample.ClientSize.Height <= 0 Then
+            Exit Sub
+        End If
+
+        Dim w As Single = 0.5
+        Select Case True
+            Case Me.selWidth0.Checked
+                w = 0
+            Case Me.selWidth1.Checked
+                w = 0.5
+            Case Me.selWidth3.Checked
+                w = 4
+            Case Me.selWidth5.Checked
+                w = 7
+            Case Me.selWidth7.Checked
+                w = 10
+            Case Me.selWidthOther.Checked
+                w = CSng(Me.widthOther.Value)
+        End Select
+
+        Dim iKind As Integer
+        Select Case True
+            Case Me.selKind1.Checked
+                iKind = 1
+            Case Me.selKind2.Checked
+                iKind = 2
+            Case Me.selKind3.Checked
+                iKind = 3
+            Case Me.selKind4.Checked
+                iKind = 4
+            Case Me.selKind5.Checked
+                iKind = 5
+            Case Else
+                iKind = 6
+        End Select
+
+        Dim iCapS As Integer = 1
+        If Me.selS2.Checked Then iCapS = 2
+        If Me.selS3.Checked Then iCapS = 3
+        Dim iCapE As Integer = 1
+        If Me.selE2.Checked Then iCapE = 2
+        If Me.selE3.Checked Then iCapE = 3
+
+        Dim bmp As New System.Drawing.Bitmap(sample.ClientSize.Width, sample.ClientSize.Height)
+        Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
+        Try
+            gr.Clear(System.Drawing.Color.White)
+            gr.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
+
+            If w > 0 Then
+                Dim GDI As New jp.co.act.graphics.classGDI(gr)
+                Dim pLoc As New System.Drawing.PointF(0, 0)
+                Dim x1 As Single = 24
+                Dim x2 As Single = bmp.Width - 24
+                Dim y As Single = bmp.Height / 2
+
+                ' Widths up to 1 are drawn 0.5 wide, as getPenWidth does.
+                Dim pWidth As Single = w
+                If pWidth <= 1 Then pWidth = 0.5
+
+                GDI.setPenColor(System.Drawing.Color.Black)
+                Select Case iKind
+                    Case 1
+                        GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.Solid)
+                    Case 2
+                        GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.Dot)
+                    Case 3
+                        GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.Dash)
+                    Case 4
+                        GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.DashDot)
+                    Case 5
+                        GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.DashDotDot)
+                    Case Else
+                        GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.Custom)
+                End Select
+
+                If iKind = 6 Then
+                    ' 2重線: the two long edges of a band pWidth wide.
+                    GDI.setPenWidth(1)
+                    GDI.setPenCap(1, 1, 1)
+                    If pWidth < 2 Then pWidth = 2
+                    Dim pRect() As System.Drawing.PointF = GDI.GetLineRect(x1, y, x2, y, pWidth)
+                    GDI.drawLine(False, pLoc, pRect(0).X, pRect(0).Y, pRect(3).X, pRect(3).Y)
+                    GDI.drawLine(False, pLoc, pRect(1).X, pRect(1).Y, pRect(2).X, pRect(2).Y)
+                Else
+                    GDI.setPenCap(iCapS, iCapE, 1)
+                    GDI.setPenWidth(pWidth)
+                    GDI.drawLine(False, pLoc, x1, y, x2, y)
+                End If
+            End If
+        Finally
+            gr.Dispose()
+        End Try
+
+        Dim oldImg As System.Drawing.Image = sample.Image
+        sample.Image = bmp
+        If Not oldImg Is Nothing Then oldImg.Dispose()
+    End Sub
+
 End Class

@@ -223,5 +223,59 @@ Partial Public Class setRoundInfo
 
     End Sub
 
+    ''' <summary>
+    ''' Draws the sample in PB1: the selected rectangle in its own proportions (chkWidth by
+    ''' chkHeight, a square while they are unknown), fitted into the box with a 10-pixel margin,
+    ''' with the corners rounded as the boxes around it say: r1 top left, r4 top right, r3 bottom
+    ''' right, r2 bottom left. The radii are scaled with the rectangle and drawn by classGDI.drawRect
+    ''' as SuperLinks.drawRect draws a rounded rectangle on the canvas (Def(37) at the start point,
+    ''' Def(38) at start x/end y, Def(39) at the end point, Def(40) at end x/start y).
+    ''' </summary>
+    Private Sub drawRect()
+        ' The boxes raise this while InitializeComponent is still creating the controls.
+        If PB1 Is Nothing Or r1 Is Nothing Or r2 Is Nothing Or r3 Is Nothing Or r4 Is Nothing Then
+            Exit Sub
+        End If
+        If PB1.ClientSize.Width <= 20 Or PB1.ClientSize.Height <= 20 Then
+            Exit Sub
+        End If
+
+        Dim sW As Single = chkWidth
+        Dim sH As Single = chkHeight
+        If sW <= 0 Or sH <= 0 Then
+            sW = 100
+            sH = 100
+        End If
+        Dim sZoom As Single = Math.Min((PB1.ClientSize.Width - 20) / sW, (PB1.ClientSize.Height - 20) / sH)
+        Dim sX1 As Single = (PB1.ClientSize.Width - sW * sZoom) / 2
+        Dim sY1 As Single = (PB1.ClientSize.Height - sH * sZoom) / 2
+        Dim sX2 As Single = sX1 + sW * sZoom
+        Dim sY2 As Single = sY1 + sH * sZoom
+
+        Dim bmp As New System.Drawing.Bitmap(PB1.ClientSize.Width, PB1.ClientSize.Height)
+        Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
+        Try
+            gr.Clear(System.Drawing.Color.White)
+            gr.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
+            Dim GDI As New jp.co.act.graphics.classGDI(gr)
+            GDI.setPenColor(System.Drawing.Color.Black)
+            GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.Solid)
+            GDI.setPenCap(1, 1, 1)
+            GDI.setPenWidth(1)
+            ' p1 top left, p2 bottom right, p3 bottom left, p4 top right; the radii belong to
+            ' p1, p2, p3 and p4 in that order.
+            GDI.drawRect(False, False, New System.Drawing.PointF(0, 0), _
+                New System.Drawing.PointF(sX1, sY1), New System.Drawing.PointF(sX2, sY2), _
+                New System.Drawing.PointF(sX1, sY2), New System.Drawing.PointF(sX2, sY1), _
+                CSng(r1.Value) * sZoom, CSng(r3.Value) * sZoom, CSng(r2.Value) * sZoom, CSng(r4.Value) * sZoom)
+        Finally
+            gr.Dispose()
+        End Try
+
+        Dim oldImg As System.Drawing.Image = PB1.Image
+        PB1.Image = bmp
+        If Not oldImg Is Nothing Then oldImg.Dispose()
+    End Sub
+
 
 End Class

@@ -4,9 +4,8 @@ Option Explicit On
 Imports System.Data.OleDb
 Imports jp.co.act.common.COM_FUNC
 
-Namespace arbor
 Partial Public Class SuperLinks
-    Inherits jp.co.arbor.comMDIForm
+    Inherits comMDIForm
 
     Public Sub setReversePoints(ByVal pObj As Object, ByVal pDef As Object, ByVal pMode As String)
 
@@ -232,4 +231,3 @@ Partial Public Class SuperLinks
     End Sub
 
 End Class
-End Namespace
