@@ -21,16 +21,6 @@ Public Class cIni
     End Sub
 
     ''' <summary>
-    ''' The full path of the ini file that is read, or "" when there is no Windows folder for a
-    ''' file name without a full path.
-    ''' </summary>
-    Public ReadOnly Property FileName() As String
-        Get
-            Return _FileName
-        End Get
-    End Property
-
-    ''' <summary>
     ''' Returns the value of pKey in [pSection]. Section and key names are compared without regard
     ''' to case, the value is trimmed, and one pair of surrounding quotes is taken off. When the
     ''' file, the section or the key is missing, pDefault is returned with its trailing blanks
