@@ -18,7 +18,23 @@ Imports System.Data.OleDb
 Partial Public Class MDIForm1
     Inherits SuperLinks
 
-    Private Sub MDIForm1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MDIForm1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim objCOM_INI As COM_INI = loadStart()
+
+        ' LICENSE_SW is set at the top of loadStart. When chkLicense returns False the process
+        ' ends here.
+        If LICENSE_SW = True Then
+            If STARTMODE <> "PR" Then
+                If chkLicense() = False Then
+                    End
+                End If
+            End If
+        End If
+        Call loadMain(objCOM_INI)
+    End Sub
+
+    ' What Load does before the licence check; returns the settings of config.xml.
+    Protected Function loadStart() As COM_INI
 
 
         ' End stops the process at once, so nothing below runs when another instance is already
@@ -359,16 +375,13 @@ Partial Public Class MDIForm1
         URL_Support = jp.co.act.common.COM_FUNC.NVL(objCOM_INI.getTextNode("URL", "SUPPORT"), "http://rsup.net/examplesoft")
 
         gijibi = jp.co.act.common.COM_FUNC.NVL(objCOM_INI.getTextNode("TEST", "GIJIBI"), "")
+        Return objCOM_INI
+    End Function
 
-        ' LICENSE_SW is set at the top of this method. When chkLicense returns False the process
-        ' ends here.
-        If LICENSE_SW = True Then
-            If STARTMODE <> "PR" Then
-                If chkLicense() = False Then
-                    End
-                End If
-            End If
-        End If
+    ' What Load does after the licence check.
+    Protected Sub loadMain(ByVal objCOM_INI As COM_INI)
+        Dim i As Integer
+        Dim j As Integer
 
         Dim strDesktopPath As String
         Dim strImagePath As String

@@ -6,7 +6,7 @@ Imports Xunit
 ' a damaged archive stops it on its error message.
 Public Class CopierTests
 
-    Private Shared ReadOnly AppBin As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../app/bin"))
+    Private Shared ReadOnly AppBin As String = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory)
 
     Private Shared Sub Run(ByVal exe As String, ByVal args As String, ByVal dir As String)
         Dim psi As New ProcessStartInfo(exe, args) With {.WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True}

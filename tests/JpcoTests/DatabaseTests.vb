@@ -8,7 +8,7 @@ Imports jp.co.act.common
 
 ' A fresh database made from the schema, reached by the program's own connection string.
 Public Module TestDb
-    Public ReadOnly AppDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../app"))
+    Public ReadOnly AppDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
 
     ' A folder holding a copy of SuperV3.3.mdb as SuperV3.mdb; returns the connection string.
     Public Function NewConnString() As String
