@@ -319,10 +319,10 @@ Partial Public Class MDIForm1
         selToolBarMain("mentDbChintai")
     End Sub
 
-    Private Sub insRoom_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub insRoom_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles insRoom.MouseLeave
     End Sub
 
-    Private Sub insRoom_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub insRoom_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles insRoom.MouseMove
     End Sub
 
     Private Sub setSelImageList(ByVal pBtn As String)

@@ -547,7 +547,7 @@ Partial Public Class MDIForm1
 		
 	End Sub
 	
-	Private Sub MDIForm1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub MDIForm1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
 	End Sub
 	
 	Private Sub ROT_90_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ROT_90.Click
@@ -663,17 +663,17 @@ Partial Public Class MDIForm1
 		setDefWallWidth(chkOpenCanbus, 0)
 	End Sub
 	
-	Private Sub MDIForm1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+	Private Sub MDIForm1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 		' kModify carries the Ctrl state from KeyDown to KeyUp and is reset to 0 after each
 		' key-up.
 		kModify = setKeyUp(CInt(kModify), CInt(e.KeyCode))
 	End Sub
 	
-	Private Sub MDIForm1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+	Private Sub MDIForm1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 		kModify = setKeyDown(CInt(e.KeyCode))
 	End Sub
 	
-	Private Sub MDIForm1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub MDIForm1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 	End Sub
 	
 	Private Sub mnuHeyaMarge_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHeyaMarge.Click

@@ -62,7 +62,7 @@ Partial Public Class MDIForm1
     '----------------------------------------
     '	[MDI main form]終了時のイベントハンドラ
     '----------------------------------------
-    Sub MDIForm1_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Sub MDIForm1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' If any step fails, it is skipped and the rest still run, so a failure can leave settings
         ' partly written.
         On Error Resume Next
@@ -174,7 +174,7 @@ Partial Public Class MDIForm1
     '----------------------------------------
     '	[MDI main form]リサイズイベントハンドラ
     '----------------------------------------
-    Private Sub MDIForm1_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MDIForm1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Call resizeMain()
     End Sub
 
@@ -182,7 +182,7 @@ Partial Public Class MDIForm1
     '	[MDI main form]ドラッグDROPイベントハンドラ
     '----------------------------------------
 
-    Private Sub MDIForm1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub MDIForm1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
         'Effect プロパティに値を指定し、ドラッグ時のマウスアイコンを変更できる
         If e.Data.GetDataPresent(DataFormats.FileDrop) = True Then
             ' Only file lists are accepted, so DragDrop always receives file names.
@@ -192,7 +192,7 @@ Partial Public Class MDIForm1
         End If
     End Sub
 
-    Private Sub MDIForm1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub MDIForm1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
         Dim aryFile As Object
         aryFile = e.Data.GetData(DataFormats.FileDrop)
         Dim FileNim As String
