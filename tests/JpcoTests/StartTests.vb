@@ -1,5 +1,6 @@
 Option Strict Off
 Imports System.IO
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports jp.co
@@ -11,6 +12,31 @@ Public Class MainWindow
         loadMain(loadStart())
     End Sub
 End Class
+
+' Answers the modal windows that a job opens: each window that appears while the job runs is handed to answer.
+Public Module Modal
+    Public Sub Answering(ByVal job As Action, ByVal answer As Action(Of Form))
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If f.Visible AndAlso seen.Add(f) Then answer(f)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            job()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ' The text of a message box (Mono's message box form keeps it in msgbox_text).
+    Public Function MessageText(ByVal f As Form) As String
+        Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+    End Function
+End Module
 
 Public Class StartTests
 
@@ -29,4 +55,143 @@ Public Class StartTests
         Assert.True(w.selFont.Items.Count > 0)
         w.Close()
     End Sub
+
+    ' Help→ライセンス opens the licence dialog with the system ID; a wrong ID is answered with the code's message.
+    <Fact>
+    Public Sub LicenceDialogRefusesAWrongId()
+        Dim w As New MainWindow
+        w.Show()
+        Dim sysId As String = Nothing, message As String = Nothing
+        Modal.Answering(Sub() w.mnuLicense.PerformClick(),
+                        Sub(f)
+                            If TypeOf f Is setLicenseId Then
+                                Dim d As setLicenseId = f
+                                sysId = d.systemId.Text
+                                d.Id1.Text = "1234" : d.Id2.Text = "5678" : d.Id3.Text = "9012"
+                                Modal.Answering(Sub() d.OKButton.PerformClick(),
+                                                Sub(m)
+                                                    message = Modal.MessageText(m)
+                                                    m.Close()
+                                                End Sub)
+                                d.CancelButton.PerformClick()
+                            End If
+                        End Sub)
+        Assert.False(String.IsNullOrEmpty(sysId))
+        Assert.Equal("ライセンスＩＤが正しくありません。確認してください。", message)
+        w.Close()
+    End Sub
+
+    ' The licence store is read and written through the same database route as the program's data.
+    <Fact>
+    Public Sub LicenceStoreKeepsWhatIsWritten()
+        [global].RootPath = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory).TrimEnd("/"c)
+        Dim li As New LicenseInfoExt("NORMAL")
+        Assert.Equal("0", li.getKoshinSw())
+        li.setCustmerId("1234-5678-9012")
+        Assert.Equal("1234-5678-9012", New LicenseInfoExt("NORMAL").getCustmerId())
+        li.setCustmerId("")
+    End Sub
+
+    ' Exit writes the settings to config.xml (and the login to the registry).
+    <Fact>
+    Public Sub ExitSavesTheSettings()
+        Dim ini As String = Path.Combine(TestDb.AppDir, "ini/config.xml")
+        Dim saved As String = File.ReadAllText(ini)
+        Try
+            Dim w As New MainWindow
+            w.Show()
+            [global].PaperInfo.iMarginLeft = 33
+            [global].LoginId = "tester"
+            w.mnuExit.PerformClick()
+            Assert.Equal("33", New COM_INI(Path.Combine(TestDb.AppDir, "ini")).getTextNode("MARGIN", "LEFT"))
+            Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings\SpLinksV3.52\NORMAL")
+                Assert.Equal("tester", k.GetValue("LoginId"))
+            End Using
+        Finally
+            File.WriteAllText(ini, saved)
+            [global].LoginId = ""
+        End Try
+    End Sub
+
+    ' Window arrangement, toolbars, the black-and-white view and the version window.
+    <Fact>
+    Public Sub WindowMenuAndViews()
+        Dim w As New MainWindow
+        w.Show()
+        w.openCanbus("", 3, "")
+        w.openCanbus("", 3, "")
+        Dim kids() As Form = w.MdiChildren
+        Assert.Equal(2, kids.Length)
+        w.mnuV.PerformClick()
+        Assert.Equal(kids(0).Top, kids(1).Top)
+        w.mnuH.PerformClick()
+        Assert.Equal(kids(0).Left, kids(1).Left)
+        w.mnuD.PerformClick()
+        Assert.NotEqual(kids(0).Left, kids(1).Left)
+
+        w.mnuToolbarMain.PerformClick()
+        Assert.False(w.toolBarMain.Visible)
+        w.mnuToolbarMain.PerformClick()
+        Assert.True(w.toolBarMain.Visible)
+        w.mnuColorOff.PerformClick()
+        Assert.True([global].bColor)
+        w.mnuColorOff.PerformClick()
+        Assert.False([global].bColor)
+
+        w.mnuVersion.PerformClick()
+        Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Version)
+        For Each f As Form In kids
+            f.Dispose()
+        Next
+        w.Close()
+    End Sub
+
+    ' The wizard starts a new room plan (after the grid dialog).
+    <Fact>
+    Public Sub WizardStartsANewRoomPlan()
+        Dim w As New MainWindow
+        w.Show()
+        Modal.Answering(Sub() w.mnuWizzard.PerformClick(),
+                        Sub(f)
+                            If TypeOf f Is WizzardNew Then
+                                CType(f, WizzardNew).btnNew.PerformClick()
+                            ElseIf TypeOf f Is setGrid Then
+                                CType(f, setGrid).btnOk.PerformClick()
+                            End If
+                        End Sub)
+        Dim c As MainCanbus = w.MdiChildren.OfType(Of MainCanbus).Single()
+        Assert.Equal(2, CInt(c.G_CurCbus))
+        c.Dispose()
+        w.Close()
+    End Sub
+
+    ' A real start with no registered licence opens the licence dialog; cancelling it ends the program.
+    <Fact>
+    Public Sub RealStartStopsAtTheLicenceDialog()
+        Dim psi As New ProcessStartInfo("mono", "jpco.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        Using p As Process = Process.Start(psi)
+            Dim id As String = ""
+            For i As Integer = 1 To 120
+                id = Shell("sh -c ""xwininfo -root -tree | grep '\""ライセンスＩＤ登録\""' | awk '{print $1}' | head -1""")
+                If id <> "" OrElse p.HasExited Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.NotEqual("", id)
+            Threading.Thread.Sleep(1000)
+            Shell("xdotool key --window " & id & " Tab")   ' from 登録する to 登録しない
+            Threading.Thread.Sleep(500)
+            Shell("xdotool key --window " & id & " space")
+            Assert.True(p.WaitForExit(20000))
+        End Using
+    End Sub
+
+    Private Shared Function Shell(ByVal cmd As String) As String
+        Dim i As Integer = cmd.IndexOf(" "c)
+        Dim psi As New ProcessStartInfo(cmd.Substring(0, i), cmd.Substring(i + 1)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p As Process = Process.Start(psi)
+            Dim out As String = p.StandardOutput.ReadToEnd().Trim()
+            p.WaitForExit()
+            Return out
+        End Using
+    End Function
 End Class
