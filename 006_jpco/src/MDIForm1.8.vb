@@ -262,13 +262,13 @@ Partial Public Class MDIForm1
                     File.Copy(Reg1, Reg2)
                 Else
                     '(20080714)
-                    Dim Conn As OleDbConnection = New OleDbConnection
-                    Dim sConn As String = "Provider=""Microsoft.Jet.OLEDB.4.0"";"
-                    sConn = sConn & "Data Source=""" & Reg2 & """;"
+                    Dim Conn As OdbcConnection = New OdbcConnection
+                    Dim sConn As String = "Driver={Microsoft Access Driver (*.mdb)};"
+                    sConn = sConn & "DBQ=" & Reg2 & ";"
                     Conn.ConnectionString = sConn
                     Conn.Open()
 
-                    Dim Cmd2 As OleDbCommand
+                    Dim Cmd2 As OdbcCommand
                     Cmd2 = Conn.CreateCommand()
                     ' Each DROP may fail when the copied database lacks that table. Errors are
                     ' skipped here so the remaining drops still run.
@@ -283,8 +283,8 @@ Partial Public Class MDIForm1
                     Conn.Close()
                     Conn.Dispose()
 
-                    sConn = "Provider=""Microsoft.Jet.OLEDB.4.0"";"
-                    sConn = sConn & "Data Source=""" & Reg1 & """;"
+                    sConn = "Driver={Microsoft Access Driver (*.mdb)};"
+                    sConn = sConn & "DBQ=" & Reg1 & ";"
                     On Error GoTo 0
 
                     Conn.ConnectionString = sConn

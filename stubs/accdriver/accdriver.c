@@ -11,7 +11,9 @@
  *  - Access SQL: #date# literals become 'yyyy-mm-dd hh:mm:ss' and "DELETE * FROM" becomes
  *    "DELETE FROM", outside quotes and [brackets];
  *  - System.Decimal parameters (SQL_C_NUMERIC, also set through the parameter descriptor) are
- *    handed on as text.
+ *    handed on as text;
+ *  - "SELECT * INTO <t> IN "<file>" FROM <t>" (an Access table made in another file) is done by
+ *    ATTACH, CREATE TABLE, INSERT and DETACH.
  * SQLITE_ODBC (the SQLite driver's path) is given by build.sh.
  */
 #include <ctype.h>
@@ -383,7 +385,80 @@ static char *dup_n(const SQLCHAR *s, SQLINTEGER n)
     return n == SQL_NTS ? strdup((const char *) s) : strndup((const char *) s, n);
 }
 
-SQLRETURN SQL_API SQLExecDirectW(SQLHSTMT h, SQLWCHAR *s, SQLINTEGER n) { return text_call("SQLExecDirect", h, w2u(s, n)); }
+static const char *word(const char *p, const char *w)
+{
+    size_t n = strlen(w);
+    while (isspace((unsigned char) *p)) p++;
+    return !strncasecmp(p, w, n) && !idchar((unsigned char) p[n]) ? p + n : NULL;
+}
+
+static const char *name(const char *p, char *out, size_t max)
+{
+    size_t n = 0;
+    char end;
+    while (isspace((unsigned char) *p)) p++;
+    end = *p == '[' ? ']' : *p == '"' || *p == '\'' ? *p : 0;
+    if (end) p++;
+    while (*p && (end ? *p != end : idchar((unsigned char) *p)) && n + 1 < max)
+        out[n++] = *p == '\\' ? '/' : *p, p++;
+    out[n] = 0;
+    if (end && *p++ != end) return NULL;
+    return n ? p : NULL;
+}
+
+/* Access's "SELECT * INTO <t> IN "<file>" FROM <t>" makes table t in another file from this one's t.
+ * Here: the file is attached, t is made there by t's own CREATE statement (so the declared types
+ * stay), its ordinary (not generated) columns are copied, and the file is detached again.
+ * SQL_NO_DATA: sql is not that statement. */
+static SQLRETURN select_into_in(SQLHSTMT h, const char *sql)
+{
+    SQLRETURN (*ex)(SQLHSTMT, SQLCHAR *, SQLINTEGER) = real("SQLExecDirect"), rc;
+    char t[256], t2[256], file[1024], *buf, *create, *cols;
+    const char *p = word(sql, "SELECT");
+    SQLLEN n;
+    if (p) p = word(p, "*");
+    if (p) p = word(p, "INTO");
+    if (p) p = name(p, t, sizeof t);
+    if (p) p = word(p, "IN");
+    if (p) p = name(p, file, sizeof file);
+    if (p) p = word(p, "FROM");
+    if (p) p = name(p, t2, sizeof t2);
+    while (p && isspace((unsigned char) *p)) p++;
+    if (!p || *p || strcmp(t, t2)) return SQL_NO_DATA;
+    buf = malloc(65536); create = malloc(2 * 65536); cols = create + 65536;
+    if (!ex || !buf || !create) { free(buf); free(create); return SQL_ERROR; }
+    snprintf(buf, 65536, "ATTACH '%s' AS acc_in", file);
+    rc = ex(h, (SQLCHAR *) buf, SQL_NTS);
+    if (SQL_SUCCEEDED(rc)) {
+        snprintf(buf, 65536, "SELECT 'CREATE TABLE acc_in.\"' || name || '\" ' || substr(sql, instr(sql, '(')), "
+                 "(SELECT group_concat('\"' || name || '\"') FROM pragma_table_xinfo(m.name) WHERE hidden = 0) "
+                 "FROM main.sqlite_master m WHERE type = 'table' AND name = '%s'", t);
+        rc = ex(h, (SQLCHAR *) buf, SQL_NTS);
+    }
+    if (SQL_SUCCEEDED(rc)) rc = SQLFetch(h);
+    if (SQL_SUCCEEDED(rc)) rc = SQLGetData(h, 1, SQL_C_CHAR, create, 65536, &n);
+    if (SQL_SUCCEEDED(rc)) rc = SQLGetData(h, 2, SQL_C_CHAR, cols, 65536, &n);
+    SQLFreeStmt(h, SQL_CLOSE);
+    if (SQL_SUCCEEDED(rc)) rc = ex(h, (SQLCHAR *) create, SQL_NTS);
+    if (SQL_SUCCEEDED(rc)) {
+        snprintf(buf, 65536, "INSERT INTO acc_in.\"%s\" (%s) SELECT %s FROM main.\"%s\"", t, cols, cols, t);
+        if ((rc = ex(h, (SQLCHAR *) buf, SQL_NTS)) == SQL_NO_DATA) rc = SQL_SUCCESS;   /* no rows */
+    }
+    if (!SQL_SUCCEEDED(rc) && rc != SQL_NO_DATA) SQLGetDiagRec(SQL_HANDLE_STMT, h, 1, NULL, NULL, NULL, 0, NULL);
+    ex(h, (SQLCHAR *) "DETACH acc_in", SQL_NTS);
+    free(buf); free(create);
+    return SQL_SUCCEEDED(rc) ? rc : SQL_ERROR;
+}
+
+SQLRETURN SQL_API SQLExecDirectW(SQLHSTMT h, SQLWCHAR *s, SQLINTEGER n)
+{
+    char *u = w2u(s, n);
+    SQLRETURN rc;
+    forget_diag();
+    if (u && (rc = select_into_in(h, u)) != SQL_NO_DATA) { free(u); return rc; }
+    return text_call("SQLExecDirect", h, u);
+}
+
 SQLRETURN SQL_API SQLPrepareW(SQLHSTMT h, SQLWCHAR *s, SQLINTEGER n) { return text_call("SQLPrepare", h, w2u(s, n)); }
 
 /* ---- Connect -------------------------------------------------------------------------- */
