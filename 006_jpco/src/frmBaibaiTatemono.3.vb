@@ -476,19 +476,19 @@ Partial Public Class frmBaibaiTatemono
     Private Sub ch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ch.LostFocus
         CheckNumLostFocus(ch)
     End Sub
-    Private Sub 借地料_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub 借地料_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 借地料.KeyPress
         CheckNumKeyPress1(e)
     End Sub
-    Private Sub 借地料_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 借地料_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 借地料.LostFocus
         CheckNumLostFocus(借地料)
     End Sub
-    Private Sub 建ぺい率_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub 建ぺい率_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建ぺい率.KeyPress
         CheckNumKeyPress1(e)
     End Sub
-    Private Sub 建ぺい率_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 建ぺい率_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建ぺい率.LostFocus
         CheckNumLostFocus(建ぺい率)
     End Sub
-    Private Sub 容積率_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub 容積率_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 容積率.KeyPress
         CheckNumKeyPress1(e)
     End Sub
 #End Region
