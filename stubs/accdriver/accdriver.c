@@ -11,7 +11,8 @@
  *  - Access SQL: #date# literals become 'yyyy-mm-dd hh:mm:ss' and "DELETE * FROM" becomes
  *    "DELETE FROM", outside quotes and [brackets];
  *  - System.Decimal parameters (SQL_C_NUMERIC, also set through the parameter descriptor) are
- *    handed on as text.
+ *    handed on as text;
+ *  - a duplicate key's message is the Access driver's (it names the 重複, which the program looks for).
  * SQLITE_ODBC (the SQLite driver's path) is given by build.sh.
  */
 #include <ctype.h>
@@ -481,6 +482,9 @@ SQLRETURN SQL_API SQLGetDiagRec(SQLSMALLINT t, SQLHANDLE h, SQLSMALLINT r, SQLCH
     if (SQL_SUCCEEDED(rc)) {
         last.h = h; memcpy(last.state, state, sizeof state); last.native = native;
         snprintf(last.msg, sizeof last.msg, "%s", m);
+        if (strstr(m, "UNIQUE constraint failed"))  /* a duplicate key, in the Access driver's words */
+            snprintf(last.msg, sizeof last.msg, "[Microsoft][ODBC Microsoft Access Driver] インデックス、主キー、"
+                     "またはリレーションシップで値が重複しているので、テーブルを変更できませんでした。");
         rc = SQL_SUCCESS;
     } else if (rc == SQL_NO_DATA && h && last.h == h) rc = SQL_SUCCESS;
     if (rc == SQL_SUCCESS) {

@@ -1,0 +1,214 @@
+Option Strict Off
+Imports System.Data.Odbc
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports jp.co
+Imports jp.co.act.common
+
+' Drives the program's modal windows from a timer as a user would: each step waits until its window
+' (by class name) is the top one, then acts on it; a message box is answered with its own button.
+Friend Class Script
+    Private ReadOnly steps As New Queue(Of Tuple(Of String, Action(Of Form)))
+    Public ReadOnly Said As New List(Of String)
+    Private WithEvents tmr As New Timer With {.Interval = 20}
+    Private waiting As Boolean
+    Private limit As Date
+
+    Public Function [Then](ByVal name As String, ByVal act As Action(Of Form)) As Script
+        steps.Enqueue(Tuple.Create(name, act))
+        Return Me
+    End Function
+
+    ' Answers the next message box with the button of that text (OK, Cancel, Yes, No).
+    Public Function Answer(ByVal button As String) As Script
+        Return [Then]("MessageBoxForm", Sub(f) Press(f, button))
+    End Function
+
+    ' Runs start (which shows the first window modally) and fails if a step is left when it returns.
+    Public Sub Run(ByVal start As Action)
+        limit = Date.Now.AddSeconds(60)
+        tmr.Start()
+        start()
+        tmr.Stop()
+        Assert.True(steps.Count = 0, "waiting for " & If(steps.Count > 0, steps.Peek().Item1, "") & "; said: " & String.Join(" | ", Said))
+    End Sub
+
+    Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
+        If waiting Then Exit Sub
+        Dim top As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.Visible Then top = f
+        Next
+        If top Is Nothing Then Exit Sub
+        If Date.Now > limit Then        ' stuck: close what is open so that the test ends and fails
+            Said.Add("stuck at " & top.GetType().Name)
+            If top.GetType().Name = "MessageBoxForm" Then top.DialogResult = DialogResult.Cancel Else top.Close()
+            Exit Sub
+        End If
+        If steps.Count = 0 OrElse top.GetType().Name <> steps.Peek().Item1 Then Exit Sub
+        Dim s As Tuple(Of String, Action(Of Form)) = steps.Dequeue()
+        If s.Item1 = "MessageBoxForm" Then
+            Said.Add(CStr(top.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(top)))
+        End If
+        waiting = True
+        ' Acts outside the tick, so that a window the action opens gets its own ticks.
+        top.BeginInvoke(New MethodInvoker(Sub()
+                                              waiting = False
+                                              Try
+                                                  s.Item2.Invoke(top)
+                                              Catch ex As Exception
+                                                  Said.Add(ex.ToString())
+                                              End Try
+                                          End Sub))
+    End Sub
+
+    ' A control of a window by its Name (the column name on the record forms).
+    Public Shared Function Ctl(ByVal f As Control, ByVal name As String) As Object
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    ' Clicks the button of that Name (after choosing its tab, as a user must), or on a message box the
+    ' button of that text.
+    Public Shared Sub Press(ByVal f As Form, ByVal name As String)
+        For Each c As Control In f.Controls
+            If TypeOf c Is Button AndAlso c.Text = name Then CType(c, Button).PerformClick() : Exit Sub
+        Next
+        Dim b As Button = Ctl(f, name)
+        Dim p As Control = b.Parent
+        While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p
+            p = p.Parent
+        End While
+        b.PerformClick()
+    End Sub
+End Class
+
+' Issue 9: the property record forms (jobs 35-41) and binding their data to a flyer (job 34).
+Public Class PropertyRecordsTests
+    Private ReadOnly conn As String
+
+    Public Sub New()
+        conn = TestDb.NewConnString()
+        [global].dbConnSring = conn
+        jp.co.act.form.ComBase.pCB_ConnString = conn
+    End Sub
+
+    Private Function Scalar(ByVal sql As String, ParamArray args() As Object) As Object
+        Dim db As New COM_DB(conn)
+        Try
+            Dim cmd As New OdbcCommand(sql, db.CONN)
+            For Each a As Object In args
+                cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, a)
+            Next
+            Return cmd.ExecuteScalar()
+        Finally
+            db.DisConnect()
+        End Try
+    End Function
+
+    ' Clicks a menu item of the main window by its text, as a user would.
+    Private Shared Sub Menu(ByVal mdi As MDIForm1, ByVal text As String)
+        Dim find As Func(Of Menu.MenuItemCollection, MenuItem) = Nothing
+        find = Function(items)
+                   For Each m As MenuItem In items
+                       If m.Text = text Then Return m
+                       Dim r As MenuItem = find(m.MenuItems)
+                       If r IsNot Nothing Then Return r
+                   Next
+                   Return Nothing
+               End Function
+        find(mdi.Menu.MenuItems).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub RentalBuildingAndRoomAreEnteredFromTheList()
+        Dim mdi As New MDIForm1()
+        Dim s As New Script()
+        s.Then("frmChintaiView", Sub(f) Script.Press(f, "butNew")) _
+         .Then("frmChintaiTatemono", Sub(f)
+                                         Script.Ctl(f, "物件名称").Text = "テスト荘"
+                                         Script.Press(f, "butUpdate")
+                                     End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmChintaiTatemono", Sub(f) Script.Press(f, "butNew")) _
+         .Then("frmChintaiHeya", Sub(f)
+                                     Script.Ctl(f, "部屋番号").Text = "101"
+                                     Script.Ctl(f, "賃料").Text = "65000"
+                                     Script.Press(f, "butUpdate")
+                                 End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmChintaiHeya", Sub(f) Script.Press(f, "butClosed")) _
+         .Then("frmChintaiTatemono", Sub(f) Script.Press(f, "butClosed")) _
+         .Then("frmChintaiView", Sub(f)
+                                     Script.Ctl(f, "物件名称").Text = "テスト"
+                                     Script.Press(f, "butSearch")
+                                 End Sub) _
+         .Then("frmChintaiView", Sub(f)
+                                     Dim g As DataGrid = Script.Ctl(f, "DataGrid")
+                                     Assert.Equal("101", CStr(g.Item(0, 6)))
+                                     Script.Press(f, "butClosed")
+                                 End Sub)
+        s.Run(Sub() Menu(mdi, "賃貸物件(&R)"))
+        Assert.Equal("テスト荘", Scalar("SELECT 物件名称 FROM 賃貸_建物 WHERE 物件コード = ?", "0000000001"))
+        Assert.Equal(65000.0, CDbl(Scalar("SELECT 賃料 FROM 賃貸_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
+    End Sub
+    <Fact>
+    Public Sub SaleBuildingAndRoomAreEnteredFromTheList()
+        Dim mdi As New MDIForm1()
+        Dim s As New Script()
+        s.Then("frmBaibaiView", Sub(f) Script.Press(f, "butNew")) _
+         .Then("frmBaibaiTatemono", Sub(f)
+                                        Script.Ctl(f, "物件種類").Text = "売マンション"
+                                        Script.Ctl(f, "所在地１").Text = "港区芝"
+                                        Script.Press(f, "butUpdate")
+                                    End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f) Script.Press(f, "butNew")) _
+         .Then("frmBaibaiHeya", Sub(f)
+                                    Script.Ctl(f, "物件名称").Text = "芝マンション"
+                                    Script.Ctl(f, "価格").Text = "3980"
+                                    Script.Press(f, "butUpdate")
+                                End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmBaibaiHeya", Sub(f) Script.Press(f, "butClosed")) _
+         .Then("frmBaibaiTatemono", Sub(f)
+                                        Script.Press(f, "butClosed")
+                                    End Sub) _
+         .Then("frmBaibaiView", Sub(f)
+                                    Dim g As DataGrid = Script.Ctl(f, "DataGrid")
+                                    Assert.Equal("芝マンション", CStr(g.Item(0, 4)))
+                                    Script.Press(f, "butClosed")
+                                End Sub)
+        s.Run(Sub() Menu(mdi, "売買物件(&S)"))
+        Assert.Equal("港区芝", Scalar("SELECT 所在地１ FROM 売買_建物 WHERE 物件コード = ?", "0000000001"))
+        Assert.Equal(3980.0, CDbl(Scalar("SELECT 価格 FROM 売買_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
+    End Sub
+    ' Job 41: with no company yet the list opens the entry form by itself; the trade name is required,
+    ' and a second company under the same member number gets the form's own message.
+    <Fact>
+    Public Sub CompanyIsEnteredAndADuplicateMemberNumberIsRefused()
+        Dim mdi As New MDIForm1()
+        Dim s As New Script()
+        s.Then("frmMstJisya", Sub(f) Script.Press(f, "butUpdate")) _
+         .Answer("OK") _
+         .Then("frmMstJisya", Sub(f)
+                                  Script.Ctl(f, "商号").Text = "株式会社テスト不動産"
+                                  Script.Press(f, "butUpdate")
+                              End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmMstJisya", Sub(f) Script.Press(f, "butClosed")) _
+         .Then("frmJisyaView", Sub(f) Script.Press(f, "butNew")) _
+         .Then("frmMstJisya", Sub(f)
+                                  Script.Ctl(f, "商号").Text = "別の会社"
+                                  Script.Press(f, "butUpdate")
+                              End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmMstJisya", Sub(f) Script.Press(f, "butClosed")) _
+         .Then("frmJisyaView", Sub(f) Script.Press(f, "butClosed"))
+        s.Run(Sub() Menu(mdi, "自社情報の登録(&C)"))
+        Assert.Equal({"商号を入力してください。", "新規登録してよろしいですか？", "新規登録しました。",
+                      "新規登録してよろしいですか？", "会員番号が重複していますので変更してください。"}, s.Said.ToArray())
+        Assert.Equal("株式会社テスト不動産", Scalar("SELECT 商号 FROM T_自社マスタ WHERE 会員番号 = ?", "000000000001"))
+    End Sub
+End Class
