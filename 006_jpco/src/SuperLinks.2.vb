@@ -133,7 +133,7 @@ Partial Public Class SuperLinks
         For iR = 0 To iMax - 1
             If IsNothing(pObj.Def(0, iR)) = False Then
                 '一括操作のキー項目がある場合
-                If getDefType("R", pObj.Def, iR) = "TX" And COM_FUNC.NVL(pObj.Def(43, iR), "") <> "" And COM_FUNC.NVL(pObj.Def(44, iR), "") <> "" And COM_FUNC.NVL(pObj.Def(47, iR), "") <> "" Then       'データベースなら
+                If getDefType("R", pObj.Def, iR) = "TX" And CStr(COM_FUNC.NVL(pObj.Def(43, iR), "")) <> "" And COM_FUNC.NVL(pObj.Def(44, iR), "") <> "" And COM_FUNC.NVL(pObj.Def(47, iR), "") <> "" Then       'データベースなら
                     ' Fields are matched to loaded records by the same composite key built in the
                     ' first pass. Only the first match is used, even when its building record was
                     ' not found.

@@ -75,12 +75,17 @@ Friend Class Script
             If TypeOf c Is Button AndAlso c.Text = name Then CType(c, Button).PerformClick() : Exit Sub
         Next
         Dim b As Button = Ctl(f, name)
-        Dim p As Control = b.Parent
+        Reveal(b)
+        b.PerformClick()
+    End Sub
+
+    ' Chooses the tabs that hold the control.
+    Public Shared Sub Reveal(ByVal c As Control)
+        Dim p As Control = c.Parent
         While p IsNot Nothing
             If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p
             p = p.Parent
         End While
-        b.PerformClick()
     End Sub
 End Class
 
@@ -121,6 +126,8 @@ Public Class PropertyRecordsTests
         find(mdi.Menu.MenuItems).PerformClick()
     End Sub
 
+    ' Jobs 35-37: a building and a room entered from the list (the move-in month from the calendar),
+    ' then found by name.
     <Fact>
     Public Sub RentalBuildingAndRoomAreEnteredFromTheList()
         Dim mdi As New MDIForm1()
@@ -132,6 +139,11 @@ Public Class PropertyRecordsTests
                                      End Sub) _
          .Answer("OK").Answer("OK") _
          .Then("frmChintaiTatemono", Sub(f) Script.Press(f, "butNew")) _
+         .Then("frmChintaiHeya", Sub(f) Script.Press(f, "but引渡時期")) _
+         .Then("frmCalender", Sub(f)
+                                  CType(Script.Ctl(f, "calDate"), MonthCalendar).SetDate(#4/10/2025#)
+                                  Script.Press(f, "btnOk")
+                              End Sub) _
          .Then("frmChintaiHeya", Sub(f)
                                      Script.Ctl(f, "部屋番号").Text = "101"
                                      Script.Ctl(f, "賃料").Text = "65000"
@@ -152,7 +164,9 @@ Public Class PropertyRecordsTests
         s.Run(Sub() Menu(mdi, "賃貸物件(&R)"))
         Assert.Equal("テスト荘", Scalar("SELECT 物件名称 FROM 賃貸_建物 WHERE 物件コード = ?", "0000000001"))
         Assert.Equal(65000.0, CDbl(Scalar("SELECT 賃料 FROM 賃貸_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
+        Assert.Equal("2025/04", Scalar("SELECT 引渡時期_年 || '/' || 引渡時期_月 FROM 賃貸_部屋 WHERE 物件コード = ?", "0000000001"))
     End Sub
+    ' Jobs 38-40: a 売マンション and a 区画 entered from the list; a letter in 建ぺい率 is refused on leaving it.
     <Fact>
     Public Sub SaleBuildingAndRoomAreEnteredFromTheList()
         Dim mdi As New MDIForm1()
@@ -161,6 +175,19 @@ Public Class PropertyRecordsTests
          .Then("frmBaibaiTatemono", Sub(f)
                                         Script.Ctl(f, "物件種類").Text = "売マンション"
                                         Script.Ctl(f, "所在地１").Text = "港区芝"
+                                        Script.Press(f, "butUpdate")
+                                    End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f)
+                                        Dim ratio As TextBox = Script.Ctl(f, "建ぺい率")
+                                        Script.Reveal(ratio)
+                                        ratio.Focus()
+                                        ratio.Text = "6a"
+                                        CType(Script.Ctl(f, "容積率"), TextBox).Focus()
+                                    End Sub) _
+         .Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f)
+                                        Script.Ctl(f, "建ぺい率").Text = "60"
                                         Script.Press(f, "butUpdate")
                                     End Sub) _
          .Answer("OK").Answer("OK") _
@@ -181,7 +208,9 @@ Public Class PropertyRecordsTests
                                     Script.Press(f, "butClosed")
                                 End Sub)
         s.Run(Sub() Menu(mdi, "売買物件(&S)"))
+        Assert.Equal("入力が正しくありません。", s.Said(2))
         Assert.Equal("港区芝", Scalar("SELECT 所在地１ FROM 売買_建物 WHERE 物件コード = ?", "0000000001"))
+        Assert.Equal(60.0, CDbl(Scalar("SELECT 建ぺい率 FROM 売買_建物 WHERE 物件コード = ?", "0000000001")))
         Assert.Equal(3980.0, CDbl(Scalar("SELECT 価格 FROM 売買_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
     End Sub
     ' Job 41: with no company yet the list opens the entry form by itself; the trade name is required,
@@ -210,5 +239,57 @@ Public Class PropertyRecordsTests
         Assert.Equal({"商号を入力してください。", "新規登録してよろしいですか？", "新規登録しました。",
                       "新規登録してよろしいですか？", "会員番号が重複していますので変更してください。"}, s.Said.ToArray())
         Assert.Equal("株式会社テスト不動産", Scalar("SELECT 商号 FROM T_自社マスタ WHERE 会員番号 = ?", "000000000001"))
+    End Sub
+    ' The main window without its Load, which holds the licence check: tests begin behind it.
+    Private Class MainWindow
+        Inherits MDIForm1
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        End Sub
+    End Class
+
+    ' Adds a part to the canvas as a mouse drag with the part's tool armed does (setCanbusInfo).
+    Private Shared Function AddPart(ByVal mdi As MDIForm1, ByVal c As MainCanbus, ByVal kind As String, ByVal y As Single) As Integer
+        c.G_CurParts = New Object(1) {}
+        c.G_CurParts(0) = UBound(c.Def, 2)
+        [global].DrawParts = kind
+        [global].X1 = 100 : [global].Y1 = y : [global].X2 = 400 : [global].Y2 = y + 30
+        mdi.setCanbusInfo(c, "ADD", False)
+        Return CInt(c.G_CurParts(0))
+    End Function
+
+    ' Job 34: on a new flyer a data area (物件を追加) grouped with two texts bound to columns; a
+    ' double-click on it opens openMentForm, the rental list picks the room, and the texts show it.
+    <Fact>
+    Public Sub FlyerTextsShowTheChosenRoom()
+        Scalar("INSERT INTO 賃貸_建物 (物件コード, 物件名称) VALUES (?, ?)", "0000000007", "テスト荘")
+        Scalar("INSERT INTO 賃貸_部屋 (物件コード, 枝番, 賃料) VALUES (?, 2, 65000)", "0000000007")
+        [global].DB = New COM_DB(conn)
+        Dim mdi As New MainWindow()
+        mdi.openCanbus("", 1, "")
+        Dim c As MainCanbus = mdi.getChildObject(mdi.getChildId())
+        Dim area As Integer = AddPart(mdi, c, "DB", 100)
+        [global].TextInfo = New [global].strTextInfo With {.TargetText = "物件名称", .FontName = "ＭＳ ゴシック", .FontSize = 12,
+            .FontStyle = "0", .FontTate = "0", .TextAlign = "0", .TextValign = "0", .TextPos = "0", .DbCol = "物件名称", .DbFormat = ""}
+        Dim name As Integer = AddPart(mdi, c, "TX", 150)
+        [global].TextInfo.DbCol = "賃料"
+        [global].TextInfo.DbFormat = "#,##0"
+        Dim rent As Integer = AddPart(mdi, c, "TX", 200)
+        c.G_CurParts = New Object() {area, name, rent, Nothing}
+        mdi.setGroup(c, True)
+        c.G_CurPartsNo = area
+
+        Dim s As New Script()
+        s.Then("openMentForm", Sub(f)
+                                   CType(Script.Ctl(f, "chkDB"), CheckBox).Checked = True
+                                   CType(Script.Ctl(f, "selChintai"), RadioButton).Checked = True
+                               End Sub) _
+         .Answer("Yes") _
+         .Then("openMentForm", Sub(f) Script.Press(f, "btnOK")) _
+         .Then("frmChintaiView", Sub(f) Script.Press(f, "butOk")) _
+         .Answer("Yes")
+        s.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty}))
+        Assert.Equal("テスト荘", c.Def(36, name))
+        Assert.Equal("65,000", c.Def(36, rent))
+        Assert.Equal({"賃貸", "0000000007", "2"}, {c.Def(44, area), c.Def(45, area), c.Def(46, area)})
     End Sub
 End Class
