@@ -292,4 +292,51 @@ Public Class PropertyRecordsTests
         Assert.Equal("65,000", c.Def(36, rent))
         Assert.Equal({"賃貸", "0000000007", "2"}, {c.Def(44, area), c.Def(45, area), c.Def(46, area)})
     End Sub
+    ' Job 36: a building opened from its room's row is deleted with all its rooms, not only the one shown.
+    <Fact>
+    Public Sub RentalBuildingIsDeletedWithItsRooms()
+        Scalar("INSERT INTO 賃貸_建物 (物件コード, 物件名称) VALUES (?, ?)", "0000000003", "削除荘")
+        Scalar("INSERT INTO 賃貸_部屋 (物件コード, 枝番) VALUES (?, 1)", "0000000003")
+        Scalar("INSERT INTO 賃貸_部屋 (物件コード, 枝番) VALUES (?, 2)", "0000000003")
+        Dim mdi As New MDIForm1()
+        Dim s As New Script()
+        s.Then("frmChintaiView", Sub(f) Script.Press(f, "butTatemono")) _
+         .Then("frmChintaiTatemono", Sub(f) Script.Press(f, "butDelete")) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmChintaiView", Sub(f) Script.Press(f, "butClosed"))
+        s.Run(Sub() Menu(mdi, "賃貸物件(&R)"))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM 賃貸_部屋")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM 賃貸_建物")))
+    End Sub
+
+    ' Job 39: a 売マンション with two 区画 keeps its kind; it is updated, and copied under a new code
+    ' without its rooms.
+    <Fact>
+    Public Sub SaleBuildingKeepsItsKindIsUpdatedAndCopied()
+        Scalar("INSERT INTO 売買_建物 (物件コード, 物件種類, 所在地１) VALUES (?, ?, ?)", "0000000005", "売マンション", "旧住所")
+        Scalar("INSERT INTO 売買_部屋 (物件コード, 枝番) VALUES (?, 1)", "0000000005")
+        Scalar("INSERT INTO 売買_部屋 (物件コード, 枝番) VALUES (?, 2)", "0000000005")
+        Dim mdi As New MDIForm1()
+        Dim s As New Script()
+        s.Then("frmBaibaiView", Sub(f) Script.Press(f, "butTatemono")) _
+         .Then("frmBaibaiTatemono", Sub(f) Script.Ctl(f, "物件種類").Text = "売一戸建") _
+         .Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f)
+                                        Script.Ctl(f, "所在地１").Text = "新住所"
+                                        Script.Press(f, "butUpdate")
+                                    End Sub) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f) Script.Press(f, "butCopy")) _
+         .Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f) Script.Press(f, "butUpdate")) _
+         .Answer("OK").Answer("OK") _
+         .Then("frmBaibaiTatemono", Sub(f) Script.Press(f, "butClosed")) _
+         .Then("frmBaibaiView", Sub(f) Script.Press(f, "butClosed"))
+        s.Run(Sub() Menu(mdi, "売買物件(&S)"))
+        Assert.Equal({"物件種類を変更できません。", "更新してよろしいですか？", "更新しました。", "表示中の物件 建物情報を複写作成してよろしいですか？",
+                      "新規登録してよろしいですか？", "新規登録しました。"}, s.Said.ToArray())
+        Assert.Equal("売マンション新住所", Scalar("SELECT 物件種類 || 所在地１ FROM 売買_建物 WHERE 物件コード = ?", "0000000005"))
+        Assert.Equal("売マンション新住所", Scalar("SELECT 物件種類 || 所在地１ FROM 売買_建物 WHERE 物件コード = ?", "0000000006"))
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM 売買_部屋")))
+    End Sub
 End Class
