@@ -240,13 +240,6 @@ Public Class PropertyRecordsTests
                       "新規登録してよろしいですか？", "会員番号が重複していますので変更してください。"}, s.Said.ToArray())
         Assert.Equal("株式会社テスト不動産", Scalar("SELECT 商号 FROM T_自社マスタ WHERE 会員番号 = ?", "000000000001"))
     End Sub
-    ' The main window without its Load, which holds the licence check: tests begin behind it.
-    Private Class MainWindow
-        Inherits MDIForm1
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        End Sub
-    End Class
-
     ' Adds a part to the canvas as a mouse drag with the part's tool armed does (setCanbusInfo).
     Private Shared Function AddPart(ByVal mdi As MDIForm1, ByVal c As MainCanbus, ByVal kind As String, ByVal y As Single) As Integer
         c.G_CurParts = New Object(1) {}
@@ -263,8 +256,12 @@ Public Class PropertyRecordsTests
     Public Sub FlyerTextsShowTheChosenRoom()
         Scalar("INSERT INTO 賃貸_建物 (物件コード, 物件名称) VALUES (?, ?)", "0000000007", "テスト荘")
         Scalar("INSERT INTO 賃貸_部屋 (物件コード, 枝番, 賃料) VALUES (?, 2, 65000)", "0000000007")
+        Dim mdi As New MainWindow()     ' started behind the licence check (StartTests)
+        mdi.Show()
+        Application.DoEvents()
+        [global].dbConnSring = conn
+        jp.co.act.form.ComBase.pCB_ConnString = conn
         [global].DB = New COM_DB(conn)
-        Dim mdi As New MainWindow()
         mdi.openCanbus("", 1, "")
         Dim c As MainCanbus = mdi.getChildObject(mdi.getChildId())
         Dim area As Integer = AddPart(mdi, c, "DB", 100)
