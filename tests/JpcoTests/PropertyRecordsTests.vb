@@ -112,20 +112,6 @@ Public Class PropertyRecordsTests
         End Try
     End Function
 
-    ' Clicks a menu item of the main window by its text, as a user would.
-    Private Shared Sub Menu(ByVal mdi As MDIForm1, ByVal text As String)
-        Dim find As Func(Of Menu.MenuItemCollection, MenuItem) = Nothing
-        find = Function(items)
-                   For Each m As MenuItem In items
-                       If m.Text = text Then Return m
-                       Dim r As MenuItem = find(m.MenuItems)
-                       If r IsNot Nothing Then Return r
-                   Next
-                   Return Nothing
-               End Function
-        find(mdi.Menu.MenuItems).PerformClick()
-    End Sub
-
     ' Jobs 35-37: a building and a room entered from the list (the move-in month from the calendar),
     ' then found by name.
     <Fact>
@@ -161,7 +147,7 @@ Public Class PropertyRecordsTests
                                      Assert.Equal("101", CStr(g.Item(0, 6)))
                                      Script.Press(f, "butClosed")
                                  End Sub)
-        s.Run(Sub() Menu(mdi, "賃貸物件(&R)"))
+        s.Run(Sub() mdi.mnuChintai.PerformClick())
         Assert.Equal("テスト荘", Scalar("SELECT 物件名称 FROM 賃貸_建物 WHERE 物件コード = ?", "0000000001"))
         Assert.Equal(65000.0, CDbl(Scalar("SELECT 賃料 FROM 賃貸_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
         Assert.Equal("2025/04", Scalar("SELECT 引渡時期_年 || '/' || 引渡時期_月 FROM 賃貸_部屋 WHERE 物件コード = ?", "0000000001"))
@@ -207,7 +193,7 @@ Public Class PropertyRecordsTests
                                     Assert.Equal("芝マンション", CStr(g.Item(0, 4)))
                                     Script.Press(f, "butClosed")
                                 End Sub)
-        s.Run(Sub() Menu(mdi, "売買物件(&S)"))
+        s.Run(Sub() mdi.mnuBaibai.PerformClick())
         Assert.Equal("入力が正しくありません。", s.Said(2))
         Assert.Equal("港区芝", Scalar("SELECT 所在地１ FROM 売買_建物 WHERE 物件コード = ?", "0000000001"))
         Assert.Equal(60.0, CDbl(Scalar("SELECT 建ぺい率 FROM 売買_建物 WHERE 物件コード = ?", "0000000001")))
@@ -235,7 +221,7 @@ Public Class PropertyRecordsTests
          .Answer("OK").Answer("OK") _
          .Then("frmMstJisya", Sub(f) Script.Press(f, "butClosed")) _
          .Then("frmJisyaView", Sub(f) Script.Press(f, "butClosed"))
-        s.Run(Sub() Menu(mdi, "自社情報の登録(&C)"))
+        s.Run(Sub() mdi.mnuCampany.PerformClick())
         Assert.Equal({"商号を入力してください。", "新規登録してよろしいですか？", "新規登録しました。",
                       "新規登録してよろしいですか？", "会員番号が重複していますので変更してください。"}, s.Said.ToArray())
         Assert.Equal("株式会社テスト不動産", Scalar("SELECT 商号 FROM T_自社マスタ WHERE 会員番号 = ?", "000000000001"))
@@ -301,7 +287,7 @@ Public Class PropertyRecordsTests
          .Then("frmChintaiTatemono", Sub(f) Script.Press(f, "butDelete")) _
          .Answer("OK").Answer("OK") _
          .Then("frmChintaiView", Sub(f) Script.Press(f, "butClosed"))
-        s.Run(Sub() Menu(mdi, "賃貸物件(&R)"))
+        s.Run(Sub() mdi.mnuChintai.PerformClick())
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM 賃貸_部屋")))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM 賃貸_建物")))
     End Sub
@@ -329,7 +315,7 @@ Public Class PropertyRecordsTests
          .Answer("OK").Answer("OK") _
          .Then("frmBaibaiTatemono", Sub(f) Script.Press(f, "butClosed")) _
          .Then("frmBaibaiView", Sub(f) Script.Press(f, "butClosed"))
-        s.Run(Sub() Menu(mdi, "売買物件(&S)"))
+        s.Run(Sub() mdi.mnuBaibai.PerformClick())
         Assert.Equal({"物件種類を変更できません。", "更新してよろしいですか？", "更新しました。", "表示中の物件 建物情報を複写作成してよろしいですか？",
                       "新規登録してよろしいですか？", "新規登録しました。"}, s.Said.ToArray())
         Assert.Equal("売マンション新住所", Scalar("SELECT 物件種類 || 所在地１ FROM 売買_建物 WHERE 物件コード = ?", "0000000005"))
