@@ -14,6 +14,7 @@
  *    handed on as text;
  *  - "SELECT * INTO <t> IN "<file>" FROM <t>" (an Access table made in another file) is done by
  *    ATTACH, CREATE TABLE, INSERT and DETACH.
+ *  - a duplicate key's message is the Access driver's (it names the 重複, which the program looks for).
  * SQLITE_ODBC (the SQLite driver's path) is given by build.sh.
  */
 #include <ctype.h>
@@ -556,6 +557,9 @@ SQLRETURN SQL_API SQLGetDiagRec(SQLSMALLINT t, SQLHANDLE h, SQLSMALLINT r, SQLCH
     if (SQL_SUCCEEDED(rc)) {
         last.h = h; memcpy(last.state, state, sizeof state); last.native = native;
         snprintf(last.msg, sizeof last.msg, "%s", m);
+        if (strstr(m, "UNIQUE constraint failed"))  /* a duplicate key, in the Access driver's words */
+            snprintf(last.msg, sizeof last.msg, "[Microsoft][ODBC Microsoft Access Driver] インデックス、主キー、"
+                     "またはリレーションシップで値が重複しているので、テーブルを変更できませんでした。");
         rc = SQL_SUCCESS;
     } else if (rc == SQL_NO_DATA && h && last.h == h) rc = SQL_SUCCESS;
     if (rc == SQL_SUCCESS) {
