@@ -226,6 +226,9 @@ Partial Public Class MDIForm1
         Next
 
         pd.DefaultPageSettings.Landscape = vCBus.PaperInfo.bOrient
+        ' The canvas's paper and margins are in 1/100 inch, as the page's: A4 landscape is 1120 x 780
+        ' inside margins of 20.
+        pd.DefaultPageSettings.Margins = New Margins(vCBus.PaperInfo.iMarginLeft, vCBus.PaperInfo.iMarginRight, vCBus.PaperInfo.iMarginTop, vCBus.PaperInfo.iMarginBottom)
         If sPrintSize = "" Then
             sPrintSize = "A4"
         End If
@@ -239,9 +242,12 @@ Partial Public Class MDIForm1
 
             ppdPreview.Document = pd
             ppdPreview.WindowState = FormWindowState.Maximized
-            ' Reaches into the preview dialog's child controls by index, so this depends on the
-            ' dialog's internal layout.
-            ppdPreview.Controls(1).Controls(0).Visible = False
+            ' Hides the page counter that the preview's tool bar holds as a control: there is one page.
+            For Each c As Control In ppdPreview.Controls
+                For Each k As Control In c.Controls
+                    If TypeOf k Is NumericUpDown Then k.Visible = False
+                Next
+            Next
             ppdPreview.PrintPreviewControl.Columns = 1
             ppdPreview.PrintPreviewControl.Rows = 1
             ppdPreview.PrintPreviewControl.AutoZoom = True
@@ -285,6 +291,12 @@ Partial Public Class MDIForm1
         Dim vCBus As MainCanbus = CType(chkOpenCanbus(), MainCanbus)
         If IsNothing(vCBus) Then Exit Sub
         Dim rPage As Rectangle = e.MarginBounds
+        ' Mono's preview draws a landscape page upright, narrower than the margins: the paper then
+        ' goes inside that page's own margins.
+        Dim rClip As RectangleF = e.Graphics.VisibleClipBounds
+        If rClip.Width > 0 And rClip.Right < rPage.Right Then
+            rPage.Size = New Size(rClip.Width - rPage.Left - e.PageSettings.Margins.Right, rClip.Height - rPage.Top - e.PageSettings.Margins.Bottom)
+        End If
         Dim fW As Single = vCBus.PaperInfo.iMaxWidth
         Dim fH As Single = vCBus.PaperInfo.iMaxHeight
         If fW <= 0 Or fH <= 0 Or rPage.Width <= 0 Or rPage.Height <= 0 Then Exit Sub
@@ -335,6 +347,12 @@ Partial Public Class MDIForm1
                 RtnString = "B4"
             Case PaperKind.B5
                 RtnString = "B5"
+            Case PaperKind.Custom
+                ' A printer reached through CUPS names its sizes but gives them no kind.
+                Select Case PS.PaperName
+                    Case "A3", "A4", "A5" : RtnString = PS.PaperName
+                    Case "B4 (JIS)", "B5 (JIS)" : RtnString = PS.PaperName.Substring(0, 2)
+                End Select
         End Select
         getPaperSize = RtnString
     End Function

@@ -1414,6 +1414,67 @@ Public Class MainCanbus
     End Sub
 
     ''' <summary>
+    ''' Writes the drawing of pObj as an image for setImageInfo: the paper, or with pTrim only the
+    ''' area its parts cover, drawn off screen as for printing (no grid, underlay or selection),
+    ''' scaled to fit pSize and centred on white. "emf" is recorded as a metafile; the other types go
+    ''' to SaveImageToFileByType, a capacity in KB (JPEG only) in its mode 0 (the first quality that
+    ''' reaches it), for "jpeg" in mode 1 (that exact size, else nothing is saved).
+    ''' </summary>
+    Public Function saveImage(ByVal pObj As MainCanbus, ByVal pFileName As String, ByVal pType As String, _
+                              ByVal pSize As System.Drawing.Size, ByVal pCapasity As Integer, ByVal pTrim As Boolean) As Boolean
+        Dim rArea As New RectangleF(0, 0, pObj.PaperInfo.iMaxWidth, pObj.PaperInfo.iMaxHeight)
+        If pTrim Then
+            Dim wArea() As PointF = getDefArea(pObj.Def)
+            If wArea(1).X > wArea(0).X And wArea(1).Y > wArea(0).Y Then rArea = RectangleF.FromLTRB(wArea(0).X, wArea(0).Y, wArea(1).X, wArea(1).Y)
+        End If
+        Dim fZoom As Single = Math.Min(pSize.Width / rArea.Width, pSize.Height / rArea.Height)
+        Dim img As Image = Nothing
+        Dim keepZoom As Single = pObj.ZoomEtc
+        Dim keepOffset As PointF = pObj.OffsetP
+        saveImage = False
+        Try
+            If pType = "emf" Then
+                Dim gr As Graphics = pObj.CreateGraphics()
+                Dim hdc As IntPtr = gr.GetHdc()
+                img = New System.Drawing.Imaging.Metafile(pFileName, hdc, New Rectangle(0, 0, pSize.Width, pSize.Height), System.Drawing.Imaging.MetafileFrameUnit.Pixel)
+                gr.ReleaseHdc(hdc)
+                gr.Dispose()
+            Else
+                img = New Bitmap(pSize.Width, pSize.Height)
+            End If
+            ' classGDI paints the picture white; drawCanbus_core puts canvas point p at
+            ' (OffsetP + margin + p) * ZoomEtc and releases the GDI. freeGDI disposes the fill
+            ' brush, so it must be one of our own.
+            Dim GDI As New classGDI(img)
+            GDI.setBrush(Color.White)
+            pObj.ZoomEtc = fZoom
+            pObj.OffsetP = New PointF((pSize.Width / fZoom - rArea.Width) / 2 - rArea.X - pObj.PaperInfo.iMarginLeft, _
+                                      (pSize.Height / fZoom - rArea.Height) / 2 - rArea.Y - pObj.PaperInfo.iMarginTop)
+            drawCanbus_core(pObj, pObj.DefNo, pObj.Def, GDI, False)
+            If pType = "emf" Then
+                img.Dispose()
+                img = Nothing
+                ' GDI+ writes the metafile when it is disposed; where it records nothing the file is
+                ' empty, which is no image.
+                saveImage = New System.IO.FileInfo(pFileName).Length > 0
+                If Not saveImage Then System.IO.File.Delete(pFileName)
+            Else
+                Dim pb As New PictureBox
+                pb.Image = img
+                saveImage = SaveImageToFile.SaveImageLibrary.SaveImageToFileByType(IIf(pType = "jpeg", 1, 0), pb, pFileName, pType, pCapasity)
+                pb.Dispose()
+            End If
+        Catch ex As Exception
+            saveImage = False
+        Finally
+            sDrawProc = False
+            pObj.ZoomEtc = keepZoom
+            pObj.OffsetP = keepOffset
+            If Not IsNothing(img) Then img.Dispose()
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Clamps a client-space X to the paper area, between the left margin and the right edge, both
     ''' scaled by Zoom and shifted by the scroll offset. With margin 20, Zoom 0.5 and scroll -100,
     ''' anything below -90 becomes -90.

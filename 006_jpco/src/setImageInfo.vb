@@ -183,7 +183,7 @@ Public Class setImageInfo
 
       ' Keeps only the folder, e.g. C:\out\a.jpg gives C:\out. This is set before the save result
       ' is known, so the folder is remembered even if saving fails.
-      ImagePath = dlgSaveFile.FileName.Substring(0, dlgSaveFile.FileName.LastIndexOf("\"))
+      ImagePath = System.IO.Path.GetDirectoryName(dlgSaveFile.FileName)
 
       ' The object passes itself as the first argument. A true result is the only case in which
       ' the other choices are remembered.
