@@ -77,7 +77,7 @@ Partial Public Class MDIForm1
     Dim kModify As Integer
     Private sOpenMode As String
 
-    Public btn() As Button
+    Public btn(6) As Button
 
 
     ''' <summary>

@@ -31,6 +31,11 @@ Public Module Modal
         End Try
     End Sub
 
+    ' Answers a message box with its first button (Yes, OK).
+    Public Sub Yes(ByVal f As Form)
+        f.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+
     ' The text of a message box (Mono's message box form keeps it in msgbox_text).
     Public Function MessageText(ByVal f As Form) As String
         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -62,6 +67,7 @@ Public Class StartTests
         Dim w As New MainWindow
         w.Show()
         Dim sysId As String = Nothing, message As String = Nothing
+        [global].BaseSystemId = ""   ' as the licence check at the start leaves it with no licence
         Modal.Answering(Sub() w.mnuLicense.PerformClick(),
                         Sub(f)
                             If TypeOf f Is setLicenseId Then
@@ -140,10 +146,7 @@ Public Class StartTests
 
         w.mnuVersion.PerformClick()
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Version)
-        For Each f As Form In kids
-            f.Dispose()
-        Next
-        w.Close()
+        Modal.Answering(AddressOf w.Close, AddressOf Modal.Yes)
     End Sub
 
     ' The wizard starts a new room plan (after the grid dialog).
@@ -161,8 +164,7 @@ Public Class StartTests
                         End Sub)
         Dim c As MainCanbus = w.MdiChildren.OfType(Of MainCanbus).Single()
         Assert.Equal(2, CInt(c.G_CurCbus))
-        c.Dispose()
-        w.Close()
+        Modal.Answering(AddressOf w.Close, AddressOf Modal.Yes)
     End Sub
 
     ' A real start with no registered licence opens the licence dialog; cancelling it ends the program.
