@@ -44,9 +44,6 @@ Partial Public Class MDIForm1
 		
 		sel(0) = "TX" 
 		
-		' DrawParts is set to the key before the Select, so even an unmatched key in Case Else
-		' leaves it changed.
-		DrawParts = pKey
 		Select Case pKey
 			Case "selBase0_1"
 				DrawSW = True

@@ -398,7 +398,7 @@ Partial Public Class MDIForm1
     Public Sub setModeInputChg()
         DrawSW = False
         ' Clearing DrawParts and bInpRenzoku together ends both single and continuous drawing.
-        DrawParts = "" : bInpRenzoku = False
+        DrawParts = "" : bInpRenzoku = False : bTochi = False
         Me.btnCnt.ForeColor = Color.Black : Me.btnChg.ForeColor = Color.Blue
     End Sub
 #End Region
@@ -661,7 +661,7 @@ Partial Public Class MDIForm1
         If sFile.Length > 0 Then
             sFilename = sFile
             ' ImagePath keeps the folder part, so "C:\img\a.jpg" gives "C:\img".
-            ImagePath = sFile.Substring(0, sFile.LastIndexOf("\"))
+            ImagePath = IO.Path.GetDirectoryName(sFile)
             DrawSW = True
             DrawParts = "PI"
             setCursorAll(drawCursor)

@@ -331,7 +331,6 @@ Partial Public Class SuperLinks
         End If
 
         sDrawProc = False
-        bTochi = False
 
         pOrg = Nothing
 

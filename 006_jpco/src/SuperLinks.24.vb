@@ -27,7 +27,8 @@ Partial Public Class SuperLinks
             stFillPath = RootPath & "\images\模様" & "\"
             stFillPath = stFillPath & NVL(pDef(enmDefInfo_X.defFillPath, pPos), "")
             If System.IO.File.Exists(stFillPath) Then
-                bmpOpaque = New Bitmap(stFillPath)
+                ' Read through a stream: the path keeps its backslashes, which GDI+ under Mono cannot open.
+                bmpOpaque = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(stFillPath)))
                 ' The texture is scaled by the zoom, so a 16x16 image at zoom 1.5 becomes 24x24.
                 bmpFill = New Bitmap(bmpOpaque, CInt(pZoom * (bmpOpaque.Width)), CInt(pZoom * (bmpOpaque.Height)))
                 GDI.setTextureBrush(bmpFill)

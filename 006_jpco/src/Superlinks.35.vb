@@ -112,9 +112,9 @@ Partial Public Class SuperLinks
     ''' <returns>ファイル名</returns>
     ''' ------------------------------------------------------------------------
     Public Function getFileName(ByVal pFullName As String) As String
-        ' With no backslash, LastIndexOf returns -1, so the whole string is kept. For example,
-        ' "C:\a\b.c.txt" gives "b.c".
-        Dim W_Ret As String = pFullName.Substring(pFullName.LastIndexOf("\") + 1)
+        ' With no backslash or slash, LastIndexOfAny returns -1, so the whole string is kept. For
+        ' example, "C:\a\b.c.txt" gives "b.c"; a folder listing may join with "/" (Mono).
+        Dim W_Ret As String = pFullName.Substring(pFullName.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
         ' Returns "" when there is no dot or when the name starts with its only dot, such as
         ' ".txt".
         If W_Ret.LastIndexOf(".") <= 0 Then Return ""

@@ -770,7 +770,7 @@ Partial Public Class SuperLinks
                                 ' The fitting below still uses the original image's size.
                                 If PartsImage.Width > [global].ImageImportX Or PartsImage.Height > [global].ImageImportY Then
                                     'リサイズする
-                                    ImagePath = RootPath & "\Temp\_getimg" & Format(Now, "yyyyMMddHHmmss") & ".tmp"
+                                    ImagePath = IO.Path.Combine(RootPath, "Temp", "_getimg" & Format(Now, "yyyyMMddHHmmss") & ".tmp")
                                     pic = New PictureBox
                                     pic.Image = PartsImage
                                     pic.Image = New System.Drawing.Bitmap(pic.Image, [global].ImageImportX, [global].ImageImportY)

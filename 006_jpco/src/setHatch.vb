@@ -129,7 +129,7 @@ Public Class setHatch
         ' select the node.
         dlist.Sort()
         For Each dir In dlist
-            dispDir = dir.Substring(dir.LastIndexOf("\") + 1)
+            dispDir = System.IO.Path.GetFileName(dir)
             TreeTexture.Nodes(0).Nodes.Add(dispDir)
 
             filelist.Clear()
@@ -138,7 +138,7 @@ Public Class setHatch
             filelist.Sort()
             iNode = 0
             For Each file In filelist
-                dispFile = file.Substring(file.LastIndexOf("\") + 1)
+                dispFile = System.IO.Path.GetFileName(file)
                 TreeTexture.Nodes(0).Nodes(iRootNode).Nodes.Add(dispFile)
                 ' strXXFILE stays "" unless the mode is "2", so a texture node is preselected only
                 ' for shapes already using a texture.
@@ -248,7 +248,7 @@ Public Class setHatch
     End Sub
     Private Sub setTextureImage(ByVal pFile As String)
         If System.IO.File.Exists(pFile) Then
-            showTexture.BackgroundImage = Image.FromFile(pFile)
+            showTexture.BackgroundImage = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(pFile)))
         Else
             showTexture.BackgroundImage = Nothing
         End If
