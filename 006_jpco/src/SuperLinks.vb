@@ -21,7 +21,7 @@ Partial Public Class SuperLinks
     Private Rc(0) As System.Drawing.Region
 
     Dim bTextOver As Boolean
-    Public Sub setCommandPara()
+    Public Overridable Sub setCommandPara()
         paraIn = Environment.GetCommandLineArgs()
     End Sub
     Public Function chkSellatraMode() As Boolean

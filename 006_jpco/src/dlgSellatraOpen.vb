@@ -134,7 +134,7 @@ Partial Public Class dlgSellatraOpen
         End Try
     End Sub
 
-    Private Sub dlgSellatraOpen_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dlgSellatraOpen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.BackColor = baseScreenColor
         ' All three categories read from the same folder; Tab2 and Tab3 are hidden below.
         FolderList(0) = TenplatePath & "\賃貸"
@@ -191,19 +191,19 @@ Partial Public Class dlgSellatraOpen
         _Owner.bCancelSW = True
     End Sub
 
-    Private Sub dlgSellatraOpen_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dlgSellatraOpen_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub ListBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblSum1.MouseDown, lblSum2.MouseDown, lblSum3.MouseDown, lblSum4.MouseDown
         Me.Cursor = dragCursol
     End Sub
 
-    Private Sub ListBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblSum1.MouseUp, lblSum2.MouseUp, lblSum3.MouseUp, lblSum4.MouseUp
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub dlgSellatraOpen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dlgSellatraOpen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
