@@ -49,7 +49,8 @@ def run(sql, params):
         for c in want:
             out += struct.pack('<IHBH', 0, 1, 0xE7, 8000) + COLLATION + bvar(c)
         for r in rows:
-            out += b'\xd1' + b''.join(struct.pack('<H', 2 * len(r[i])) + r[i].encode('utf-16-le') for i in idx)
+            out += b'\xd1' + b''.join(b'\xff\xff' if r[i] is None else struct.pack('<H', 2 * len(r[i])) + r[i].encode('utf-16-le')
+                                      for i in idx)
         return out, 0xC1, len(rows)
     m = re.match(r'insert into (\S+) ?\((.+?)\) values ?\((.+)\)$', sql, re.I)
     if m:
@@ -87,7 +88,7 @@ def read_nvarchar(buf, i):
 
 class Handler(socketserver.BaseRequestHandler):
     def message(self):
-        kind, data = None, b''
+        data = b''
         while True:
             head = self.read(8)
             if not head:
@@ -106,11 +107,11 @@ class Handler(socketserver.BaseRequestHandler):
             buf += part
         return buf
 
-    def send(self, data, kind=4):
+    def send(self, data):                 # as tabular-result packets of the negotiated 4096 bytes
         size = 4096 - 8
         for p in range(0, max(len(data), 1), size):
             last = p + size >= len(data)
-            self.request.sendall(struct.pack('>BBHHBB', kind, 1 if last else 0, len(data[p:p + size]) + 8, 0, 1, 0) + data[p:p + size])
+            self.request.sendall(struct.pack('>BBHHBB', 4, 1 if last else 0, len(data[p:p + size]) + 8, 0, 1, 0) + data[p:p + size])
 
     def handle(self):
         while True:
