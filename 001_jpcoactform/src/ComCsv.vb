@@ -718,7 +718,7 @@ Public Class ComCsv
                         '文字属性
                         Select Case pField(2, wLp)
                             Case "Char"
-                                pSqlValue1 = pSqlValue1 & wSign1 & wKugiri & Replace(ComFunc.CheckDelimiter(pTextLine2(wLp), """"), "'", "''") & wKugiri
+                                pSqlValue1 = pSqlValue1 & wSign1 & wKugiri & Replace(Replace(pTextLine2(wLp), """""", """"), "'", "''") & wKugiri
                             Case "Date", "Num"
                                 If pTextLine2(wLp) <> "" Then
                                     pSqlValue1 = pSqlValue1 & wSign1 & wKugiri & pTextLine2(wLp) & wKugiri
@@ -732,7 +732,7 @@ Public Class ComCsv
                         '文字属性
                         Select Case pField(2, wLp)
                             Case "Char"
-                                pSqlValue2 = pSqlValue2 & wSign2 & wKugiri & Replace(ComFunc.CheckDelimiter(pTextLine2(wLp), """"), "'", "''") & wKugiri
+                                pSqlValue2 = pSqlValue2 & wSign2 & wKugiri & Replace(Replace(pTextLine2(wLp), """""", """"), "'", "''") & wKugiri
                             Case "Date", "Num"
                                 If pTextLine2(wLp) <> "" Then
                                     pSqlValue2 = pSqlValue2 & wSign2 & wKugiri & pTextLine2(wLp) & wKugiri

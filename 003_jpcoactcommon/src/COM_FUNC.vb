@@ -20,7 +20,7 @@ Public Class COM_FUNC
     '   名    称： NVL
     ' =====================================================================================
     Public Shared Function NVL(ByVal pIn, ByVal pOut)
-        If pIn Is Nothing Then      ''' pIn = Null
+        If pIn Is Nothing OrElse IsDBNull(pIn) Then      ''' pIn = Null
             NVL = pOut
         ElseIf Len(pIn) <= 0 Then   ''' NVL関数
             NVL = pOut

@@ -216,6 +216,8 @@ Public Class frmInPutCsv
         Me.Close()
     End Sub
 
+    ' No control named butPath is on this form, so nothing can join this handler; butCSV_Click
+    ' opens the same file dialog itself.
     Private Sub butPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim rtn As String

@@ -103,7 +103,8 @@ Public Class frmStation
                 lstKen.SelectedIndex = wIndex   '都道府県コンボボックスを最初に表示する場合
 
                 wFlg = False
-                For wIndex = 0 To UBound(p_LineNM)
+                ' p_LineNM is Nothing when the prefecture has no line (left).
+                For wIndex = 0 To If(IsNothing(p_LineNM), -1, UBound(p_LineNM))
                     ' p_Line and p_SetStation hold names, not IDs (see butOK_Click), so they are
                     ' matched against the name arrays.
                     If p_LineNM(wIndex) = p_Line Then

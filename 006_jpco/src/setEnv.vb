@@ -43,8 +43,9 @@ Public Class setEnv
     End Sub
 
     ''' <summary>
-    ''' pRoom must already be a key in hRoom. The hatch part cannot contain ":", but the texture
-    ''' takes everything after the second colon.
+    ''' A room with no entry (as in a new config.xml) is white with no hatch or texture, as the
+    ''' drawing takes it. The hatch part cannot contain ":", but the texture takes everything
+    ''' after the second colon.
     ''' </summary>
     Private Sub getEnvRoom(ByVal pRoom As String)
         Dim s As String
@@ -52,7 +53,7 @@ Public Class setEnv
         Dim idx2 As Integer
         Dim lColor As Int32
 
-        s = hRoom(pRoom)
+        s = NVL(hRoom(pRoom), "16777215::")
         idx1 = s.IndexOf(":", 0)
         idx2 = s.IndexOf(":", idx1 + 1)
 
@@ -109,7 +110,7 @@ Public Class setEnv
             hRoom(s1) = envRoom(s1)
         Next
 
-        ' The dialog opens on this room, so envRoom must contain this key.
+        ' The dialog opens on this room.
         envRoomName = "和室"
         getEnvRoom(envRoomName)
 
@@ -124,14 +125,14 @@ Public Class setEnv
 
         dirlist = New ArrayList
         For Each szFolder In IO.Directory.GetDirectories(sPath)
-            szName = szFolder.Substring(szFolder.LastIndexOf("\") + 1)
+            szName = IO.Path.GetFileName(szFolder)
             TreeTexture.Nodes(0).Nodes.Add(szName)
 
             dirlist.Clear()
             dirlist.AddRange(IO.Directory.GetFiles(szFolder, "*.*"))
             dirlist.Sort()
             For Each szFile In dirlist
-                szName = szFile.Substring(szFile.LastIndexOf("\") + 1)
+                szName = IO.Path.GetFileName(szFile)
                 ' i3 is the index of the folder node just added. Texture paths become
                 ' "folder\file", relative to sPath.
                 TreeTexture.Nodes(0).Nodes(i3).Nodes.Add(szName)
@@ -337,7 +338,7 @@ Public Class setEnv
         selTextureName.Text = envTexture
         If envTexture.Length > 0 Then
             If IO.File.Exists(sPath & "\" & envTexture) Then
-                pImage = Image.FromFile(sPath & "\" & envTexture)
+                pImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sPath & "\" & envTexture)))
                 g.DrawImage(pImage, rect)
             End If
         Else
@@ -664,7 +665,7 @@ Public Class setEnv
 
         'ダイアログを表示する
         If ofd.ShowDialog() = DialogResult.OK Then
-            DbPath.Text = ofd.FileName.Substring(0, ofd.FileName.LastIndexOf("\"))
+            DbPath.Text = IO.Path.GetDirectoryName(ofd.FileName)
         End If
         ofd.Dispose()
     End Sub

@@ -1,0 +1,457 @@
+Option Strict Off
+Imports System.IO
+Imports System.Linq
+Imports System.Data.Odbc
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports jp.co
+Imports jp.co.act.form
+
+' Jobs 42-47: the station picker and its line and station upkeep, the address from a post code, CSV
+' export and import of listings, and the environment settings; each on a fresh database.
+Public Class StationsCsvSettingsTests
+
+    ' Answers the modal windows a click opens, one step per new window, from a timer as a user
+    ' would: a step returns True when it took the window (and acts on it later, through BeginInvoke).
+    Private Class Answers
+        Implements IDisposable
+        Private ReadOnly steps As New Queue(Of Func(Of Form, Boolean))
+        Private ReadOnly taken As New List(Of Form)
+        Private WithEvents t As New Timer With {.Interval = 50}
+        Private ReadOnly until As Date = Now.AddSeconds(30)
+        Public ReadOnly Messages As New List(Of String)
+        Public Shared ReadOnly Failures As New List(Of Exception)
+
+        Public Sub New(ParamArray s() As Func(Of Form, Boolean))
+            For Each x In s : steps.Enqueue(x) : Next
+            Failures.Clear()
+            t.Start()
+        End Sub
+
+        ' All steps taken; a step's own failure is thrown here.
+        Public ReadOnly Property Done As Boolean
+            Get
+                If Failures.Count > 0 Then Throw New Exception("A step failed", Failures(0))
+                Return steps.Count = 0
+            End Get
+        End Property
+
+        Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles t.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
+                If Now > until OrElse Failures.Count > 0 Then f.Close() : Continue For ' a step that never comes: the test fails, not hangs
+                If steps.Count = 0 OrElse Not f.Visible OrElse taken.Contains(f) Then Continue For
+                If f.GetType().Name = "MessageBoxForm" Then Messages.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                If steps.Peek()(f) Then taken.Add(f) : steps.Dequeue() : Exit For
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            t.Dispose()
+        End Sub
+    End Class
+
+    ' A step: on a window of type T, do act once the timer has returned.
+    Private Shared Function OnForm(Of T As Form)(ByVal act As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   f.BeginInvoke(New MethodInvoker(Sub()
+                                                       Try
+                                                           act(CType(f, T))
+                                                       Catch ex As Exception
+                                                           Answers.Failures.Add(ex)
+                                                       End Try
+                                                   End Sub))
+                   Return True
+               End Function
+    End Function
+
+    ' A step: answer a message box with its first button (Yes or OK).
+    Private Shared Function Yes() As Func(Of Form, Boolean)
+        Return Function(f)
+                   If f.GetType().Name <> "MessageBoxForm" Then Return False
+                   f.BeginInvoke(New MethodInvoker(Sub() f.Controls.OfType(Of Button).First(Function(b) b.Text = "Yes" OrElse b.Text = "OK").PerformClick()))
+                   Return True
+               End Function
+    End Function
+
+    ' A step: type a path into a file dialog and accept it.
+    Private Shared Function FileName(ByVal path As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If f.GetType().Name <> "DialogForm" Then Return False
+                   f.BeginInvoke(New MethodInvoker(Sub()
+                                                       f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                                                       f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                                                   End Sub))
+                   Return True
+               End Function
+    End Function
+
+    ' A fresh database as the program's connection.
+    Private Shared Function UseNewDb() As OdbcConnection
+        [global].dbConnSring = TestDb.NewConnString()
+        ComBase.pCB_ConnString = [global].dbConnSring
+        [global].baseScreenColor = Color.White
+        Dim conn As New OdbcConnection([global].dbConnSring)
+        conn.Open()
+        Return conn
+    End Function
+
+    Private Shared Sub Exec(ByVal conn As OdbcConnection, ByVal sql As String, ParamArray values() As Object)
+        Dim cmd As New OdbcCommand(sql, conn)
+        For Each v In values : cmd.Parameters.AddWithValue("?", v) : Next
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    Private Shared Function Rows(ByVal conn As OdbcConnection, ByVal sql As String, ParamArray values() As Object) As List(Of String)
+        Dim cmd As New OdbcCommand(sql, conn)
+        For Each v In values : cmd.Parameters.AddWithValue("?", v) : Next
+        Dim r As New List(Of String)
+        Using rd = cmd.ExecuteReader()
+            While rd.Read()
+                r.Add(String.Join("|", Enumerable.Range(0, rd.FieldCount).Select(Function(i) Convert.ToString(rd(i)))))
+            End While
+        End Using
+        Return r
+    End Function
+
+    ' The main window's menu item under the given captions.
+    Private Shared Function Menu(ByVal main As Form, ParamArray path() As String) As MenuItem
+        Dim items As Menu.MenuItemCollection = main.Menu.MenuItems
+        Dim m As MenuItem = Nothing
+        For Each p In path
+            m = items.Cast(Of MenuItem).First(Function(x) x.Text = p)
+            items = m.MenuItems
+        Next
+        Return m
+    End Function
+
+    ' The main window as the program starts it, behind the licence check; closing it writes
+    ' config.xml (job 5), which is put back for the tests after.
+    Private Shared Sub WithMainWindow(ByVal act As Action(Of MainWindow))
+        Dim ini As String = Path.Combine(TestDb.AppDir, "ini/config.xml")
+        Dim saved As Byte() = File.ReadAllBytes(ini)
+        Dim w As New MainWindow
+        Try
+            w.Show()
+            act(w)
+        Finally
+            w.Close()
+            File.WriteAllBytes(ini, saved)
+        End Try
+    End Sub
+
+    ' Two buildings, the first with two rooms, in the rental tables.
+    Private Shared Sub AddListings(ByVal conn As OdbcConnection)
+        Exec(conn, "INSERT INTO 賃貸_建物 (物件コード, 物件番号, 物件名称, 物件登録日, 階建, 距離１, 備考) VALUES ('0000000001', 'B-1', '青葉''荘 ""本館""', '2024-01-15 00:00:00', 3, 1.5, 'a,b')")
+        Exec(conn, "INSERT INTO 賃貸_建物 (物件コード, 物件番号, 物件名称) VALUES ('0000000002', 'B-2', '空き地')")
+        Exec(conn, "INSERT INTO 賃貸_部屋 (物件コード, 枝番, 部屋番号, 賃料, 間取) VALUES ('0000000001', 1, '101', 65000, '1K'), ('0000000001', 2, '102', 72000, '1DK')")
+    End Sub
+
+    <Fact>
+    Public Sub PicksTheNearestStation()
+        Dim conn = UseNewDb()
+        Exec(conn, "INSERT INTO T_沿線マスタ (沿線ＩＤ, 沿線名, 都道府県ＩＤ１, 都道府県ＩＤ２) VALUES ('0001', '京王線', '13', '19')")
+        Exec(conn, "INSERT INTO T_駅マスタ (沿線ＩＤ, 駅ＩＤ, 駅名) VALUES ('0001', '001', '新宿'), ('0001', '002', '府中')")
+        Dim frm As New frmStation With {.p_Ken = "", .p_Line = "", .p_SetStation = ""}
+        frm.Show()
+        Assert.Equal("東京都", frm.lstKen.SelectedItem)
+        Assert.Equal({"京王線"}, frm.lstLine.Items.Cast(Of String))
+        Assert.Equal({"指定なし", "新宿", "府中"}, frm.lstStation.Items.Cast(Of String))
+        frm.lstStation.SelectedIndex = 2
+        frm.butOK.PerformClick()
+        Assert.Equal({"13", "京王線", "府中"}, {frm.p_Ken, frm.p_Line, frm.p_SetStation})
+
+        ' Opened again with that choice, it shows it.
+        Dim again As New frmStation With {.p_Ken = "13", .p_Line = "京王線", .p_SetStation = "府中"}
+        again.Show()
+        Assert.Equal("府中", again.lstStation.SelectedItem)
+        again.Close()
+        conn.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MaintainsLinesAndStations()
+        Dim conn = UseNewDb()
+        Dim frm As New frmStation With {.p_Ken = "", .p_Line = "", .p_SetStation = ""}
+        frm.Show()
+        Using a As New Answers(
+                OnForm(Of frmMentLine)(Sub(f)
+                                           f.txtLine.Text = "中央線"
+                                           f.combKen1.SelectedIndex = 13 ' item 0 is blank: 13 is 東京都
+                                           f.butAdd.PerformClick()
+                                       End Sub), Yes(),
+                OnForm(Of frmMentStation)(Sub(f)
+                                              f.txtStation.Text = "三鷹"
+                                              f.butAdd.PerformClick()
+                                          End Sub), Yes(),
+                OnForm(Of frmMentStation)(Sub(f)
+                                              f.txtStation.Text = "東京"
+                                              f.butAdd.PerformClick()
+                                          End Sub), Yes(),
+                OnForm(Of frmMentStation)(Sub(f)
+                                              f.txtStation.Text = "吉祥寺"
+                                              f.butUpd.PerformClick()
+                                          End Sub), Yes())
+            frm.butMentLine.PerformClick()
+            Assert.Equal({"中央線"}, frm.lstLine.Items.Cast(Of String))
+            frm.butMenteStation.PerformClick()
+            frm.butMenteStation.PerformClick()
+            Assert.Equal({"指定なし", "三鷹", "東京"}, frm.lstStation.Items.Cast(Of String))
+            frm.lstStation.SelectedIndex = 1
+            frm.butMenteStation.PerformClick()
+            Assert.True(a.Done)
+        End Using
+        Assert.Equal({"0001|中央線|13"}, Rows(conn, "SELECT 沿線ＩＤ, 沿線名, 都道府県ＩＤ１ FROM T_沿線マスタ"))
+        Assert.Equal({"0001|001|吉祥寺", "0001|002|東京"}, Rows(conn, "SELECT * FROM T_駅マスタ ORDER BY 駅ＩＤ"))
+
+        ' The line opens with its prefectures (the other nine slots are NULL); deleting it deletes its stations.
+        Dim shown As String = Nothing
+        Using a As New Answers(OnForm(Of frmMentLine)(Sub(f)
+                                                          shown = f.combKen1.Text & "," & f.combKen2.Text
+                                                          f.butDel.PerformClick()
+                                                      End Sub), Yes())
+            frm.butMentLine.PerformClick()
+            Assert.True(a.Done)
+            Assert.Equal({"沿線名を削除してよろしいですか？"}, a.Messages)
+        End Using
+        Assert.Equal("東京都,", shown)
+        Assert.Empty(frm.lstLine.Items)
+        Assert.Empty(Rows(conn, "SELECT * FROM T_駅マスタ"))
+        frm.Close()
+        conn.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FillsTheAddressFromThePostCode()
+        Dim conn = UseNewDb()
+        Exec(conn, "INSERT INTO T_住所マスタ VALUES ('13', '160', '0022', '新宿区', '新宿'), ('13', '160', '0023', '新宿区', '西新宿'), ('14', '220', '0012', '横浜市西区', 'みなとみらい')")
+        Dim frm As New frmMstJisya
+        frm.Show()
+        frm.郵便番号.Text = "1600023"
+        Dim lists As String() = Nothing
+        Using a As New Answers(OnForm(Of act.form.frmAddress)(Sub(f)
+                                                                  lists = {f.lstAdr1, f.lstAdr2, f.lstAdr3}.Select(Function(l) String.Join(",", l.Items.Cast(Of String))).ToArray()
+                                                                  f.lstAdr3.SelectedIndex = 0
+                                                                  f.butOK.PerformClick()
+                                                              End Sub))
+            frm.butAddr所在地.PerformClick()
+            Assert.True(a.Done)
+        End Using
+        Assert.Equal({"東京都", "新宿区", "西新宿"}, lists)
+        Assert.Equal({"160-0023", "東京都", "新宿区", "西新宿"}, {frm.郵便番号.Text, frm.所在地_都道府県.Text, frm.所在地１.Text, frm.所在地２.Text})
+        frm.Close()
+        conn.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExportsListingsInASavedLayout()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N") & ".csv")
+        WithMainWindow(Sub(w)
+                           Dim conn = UseNewDb()
+                           AddListings(conn)
+                           Dim layout As String() = Nothing
+                           Using a As New Answers(
+                                   OnForm(Of frmOutPutCsv)(Sub(f)
+                                                               f.lstDb.SelectedIndex = f.lstDb.Items.IndexOf(f.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith("物件名称 ")))
+                                                               f.butSet.PerformClick()
+                                                               f.lstDb.SelectedIndex = f.lstDb.Items.IndexOf(f.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith("賃料 ")))
+                                                               f.butSet.PerformClick()
+                                                               f.butSave.PerformClick()
+                                                               f.chkHeader.Checked = True
+                                                               f.cmbKugiri.SelectedIndex = 0
+                                                               f.butCSV.PerformClick()
+                                                               f.butClosed.PerformClick()
+                                                           End Sub), Yes(), FileName(csv), Yes(),
+                                   OnForm(Of frmOutPutCsv)(Sub(f)
+                                                               layout = f.lstCsv.Items.Cast(Of String).ToArray()
+                                                               f.butClosed.PerformClick()
+                                                           End Sub))
+                               Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick()
+                               ' The layout is saved under the name the program opens with.
+                               Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick()
+                               Assert.True(a.Done)
+                               Assert.Equal({"CSV出力しました。"}, a.Messages.Skip(1))
+                               Assert.Equal({"物件名称", "賃料"}, layout.Select(Function(x) x.Split(" "c)(0)))
+                           End Using
+                           Assert.Equal({"""物件名称"",""賃料""", """青葉'荘 """"本館"""""",65000", """青葉'荘 """"本館"""""",72000", """空き地"","},
+                                        File.ReadAllLines(csv, Text.Encoding.Default))
+                           conn.Close()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportsAnExportedFileBackToEqualRecords()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N") & ".csv")
+        WithMainWindow(Sub(w)
+                           Dim source = UseNewDb()
+                           AddListings(source)
+                           Using a As New Answers(OnForm(Of frmOutPutCsv)(Sub(f)
+                                                                              f.ButSetAll.PerformClick()
+                                                                              f.chkHeader.Checked = True
+                                                                              f.cmbKugiri.SelectedIndex = 0
+                                                                              f.butCSV.PerformClick()
+                                                                              f.butClosed.PerformClick()
+                                                                          End Sub), FileName(csv), Yes())
+                               Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick()
+                           End Using
+                           Dim target = UseNewDb()
+                           Using a As New Answers(OnForm(Of frmInPutCsv)(Sub(f)
+                                                                             f.ButSetAll.PerformClick()
+                                                                             f.chkHeader.Checked = True
+                                                                             f.cmbKugiri.SelectedIndex = 0
+                                                                             f.butCSV.PerformClick()
+                                                                             f.butClosed.PerformClick()
+                                                                         End Sub), FileName(csv), Yes())
+                               Menu(w, "データ(&D)", "外部データ", "CSV取込", "賃貸物件").PerformClick()
+                               Assert.Equal({"CSV取込しました。"}, a.Messages)
+                           End Using
+                           Assert.Equal(Rows(source, "SELECT * FROM 賃貸_建物 ORDER BY 物件コード"), Rows(target, "SELECT * FROM 賃貸_建物 ORDER BY 物件コード"))
+                           Assert.Equal(Rows(source, "SELECT * FROM 賃貸_部屋 ORDER BY 物件コード, 枝番"), Rows(target, "SELECT * FROM 賃貸_部屋 ORDER BY 物件コード, 枝番"))
+                           source.Close()
+                           target.Close()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SetsTheEnvironment()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "jpco-root-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "images/模様/タイル"))
+        Using b As New Bitmap(8, 8) : b.Save(Path.Combine(root, "images/模様/タイル/a.png"), Imaging.ImageFormat.Png) : End Using
+        Dim other As String = TestDb.NewConnString()
+        other = other.Substring(other.IndexOf("DBQ=") + 4).Replace("\SuperV3.mdb", "")
+        WithMainWindow(Sub(w)
+                           Dim rootPath As String = [global].RootPath
+                           Dim conn = UseNewDb()
+                           Exec(conn, "INSERT INTO 表示設定項目 VALUES (0, 0, '物件名称'), (0, 1, '賃料'), (0, 2, '間取')")
+                           [global].DB = New act.common.COM_DB([global].dbConnSring)
+                           [global].RootPath = root
+                           Dim chosen As Color
+                           Using a As New Answers(OnForm(Of setEnv)(Sub(f)
+                                                                        f.TabControl1.SelectedTab = f.TabDb
+                                                                        f.lstDb.SelectedIndex = 1
+                                                                        f.butSet.PerformClick()
+                                                                        f.lstDb.SelectedIndex = 0
+                                                                        f.butSet.PerformClick()
+                                                                        f.TabControl1.SelectedTab = f.TabRoom
+                                                                        f.selRoom.SelectedIndex = 1 ' 洋室
+                                                                        f.selTexture.Checked = True
+                                                                        f.TreeTexture.SelectedNode = f.TreeTexture.Nodes(0).Nodes(0).Nodes(0)
+                                                                        f.TabControl1.SelectedTab = f.TabGrid
+                                                                        f.span3.PerformClick()
+                                                                        f.selLen.Value = 910
+                                                                        f.selFontSize.Text = "24"
+                                                                        f.selSizePre.SelectedIndex = 2
+                                                                        f.RadioButton3.Checked = True
+                                                                        chosen = f.RadioButton3.BackColor
+                                                                        f.TabControl1.SelectedTab = f.TabPage1
+                                                                        f.btnDbPath.PerformClick()
+                                                                        f.btnOk.PerformClick()
+                                                                    End Sub), FileName(other & "/SuperV3.mdb"))
+                               Menu(w, "設定(&E)").PerformClick()
+                               Assert.True(a.Done)
+                           End Using
+                           [global].RootPath = rootPath
+                           ' The database folder: the program reconnects to it and writes the display items there at once.
+                           Assert.Equal(other, [global].DbPath)
+                           Assert.Equal("Driver={Microsoft Access Driver (*.mdb)};DBQ=" & other & "\SuperV3.mdb", [global].dbConnSring)
+                           Assert.Equal([global].dbConnSring, ComBase.pCB_ConnString)
+                           Assert.Equal([global].dbConnSring, [global].DB.CONN.ConnectionString)
+                           Assert.Equal({"0|賃料", "1|物件名称"}, Rows([global].DB.CONN, "SELECT No, 設定項目 FROM 表示設定項目 WHERE Type = 1 ORDER BY No"))
+                           Assert.Empty(Rows(conn, "SELECT * FROM 表示設定項目 WHERE Type = 1"))
+                           ' The rest is kept in memory for config.xml.
+                           Assert.EndsWith("::タイル\a.png", [global].envRoom("洋室"))
+                           Assert.Equal({3, 910, 24, 2}, {[global].PaperInfo.iGridGroupCntRoom, [global].iniRoomDist, [global].roomMaxFontsize, [global].roomPresize})
+                           Assert.Equal(chosen, [global].baseScreenColor)
+                           Assert.Equal(chosen, w.ToolBar1.BackColor)
+                           conn.Close()
+                       End Sub)
+    End Sub
+
+    ' A building keeps its prefecture after the last line there is deleted: the picker still opens.
+    <Fact>
+    Public Sub OpensOnAPrefectureWithNoLinesLeft()
+        Dim conn = UseNewDb()
+        Dim frm As New frmStation With {.p_Ken = "13", .p_Line = "京王線", .p_SetStation = "府中"}
+        Dim failed As Exception = Nothing
+        Dim caught As Threading.ThreadExceptionEventHandler = Sub(sender, e) failed = e.Exception
+        AddHandler Application.ThreadException, caught
+        frm.Show()
+        RemoveHandler Application.ThreadException, caught
+        Assert.Null(failed)
+        Assert.Equal("東京都", frm.lstKen.SelectedItem)
+        Assert.Empty(frm.lstLine.Items)
+        Assert.Empty(frm.lstStation.Items)
+        frm.Close()
+        conn.Close()
+    End Sub
+
+    ' A town name of the same city name in another prefecture is not offered.
+    <Fact>
+    Public Sub OffersOnlyTheChosenPrefecturesTowns()
+        Dim conn = UseNewDb()
+        Exec(conn, "INSERT INTO T_住所マスタ VALUES ('13', '183', '0001', '府中市', '浅間町'), ('34', '726', '0001', '府中市', '出口町')")
+        Dim frm As New act.form.frmAddress With {.p_Post1 = "", .p_Post2 = ""}
+        frm.Show()
+        Assert.Equal({"東京都", "広島県"}, frm.lstAdr1.Items.Cast(Of String))
+        Assert.Equal({"浅間町"}, frm.lstAdr3.Items.Cast(Of String))
+        frm.lstAdr1.SelectedIndex = 1
+        Assert.Equal({"出口町"}, frm.lstAdr3.Items.Cast(Of String))
+        frm.lstAdr3.SelectedIndex = 0
+        frm.butOK.PerformClick()
+        Assert.Equal({"726", "0001", "広島県", "府中市", "出口町"}, {frm.p_Post1, frm.p_Post2, frm.p_Adr1, frm.p_Adr2, frm.p_Adr3})
+        conn.Close()
+    End Sub
+
+    ' The second building fails in the database (IsNumeric takes "&H10", SQL does not): the first,
+    ' already committed, is deleted again, so nothing of the file stays.
+    <Fact>
+    Public Sub ABadRowTakesTheWholeImportBack()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllLines(csv, {"B-1,65000", "B-1,72000", "B-2,&H10"})
+        Dim conn = UseNewDb()
+        Dim frm As New frmInPutCsv("1", "")
+        frm.Show()
+        For Each col In {"物件番号 ", "賃料 "}
+            frm.lstDb.SelectedIndex = frm.lstDb.Items.IndexOf(frm.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith(col)))
+            frm.butSet.PerformClick()
+        Next
+        frm.cmbKugiri.SelectedIndex = 2
+        Using a As New Answers(FileName(csv), Yes())
+            frm.butCSV.PerformClick()
+            Assert.True(a.Done)
+            Assert.DoesNotContain("件目のデータがエラーです", a.Messages(0)) ' past the check, failed in the database
+            Assert.DoesNotContain("ロールバック処理に失敗しました", a.Messages(0))
+        End Using
+        Assert.Empty(Rows(conn, "SELECT * FROM 賃貸_建物"))
+        Assert.Empty(Rows(conn, "SELECT * FROM 賃貸_部屋"))
+        frm.Close()
+        conn.Close()
+    End Sub
+
+    ' After a texture is chosen for a room, the settings open again with it shown.
+    <Fact>
+    Public Sub ShowsARoomsTextureAgain()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "jpco-root-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "images/模様/タイル"))
+        Using b As New Bitmap(8, 8)
+            Graphics.FromImage(b).Clear(Color.Red)
+            b.Save(Path.Combine(root, "images/模様/タイル/a.png"), Imaging.ImageFormat.Png)
+        End Using
+        WithMainWindow(Sub(w)
+                           Dim rootPath As String = [global].RootPath
+                           [global].RootPath = root
+                           [global].envRoom("和室") = "16777215::タイル\a.png"
+                           Dim shown As Color
+                           Using a As New Answers(OnForm(Of setEnv)(Sub(f)
+                                                                        shown = CType(f.dspRoom.Image, Bitmap).GetPixel(f.dspRoom.Width \ 2, f.dspRoom.Height \ 2)
+                                                                        f.btnCancel.PerformClick()
+                                                                    End Sub))
+                               Menu(w, "設定(&E)").PerformClick()
+                               Assert.True(a.Done)
+                           End Using
+                           [global].RootPath = rootPath
+                           Assert.Equal(Color.Red.ToArgb(), shown.ToArgb())
+                       End Sub)
+    End Sub
+End Class
