@@ -12,7 +12,7 @@ for d in app apptest; do
     mkdir -p $d
     cp -rn 006_jpco/app/. $d/
     cp app/bin/copier.exe* $d/bin/ 2>/dev/null || true
-    mkdir -p $d/bin/Temp $d/Data/DB $d/Data/図面 $d/Data/間取図 $d/Data/案内図 $d/Data/部品 \
+    mkdir -p $d/bin/Temp $d/bin/images/模様 $d/Data/DB $d/Data/図面 $d/Data/間取図 $d/Data/案内図 $d/Data/部品 \
              $d/Data/部屋 $d/Data/建具 $d/Data/住宅設備 $d/Template/賃貸
     stubs/unlha32/build.sh $d/bin
     006_jpco/app/Data/DB/make-db.sh $d/Data/DB/SuperV3.3.mdb

@@ -315,17 +315,12 @@ Public Class StationsCsvSettingsTests
 
     <Fact>
     Public Sub SetsTheEnvironment()
-        Dim root As String = Path.Combine(Path.GetTempPath(), "jpco-root-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(root, "images/模様/タイル"))
-        Using b As New Bitmap(8, 8) : b.Save(Path.Combine(root, "images/模様/タイル/a.png"), Imaging.ImageFormat.Png) : End Using
         Dim other As String = TestDb.NewConnString()
         other = other.Substring(other.IndexOf("DBQ=") + 4).Replace("\SuperV3.mdb", "")
         WithMainWindow(Sub(w)
-                           Dim rootPath As String = [global].RootPath
                            Dim conn = UseNewDb()
                            Exec(conn, "INSERT INTO 表示設定項目 VALUES (0, 0, '物件名称'), (0, 1, '賃料'), (0, 2, '間取')")
                            [global].DB = New act.common.COM_DB([global].dbConnSring)
-                           [global].RootPath = root
                            Dim chosen As Color
                            Using a As New Answers(OnForm(Of setEnv)(Sub(f)
                                                                         f.TabControl1.SelectedTab = f.TabDb
@@ -333,10 +328,6 @@ Public Class StationsCsvSettingsTests
                                                                         f.butSet.PerformClick()
                                                                         f.lstDb.SelectedIndex = 0
                                                                         f.butSet.PerformClick()
-                                                                        f.TabControl1.SelectedTab = f.TabRoom
-                                                                        f.selRoom.SelectedIndex = 1 ' 洋室
-                                                                        f.selTexture.Checked = True
-                                                                        f.TreeTexture.SelectedNode = f.TreeTexture.Nodes(0).Nodes(0).Nodes(0)
                                                                         f.TabControl1.SelectedTab = f.TabGrid
                                                                         f.span3.PerformClick()
                                                                         f.selLen.Value = 910
@@ -351,7 +342,6 @@ Public Class StationsCsvSettingsTests
                                Menu(w, "設定(&E)").PerformClick()
                                Assert.True(a.Done)
                            End Using
-                           [global].RootPath = rootPath
                            ' The database folder: the program reconnects to it and writes the display items there at once.
                            Assert.Equal(other, [global].DbPath)
                            Assert.Equal("Driver={Microsoft Access Driver (*.mdb)};DBQ=" & other & "\SuperV3.mdb", [global].dbConnSring)
@@ -360,7 +350,6 @@ Public Class StationsCsvSettingsTests
                            Assert.Equal({"0|賃料", "1|物件名称"}, Rows([global].DB.CONN, "SELECT No, 設定項目 FROM 表示設定項目 WHERE Type = 1 ORDER BY No"))
                            Assert.Empty(Rows(conn, "SELECT * FROM 表示設定項目 WHERE Type = 1"))
                            ' The rest is kept in memory for config.xml.
-                           Assert.EndsWith("::タイル\a.png", [global].envRoom("洋室"))
                            Assert.Equal({3, 910, 24, 2}, {[global].PaperInfo.iGridGroupCntRoom, [global].iniRoomDist, [global].roomMaxFontsize, [global].roomPresize})
                            Assert.Equal(chosen, [global].baseScreenColor)
                            Assert.Equal(chosen, w.ToolBar1.BackColor)
@@ -429,9 +418,10 @@ Public Class StationsCsvSettingsTests
         conn.Close()
     End Sub
 
-    ' After a texture is chosen for a room, the settings open again with it shown.
+    ' A texture chosen for a room (under images\模様, whose paths Mono gives with "/") is kept by its
+    ' folder and name, and shown when the room is picked again.
     <Fact>
-    Public Sub ShowsARoomsTextureAgain()
+    Public Sub ChoosesARoomTexture()
         Dim root As String = Path.Combine(Path.GetTempPath(), "jpco-root-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(root, "images/模様/タイル"))
         Using b As New Bitmap(8, 8)
@@ -441,16 +431,24 @@ Public Class StationsCsvSettingsTests
         WithMainWindow(Sub(w)
                            Dim rootPath As String = [global].RootPath
                            [global].RootPath = root
-                           [global].envRoom("和室") = "16777215::タイル\a.png"
                            Dim shown As Color
                            Using a As New Answers(OnForm(Of setEnv)(Sub(f)
+                                                                        f.selRoom.SelectedIndex = 1 ' 洋室
+                                                                        f.selTexture.Checked = True
+                                                                        f.TreeTexture.SelectedNode = f.TreeTexture.Nodes(0).Nodes(0).Nodes(0)
+                                                                        f.btnOk.PerformClick()
+                                                                    End Sub),
+                                                  OnForm(Of setEnv)(Sub(f)
+                                                                        f.selRoom.SelectedIndex = 1
                                                                         shown = CType(f.dspRoom.Image, Bitmap).GetPixel(f.dspRoom.Width \ 2, f.dspRoom.Height \ 2)
                                                                         f.btnCancel.PerformClick()
                                                                     End Sub))
                                Menu(w, "設定(&E)").PerformClick()
+                               Menu(w, "設定(&E)").PerformClick()
                                Assert.True(a.Done)
                            End Using
                            [global].RootPath = rootPath
+                           Assert.Equal("16777215::タイル\a.png", [global].envRoom("洋室"))
                            Assert.Equal(Color.Red.ToArgb(), shown.ToArgb())
                        End Sub)
     End Sub
