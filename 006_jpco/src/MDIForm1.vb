@@ -18,7 +18,7 @@ Partial Public Class MDIForm1
     Private FormSub As Form
     ''' <summary>
     ''' Arrays declared with empty parentheses are Nothing until ReDim or an assignment gives them
-    ''' an array. Indexing btnMain, btnBases, btnRooms, btnMaps, lblSum, pbSum or btn before then
+    ''' an array. Indexing btnMain, btnBases, btnRooms, btnMaps, lblSum or pbSum before then
     ''' throws NullReferenceException.
     ''' </summary>
     Private btnMain() As Button
@@ -77,7 +77,7 @@ Partial Public Class MDIForm1
     Dim kModify As Integer
     Private sOpenMode As String
 
-    Public btn() As Button
+    Public btn(6) As Button
 
 
     ''' <summary>
