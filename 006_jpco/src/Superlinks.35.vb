@@ -28,7 +28,7 @@ Partial Public Class SuperLinks
                         pObj.SavPos += 1
                     End If
                     pObj.AndoTBL(pObj.SavPos) = copyDef(pObj.Def)
-                    pObj.AndoTBLNO(pObj.SavPos) = pObj.DefNo
+                    pObj.AndoTBLNO(pObj.SavPos) = pObj.DefNo.Clone()
                     ' A new save throws away everything after SavPos, so redo can no longer reach
                     ' the states undone before it.
                     For I = pObj.SavPos + 1 To L
@@ -42,8 +42,8 @@ Partial Public Class SuperLinks
                         pObj.SavPos -= 1
                         ' UNDO moves to the snapshot just before the current one. Undo is disabled
                         ' once SavPos reaches 0.
-                        pObj.Def = (pObj.AndoTBL(pObj.SavPos))
-                        pObj.DefNo = (pObj.AndoTBLNO(pObj.SavPos))
+                        pObj.Def = copyDef(pObj.AndoTBL(pObj.SavPos))
+                        pObj.DefNo = pObj.AndoTBLNO(pObj.SavPos).Clone()
                         pOwner.redo.Enabled = True
                     End If
 
@@ -55,8 +55,8 @@ Partial Public Class SuperLinks
                     If pObj.SavPos >= 9 Then Exit Sub
                     If IsNothing(pObj.AndoTBL(pObj.SavPos + 1)) Then Exit Sub
                     pObj.SavPos += 1
-                    pObj.Def = (pObj.AndoTBL(pObj.SavPos))
-                    pObj.DefNo = (pObj.AndoTBLNO(pObj.SavPos))
+                    pObj.Def = copyDef(pObj.AndoTBL(pObj.SavPos))
+                    pObj.DefNo = pObj.AndoTBLNO(pObj.SavPos).Clone()
                     pOwner.undo.Enabled = True
                     If IsNothing(pObj.AndoTBL(pObj.SavPos + 1)) Then pOwner.redo.Enabled = False
                     pObj.G_CurParts = New Object(0) {} '限定単語の辞書再読込
