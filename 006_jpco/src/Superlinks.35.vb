@@ -239,7 +239,7 @@ Partial Public Class SuperLinks
     ''' <returns>編集後のファイル名</returns>
     ''' ------------------------------------------------------------------------
     Public Function editFileName(ByVal pPath As String, ByVal bDelExtSW As Boolean) As String
-        Dim W_Path As String = pPath.Substring(pPath.LastIndexOf("\") + 1)
+        Dim W_Path As String = pPath.Substring(pPath.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
 
         ' The name must contain a dot. Otherwise LastIndexOf returns -1 and Substring throws.
         If bDelExtSW Then Return W_Path.Substring(0, W_Path.LastIndexOf("."))
