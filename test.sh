@@ -6,7 +6,7 @@ export MONO_IOMAP=all ODBCSYSINI=$PWD/app/odbc
 bash build.sh || exit 1
 out=$(mktemp)
 runner="$(dotnet nuget locals global-packages -l | sed "s/^global-packages: //")/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-mono "$runner" apptest/bin/JpcoTests.dll -parallel none -noshadow 2>&1 | tee "$out"
+timeout 2400 mono "$runner" apptest/bin/JpcoTests.dll -parallel none -noshadow 2>&1 | tee "$out"
 rc=$?
 total=$(grep -oP 'Total: \K[0-9]+' "$out" | tail -1)
 failed=$(grep -oP 'Failed: \K[0-9]+' "$out" | tail -1)
