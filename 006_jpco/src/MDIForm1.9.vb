@@ -564,6 +564,8 @@ Partial Public Class MDIForm1
         Select Case pType
             Case 2
                 Call setSpanBtn(btn, cObject.getRoomSpan())
+                ' An opened plan keeps no distance of its own; it has the default one.
+                If cObject.getRoomDist() = 0 Then cObject.setRoomDist(iniRoomDist)
                 selLenList.Text = cObject.getRoomDist()
                 boxGrid.Visible = True
                 cObject.iWallWidth = WALL_WIDTH

@@ -246,7 +246,7 @@ Partial Public Class SuperLinks
                     Dim cid As Integer = getChildId()
                     ' The child id prefix gives each child window its own file name for the same
                     ' picture.
-                    CurDef.Def(30, CurCtr) = RootPath & "\Temp\" & cid.ToString & "_" & Mid(CurDef.Def(30, CurCtr), getFN + 1) 'Param30 
+                    CurDef.Def(30, CurCtr) = IO.Path.Combine(RootPath, "Temp", cid.ToString & "_" & Mid(CurDef.Def(30, CurCtr), getFN + 1)) 'Param30 
                     On Error Resume Next
                     ' Any earlier copy is deleted first. A missing file is ignored under Resume
                     ' Next.

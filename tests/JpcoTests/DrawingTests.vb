@@ -4,6 +4,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports jp.co
+Imports jp.co.act.common
 
 ' Drawings from the main window: new, open, save, close; the mouse, edit, undo, zoom and grid on the canvas.
 Public Class DrawingTests
@@ -23,29 +24,13 @@ Public Class DrawingTests
         Return Path.Combine(dir, "plan.rom")
     End Function
 
-    ' A modal dialog or MsgBox would block the test: a timer, which runs inside the modal loop, hands the first
-    ' shown form that pWhich accepts to pAct (every such form while it runs, with pAll).
-    Private Shared Function Answer(ByVal pWhich As Func(Of Form, Boolean), ByVal pAct As Action(Of Form), Optional ByVal pAll As Boolean = False) As Timer
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms
-                                    If f.Visible AndAlso pWhich(f) Then
-                                        If Not pAll Then tm.Stop()
-                                        pAct(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
-
     Private Shared Function IsMsgBox(ByVal f As Form) As Boolean
         Return f.GetType().Name = "MessageBoxForm"
     End Function
 
+    ' Mono's file dialogs (OpenFileDialog, SaveFileDialog) show this form.
     Private Shared Function IsFileDialog(ByVal f As Form) As Boolean
-        Return TypeOf f.Tag Is FileDialog OrElse f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm"
+        Return f.GetType().Name = "DialogForm"
     End Function
 
     ' Types pPath into the file name box of Mono's file dialog and presses Open or Save.
@@ -79,6 +64,13 @@ Public Class DrawingTests
         Return w.getScrPosFromDef_Y(c, c.Zoom, v)
     End Function
 
+    ' Opens pFile as a drop does (its type from its extension) and lets the canvas paint, which maps its parts for
+    ' the mouse.
+    Private Shared Sub Open(ByVal w As MDIForm1, ByVal pFile As String)
+        w.openCanbus(pFile, -1, "")
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function Canvas(ByVal w As MDIForm1) As MainCanbus
         Return CType(w.chkOpenCanbus(), MainCanbus)
     End Function
@@ -103,9 +95,7 @@ Public Class DrawingTests
         Try
             pBody(w)
         Finally
-            Dim tm As Timer = Answer(AddressOf IsMsgBox, Sub(f) f.DialogResult = DialogResult.Yes, True)
-            w.Close()
-            tm.Stop()
+            Modal.Answering(Sub() w.Close(), Sub(f) If IsMsgBox(f) Then Modal.Yes(f))
             [global].DrawSW = False : [global].DrawParts = "" : [global].bInpRenzoku = False : [global].RotateSW = False
         End Try
     End Sub
@@ -135,15 +125,11 @@ Public Class DrawingTests
                 If j = 30 AndAlso CStr(a.Def(0, ia(k))).EndsWith("PI") Then
                     Assert.Equal(File.ReadAllBytes(CStr(a.Def(30, ia(k)))), File.ReadAllBytes(CStr(b.Def(30, ib(k)))))
                 Else
-                    Assert.True(CStr(NVL(a.Def(j, ia(k)), "")) = CStr(NVL(b.Def(j, ib(k)), "")), "part " & k & " field " & j)
+                    Assert.True(CStr(COM_FUNC.NVL(a.Def(j, ia(k)), "")) = CStr(COM_FUNC.NVL(b.Def(j, ib(k)), "")), "part " & k & " field " & j)
                 End If
             Next
         Next
     End Sub
-
-    Private Shared Function NVL(ByVal v As Object, ByVal d As Object) As Object
-        Return If(v Is Nothing OrElse TypeOf v Is DBNull, d, v)
-    End Function
 
     ' Job 11: new flyer (template or blank sheet through dlgOpen), room plan (setGrid first) and map; five canvases.
     <Fact>
@@ -156,44 +142,54 @@ Public Class DrawingTests
                          Assert.Equal(3, Canvas(w).G_CurCbus)
 
                          Dim offered As String = ""
-                         Answer(Function(f) TypeOf f Is setGrid, Sub(f)
-                                                                    Dim g As setGrid = CType(f, setGrid)
-                                                                    offered = g.getSpan() & "/" & g.selLen.Value
-                                                                    g.span4.PerformClick()
-                                                                    g.selLen.Value = 910
-                                                                    g.btnOk.PerformClick()
-                                                                End Sub)
-                         w.newOpenRoom.PerformClick()
+                         Modal.Answering(Sub() w.newOpenRoom.PerformClick(),
+                                         Sub(f)
+                                             If Not TypeOf f Is setGrid Then Return
+                                             Dim g As setGrid = CType(f, setGrid)
+                                             offered = g.getSpan() & "/" & g.selLen.Value
+                                             g.span4.PerformClick()
+                                             g.selLen.Value = 910
+                                             g.btnOk.PerformClick()
+                                         End Sub)
                          Assert.Equal("6/900", offered)     ' config.xml: GRIDCOUNTROOM 6, GRIDROOMDIST 900
                          Assert.Equal(2, Canvas(w).G_CurCbus)
                          Assert.Equal(4, Canvas(w).getRoomSpan())
                          Assert.Equal(910, Canvas(w).getRoomDist())
 
-                         Answer(Function(f) TypeOf f Is dlgOpen, Sub(f) CType(f, dlgOpen).btnOpen.PerformClick())
-                         w.mnuNewZumen.PerformClick()
+                         Dim listed As String = ""
+                         Modal.Answering(Sub() w.mnuNewZumen.PerformClick(),
+                                         Sub(f)
+                                             If Not TypeOf f Is dlgOpen Then Return
+                                             Dim d As dlgOpen = CType(f, dlgOpen)
+                                             listed = d.KindList.Text & "/" & d.lblSumName1.Text & "/" & (d.lblSum1.Image IsNot Nothing)
+                                             d.btnOpen.PerformClick()           ' the template shown first, selected
+                                         End Sub)
+                         Assert.Equal("賃貸/見本/True", listed)
                          Dim flyer As MainCanbus = Canvas(w)
                          Assert.Equal(1, flyer.G_CurCbus)
                          Assert.Equal("", flyer._fileName)
                          Assert.Equal(PlanTypes.Length, Parts(flyer))
 
-                         Answer(Function(f) TypeOf f Is dlgOpen, Sub(f)
-                                                                    CType(f, dlgOpen).selOff.Checked = True
-                                                                    CType(f, dlgOpen).btnOpen.PerformClick()
-                                                                End Sub)
-                         w.newOpenZumen.PerformClick()
+                         Modal.Answering(Sub() w.newOpenZumen.PerformClick(),
+                                         Sub(f)
+                                             If Not TypeOf f Is dlgOpen Then Return
+                                             CType(f, dlgOpen).selOff.Checked = True        ' 白紙から作成
+                                             CType(f, dlgOpen).btnOpen.PerformClick()
+                                         End Sub)
                          Assert.NotSame(flyer, Canvas(w))
                          Assert.Equal(1, Canvas(w).G_CurCbus)
                          Assert.Equal(1, Parts(Canvas(w)))
 
                          w.newOpenMap.PerformClick()
                          Assert.Equal(5, w.getChildCount())
-                         Dim refused As Boolean = False
-                         Answer(AddressOf IsMsgBox, Sub(f)
-                                                        refused = True
-                                                        f.DialogResult = DialogResult.OK
-                                                    End Sub)
-                         w.mnuNewMap.PerformClick()
-                         Assert.True(refused)
+                         Dim refused As String = ""
+                         Modal.Answering(Sub() w.mnuNewMap.PerformClick(),
+                                         Sub(f)
+                                             If Not IsMsgBox(f) Then Return
+                                             refused = Modal.MessageText(f)
+                                             Modal.Yes(f)
+                                         End Sub)
+                         Assert.Equal("これ以上開けません", refused)
                          Assert.Equal(5, w.getChildCount())
                      End Sub)
         Finally
@@ -206,12 +202,12 @@ Public Class DrawingTests
     Public Sub OpensADrawingByMenuAndByDrop()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     Answer(AddressOf IsFileDialog, Sub(d) ChooseFile(d, f))
-                     w.mnuOpenRoom.PerformClick()
+                     Modal.Answering(Sub() w.mnuOpenRoom.PerformClick(), Sub(d) If IsFileDialog(d) Then ChooseFile(d, f))
                      Dim c As MainCanbus = Canvas(w)
                      Assert.Equal(f, c._fileName)
                      Assert.Equal("plan", c.Text)
                      Assert.Equal(2, c.G_CurCbus)
+                     Assert.Equal(900, c.getRoomDist())      ' a plan holds no grid distance: config.xml's
                      AssertPlan(c)
 
                      Raise(w, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {f}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
@@ -227,32 +223,25 @@ Public Class DrawingTests
         Dim f As String = CopyOfPlan()
         Dim f2 As String = Path.Combine(Path.GetDirectoryName(f), "写し")
         WithMain(Sub(w)
-                     w.openCanbus(f, -1, "")
+                     Open(w, f)
                      Drag(w, Canvas(w), 720, 552, 720, 612)  ' the line moves down 60 units
-                     Dim saved As Integer = 0
-                     Answer(AddressOf IsMsgBox, Sub(m)
-                                                    saved += 1
-                                                    m.DialogResult = DialogResult.OK
-                                                End Sub)
-                     w.saveFile.PerformClick()               ' tool bar 保存する → ファイル: the canvas has its file, no dialog
-                     Assert.Equal(1, saved)
-                     w.openCanbus(f, -1, "")
+                     Dim said As New List(Of String)
+                     Dim answer As Action(Of Form) = Sub(d)
+                                                         If IsFileDialog(d) Then ChooseFile(d, f2)
+                                                         If IsMsgBox(d) Then said.Add(Modal.MessageText(d)) : Modal.Yes(d)
+                                                     End Sub
+                     Modal.Answering(Sub() w.saveFile.PerformClick(), answer)   ' tool bar 保存する → ファイル: no dialog, the canvas has its file
+                     Assert.Equal({"保存しました。"}, said)
+                     Open(w, f)
                      Dim c As MainCanbus = Canvas(w)
                      Assert.Equal("636,612,804,612", Corners(c, LINE))
                      Assert.Equal("テスト文字", c.Def(36, TEXT))
 
-                     Answer(AddressOf IsFileDialog, Sub(d)
-                                                        Answer(AddressOf IsMsgBox, Sub(m)
-                                                                                       saved += 1
-                                                                                       m.DialogResult = DialogResult.OK
-                                                                                   End Sub)
-                                                        ChooseFile(d, f2)
-                                                    End Sub)
-                     w.mnuSaveAs.PerformClick()
-                     Assert.Equal(2, saved)
+                     Modal.Answering(Sub() w.mnuSaveAs.PerformClick(), answer)
+                     Assert.Equal(2, said.Count)
                      Assert.Equal(f2 & ".rom", c._fileName)  ' the canvas type's extension is added
                      Assert.Equal("写し", c.Text)
-                     w.openCanbus(f2 & ".rom", -1, "")
+                     Open(w, f2 & ".rom")
                      AssertSameDrawing(c, Canvas(w))
                  End Sub)
     End Sub
@@ -262,20 +251,16 @@ Public Class DrawingTests
     Public Sub CloseAsksFirst()
         WithMain(Sub(w)
                      w.mnuNewMap.PerformClick()
-                     Dim asked As Integer = 0
-                     Answer(AddressOf IsMsgBox, Sub(m)
-                                                    asked += 1
-                                                    m.DialogResult = DialogResult.No
-                                                End Sub)
-                     w.mnuClose.PerformClick()
-                     Assert.Equal(1, asked)
+                     Dim asked As String = ""
+                     Modal.Answering(Sub() w.mnuClose.PerformClick(),
+                                     Sub(m)
+                                         If Not IsMsgBox(m) Then Return
+                                         asked = Modal.MessageText(m)
+                                         m.DialogResult = DialogResult.No
+                                     End Sub)
+                     Assert.StartsWith("保存を確認してください。", asked)
                      Assert.Equal(1, w.getChildCount())
-                     Answer(AddressOf IsMsgBox, Sub(m)
-                                                    asked += 1
-                                                    m.DialogResult = DialogResult.Yes
-                                                End Sub)
-                     w.mnuClose.PerformClick()
-                     Assert.Equal(2, asked)
+                     Modal.Answering(Sub() w.mnuClose.PerformClick(), Sub(m) If IsMsgBox(m) Then Modal.Yes(m))
                      Assert.Equal(0, w.getChildCount())
                      Assert.False(w.mnuClose.Enabled)
                  End Sub)
@@ -286,7 +271,7 @@ Public Class DrawingTests
     Public Sub MouseSelectsMovesResizesAndTurnsParts()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     w.openCanbus(f, -1, "")
+                     Open(w, f)
                      Dim c As MainCanbus = Canvas(w)
                      ' A room plan snaps to 72 / 6 = 12 units.
                      Drag(w, c, 720, 552, 770, 585)
@@ -326,7 +311,7 @@ Public Class DrawingTests
     Public Sub CutCopyPasteAndDelete()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     w.openCanbus(f, -1, "")
+                     Open(w, f)
                      Dim c As MainCanbus = Canvas(w)
                      Drag(w, c, 720, 552, 720, 552)
                      w.mnuCopy.PerformClick()
@@ -357,7 +342,7 @@ Public Class DrawingTests
     Public Sub UndoAndRedoKeepTenStates()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     w.openCanbus(f, -1, "")
+                     Open(w, f)
                      Dim c As MainCanbus = Canvas(w)
                      Drag(w, c, 720, 552, 720, 552)
                      For i As Integer = 1 To 12
@@ -383,7 +368,7 @@ Public Class DrawingTests
     Public Sub AnEditAfterUndoIsUndoneToo()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     w.openCanbus(f, -1, "")
+                     Open(w, f)
                      Dim c As MainCanbus = Canvas(w)
                      Drag(w, c, 720, 552, 720, 600)
                      w.mnuUndo.PerformClick()
@@ -401,7 +386,7 @@ Public Class DrawingTests
     Public Sub GridSnapSpanAndZoom()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     w.openCanbus(f, -1, "")
+                     Open(w, f)
                      Dim c As MainCanbus = Canvas(w)
                      Dim grid As Boolean = c.PaperInfo.bGridSW
                      w.mnuGrid.PerformClick()
@@ -416,16 +401,17 @@ Public Class DrawingTests
                      w.span4.PerformClick()                  ' snap on, in steps of 72 / 4 = 18 units
                      Assert.Equal(4, c.getRoomSpan())
                      Drag(w, c, 725, 552, 735, 552)
-                     Assert.Equal("659,552,827,552", Corners(c, LINE))
+                     Assert.Equal("666,558,834,558", Corners(c, LINE))   ' and lands on that grid
                      w.selLenList.Text = "910"
                      Raise(w.selLenList, "OnLostFocus", EventArgs.Empty)
                      Assert.Equal(910, c.getRoomDist())
 
-                     Answer(Function(d) TypeOf d Is setZoom, Sub(d)
-                                                                CType(d, setZoom).sel200.Checked = True
-                                                                CType(d, setZoom).btnOk.PerformClick()
-                                                            End Sub)
-                     w.mnuZoom.PerformClick()
+                     Modal.Answering(Sub() w.mnuZoom.PerformClick(),
+                                     Sub(d)
+                                         If Not TypeOf d Is setZoom Then Return
+                                         CType(d, setZoom).sel200.Checked = True
+                                         CType(d, setZoom).btnOk.PerformClick()
+                                     End Sub)
                      Assert.Equal(2.0F, c.Zoom)
                      Assert.Equal("ズーム：200%", w.StatusBar.Panels(0).Text)
                      w.zoomDown.PerformClick()
