@@ -452,7 +452,7 @@ Partial Public Class MDIForm1
         PaperInfo.fGridSpan = jp.co.act.common.COM_FUNC.NVL(objCOM_INI.getTextNode("SETTING", "GRIDSPAN"), 9)
         PaperInfo.iGridGroupCnt = jp.co.act.common.COM_FUNC.NVL(objCOM_INI.getTextNode("SETTING", "GRIDCOUNT"), 5)
         PaperInfo.iGridGroupCntRoom = jp.co.act.common.COM_FUNC.NVL(objCOM_INI.getTextNode("SETTING", "GRIDCOUNTROOM"), 6)
-        ' Every new canvas and the settings saved on exit start from the shared paper settings.
+        ' New canvases start from these paper settings, and the exit saves them.
         [global].PaperInfo = PaperInfo
         iniRoomDist = jp.co.act.common.COM_FUNC.NVL(objCOM_INI.getTextNode("SYS", "GRIDROOMDIST"), 900)
         ' An explicit 0 in the ini is also replaced with 900, not only a missing value.
