@@ -338,6 +338,7 @@ Public Class setEnv
         selTextureName.Text = envTexture
         If envTexture.Length > 0 Then
             If IO.File.Exists(sPath & "\" & envTexture) Then
+                ' Read as bytes: GDI+ under Mono does not take the backslash path that the file calls do.
                 pImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sPath & "\" & envTexture)))
                 g.DrawImage(pImage, rect)
             End If
