@@ -1,8 +1,6 @@
 Option Strict Off
 Imports System.Data.SqlClient
-Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 Imports System.Windows.Forms
 Imports Xunit
 Imports jp.co
@@ -24,16 +22,14 @@ End Class
 ' python3 stubs/sqlserver/sqlserver.py (its TA_担当者情報 gives staff T001 authority 1).
 Public Class FlyerModeTests
     Implements IDisposable
-    ' The program's binary files are in the code page of the Japanese system it runs on.
-    Private Shared ReadOnly sjis As Text.Encoding = Text.Encoding.GetEncoding(932)
-    Private ReadOnly culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+    ' The program's drawing files are in the system's code page (stubs/VBFileSystem).
+    Private Shared ReadOnly ansi As Text.Encoding = Text.Encoding.Default
     Private ReadOnly colChin() As String = [global].DBColChin, colComp() As String = [global].DBColComp
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "jpco-flyer-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly shown As New List(Of String)
     Private w As FlyerWindow
 
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("ja-JP")
         Directory.CreateDirectory(Path.Combine(dir, "sl_csv"))
         File.WriteAllLines(Path.Combine(dir, "DbLan.ini"), {"127.0.0.1", "T001", "", ""})
         File.WriteAllLines(Path.Combine(dir, "DBN.ini"), {"ICanSQL"})
@@ -46,7 +42,6 @@ Public Class FlyerModeTests
             f.Dispose()
         Next
         w.Close()
-        Thread.CurrentThread.CurrentCulture = culture
         [global].DANGOMODE = "CMEIJIN" : [global].DBColChin = colChin : [global].DBColComp = colComp
         Directory.Delete(dir, True)
     End Sub
@@ -54,8 +49,8 @@ Public Class FlyerModeTests
     ' A flyer (or template) of the program's 60-field records: paper, and texts bound to the CSV's
     ' 物件名称 and 賃料 (its first room) and 商号 (the company).
     Private Shared Sub WriteFlyer(ByVal p As String)
-        File.WriteAllLines(p, {"Ver3.0", Rec(0, "  SZ", 1, "A4", 2, "R", 3, 10, 4, 10, 5, 10, 6, 10, 10, True, 11, True),
-            Bound(100, "物件", "賃貸", "物件名称"), Bound(200, "賃料", "賃貸", "賃料"), Bound(300, "商号", "自社", "商号")}, sjis)
+        File.WriteAllBytes(p, ansi.GetBytes(String.Join(vbCrLf, {"Ver3.0", Rec(0, "  SZ", 1, "A4", 2, "R", 3, 10, 4, 10, 5, 10, 6, 10, 10, True, 11, True),
+            Bound(100, "物件", "賃貸", "物件名称"), Bound(200, "賃料", "賃貸", "賃料"), Bound(300, "商号", "自社", "商号"), ""})))
     End Sub
 
     ' A text box 200 x 30 at (100, y) bound to a column of a CSV line.
@@ -123,7 +118,7 @@ Public Class FlyerModeTests
         Assert.True(w.chkSellatraModeUpdate())
         Dim saved As String = Directory.GetFiles(dir, "flyer@*.zmn").Single()
         Assert.Matches("flyer@\d{6}\.zmn$", saved)
-        Assert.Contains("Maison Aoba", File.ReadAllText(saved, sjis))
+        Assert.Contains("Maison Aoba", File.ReadAllText(saved, ansi))
 
         Using cn As New SqlConnection("Server=127.0.0.1;Database=ICanSQL;Uid=test;Pwd=test"), cmd As SqlCommand = cn.CreateCommand()
             cn.Open()
@@ -146,7 +141,7 @@ Public Class FlyerModeTests
         Assert.Equal("92000", Field(c, "賃料"))
         Modal.Answering(Sub() w.mnuSave.PerformClick(), AddressOf Answer)
         Assert.Equal({"保存しました。"}, shown)
-        Assert.Contains("Maison Kaede", File.ReadAllText(target, sjis))
+        Assert.Contains("Maison Kaede", File.ReadAllText(target, ansi))
         Assert.Single(Directory.GetFiles(dir, "*.zmn"))
     End Sub
 End Class
