@@ -2,8 +2,13 @@
 # Builds everything and runs every test under Mono; the last line is "N passed, N failed".
 set -o pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all ODBCSYSINI=$PWD/app/odbc
+export MONO_IOMAP=all ODBCSYSINI=$PWD/app/odbc LANG=${LANG:-C.UTF-8}
 bash build.sh || exit 1
+# the SQL Server stand-in that the command-line flyer mode logs to
+python3 stubs/sqlserver/sqlserver.py > /dev/null 2>&1 &
+sqlserver=$!
+trap 'kill $sqlserver 2>/dev/null' EXIT
+sleep 1
 out=$(mktemp)
 runner="$(dotnet nuget locals global-packages -l | sed "s/^global-packages: //")/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 timeout 2400 mono "$runner" apptest/bin/JpcoTests.dll -parallel none -noshadow 2>&1 | tee "$out"
