@@ -540,8 +540,6 @@ Partial Public Class MDIForm1
         '================
 
         PaperInfo.bPicSW = False
-        ' This form's PaperInfo shadows the shared one; new canvases and the page setup take the shared one.
-        [global].PaperInfo = PaperInfo
         bColor = False
         bInpRenzoku = False
 
