@@ -33,20 +33,8 @@ Public Class DrawingTests
         Return f.GetType().Name = "DialogForm"
     End Function
 
-    ' Types pPath into the file name box of Mono's file dialog and presses Open or Save.
-    Private Shared Sub ChooseFile(ByVal f As Form, ByVal pPath As String)
-        f.Controls.OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = pPath
-        CType(f.AcceptButton, Button).PerformClick()
-    End Sub
-
-    ' Raises a protected On* event method of a control, as the system would.
-    Private Shared Sub Raise(ByVal c As Control, ByVal pMethod As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(pMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(c, New Object() {e})
-        Application.DoEvents()
-    End Sub
-
     Private Shared Sub Mouse(ByVal c As Control, ByVal pWhat As String, ByVal x As Single, ByVal y As Single, Optional ByVal b As MouseButtons = MouseButtons.Left, Optional ByVal pClicks As Integer = 1)
-        Raise(c, "OnMouse" & pWhat, New MouseEventArgs(b, pClicks, CInt(x), CInt(y), 0))
+        Modal.Raise(c, "OnMouse" & pWhat, New MouseEventArgs(b, pClicks, CInt(x), CInt(y), 0))
     End Sub
 
     ' A press, a move and a release with the left button, in canvas units.
@@ -202,7 +190,7 @@ Public Class DrawingTests
     Public Sub OpensADrawingByMenuAndByDrop()
         Dim f As String = CopyOfPlan()
         WithMain(Sub(w)
-                     Modal.Answering(Sub() w.mnuOpenRoom.PerformClick(), Sub(d) If IsFileDialog(d) Then ChooseFile(d, f))
+                     Modal.Answering(Sub() w.mnuOpenRoom.PerformClick(), Sub(d) If IsFileDialog(d) Then Modal.ChooseFile(d, f))
                      Dim c As MainCanbus = Canvas(w)
                      Assert.Equal(f, c._fileName)
                      Assert.Equal("plan", c.Text)
@@ -210,7 +198,7 @@ Public Class DrawingTests
                      Assert.Equal(900, c.getRoomDist())      ' a plan holds no grid distance: config.xml's
                      AssertPlan(c)
 
-                     Raise(w, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {f}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                     Modal.Raise(w, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {f}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                      Assert.NotSame(c, Canvas(w))
                      Assert.Equal(2, w.getChildCount())
                      AssertPlan(Canvas(w))
@@ -227,7 +215,7 @@ Public Class DrawingTests
                      Drag(w, Canvas(w), 720, 552, 720, 612)  ' the line moves down 60 units
                      Dim said As New List(Of String)
                      Dim answer As Action(Of Form) = Sub(d)
-                                                         If IsFileDialog(d) Then ChooseFile(d, f2)
+                                                         If IsFileDialog(d) Then Modal.ChooseFile(d, f2)
                                                          If IsMsgBox(d) Then said.Add(Modal.MessageText(d)) : Modal.Yes(d)
                                                      End Sub
                      Modal.Answering(Sub() w.saveFile.PerformClick(), answer)   ' tool bar 保存する → ファイル: no dialog, the canvas has its file
@@ -301,7 +289,7 @@ Public Class DrawingTests
                      Assert.Equal("672,588,912,588", Corners(c, LINE))
 
                      w.StatusBarSize.Text = "幅"
-                     Raise(c, "OnMouseLeave", EventArgs.Empty)
+                     Modal.Raise(c, "OnMouseLeave", EventArgs.Empty)
                      Assert.Equal("", w.StatusBarSize.Text)
                  End Sub)
     End Sub
@@ -331,8 +319,8 @@ Public Class DrawingTests
 
                      Drag(w, c, 670, 718, 670, 718)
                      Assert.Equal({TEXT}, Selected(c))
-                     Raise(c, "OnKeyDown", New KeyEventArgs(Keys.Delete))
-                     Raise(c, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+                     Modal.Raise(c, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                     Modal.Raise(c, "OnKeyUp", New KeyEventArgs(Keys.Delete))
                      Assert.Null(c.Def(0, TEXT))
                  End Sub)
     End Sub
@@ -403,7 +391,7 @@ Public Class DrawingTests
                      Drag(w, c, 725, 552, 735, 552)
                      Assert.Equal("666,558,834,558", Corners(c, LINE))   ' and lands on that grid
                      w.selLenList.Text = "910"
-                     Raise(w.selLenList, "OnLostFocus", EventArgs.Empty)
+                     Modal.Raise(w.selLenList, "OnLostFocus", EventArgs.Empty)
                      Assert.Equal(910, c.getRoomDist())
 
                      Modal.Answering(Sub() w.mnuZoom.PerformClick(),

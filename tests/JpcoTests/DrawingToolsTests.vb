@@ -24,13 +24,8 @@ Public Class DrawingToolsTests
         Return CInt(w.getScrPosFromDef_Y(c, c.Zoom, v))
     End Function
 
-    Private Shared Sub Raise(ByVal target As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {e})
-        Application.DoEvents()
-    End Sub
-
     Private Sub Mouse(ByVal what As String, ByVal px As Single, ByVal py As Single)
-        Raise(c, "OnMouse" & what, New MouseEventArgs(MouseButtons.Left, 1, X(px), Y(py), 0))
+        Modal.Raise(c, "OnMouse" & what, New MouseEventArgs(MouseButtons.Left, 1, X(px), Y(py), 0))
     End Sub
 
     Private Sub Click(ByVal px As Single, ByVal py As Single)
@@ -46,7 +41,7 @@ Public Class DrawingToolsTests
         For i = 0 To pts.Length - 1 Step 2
             Click(pts(i), pts(i + 1))
         Next
-        Raise(c, "OnDoubleClick", EventArgs.Empty)
+        Modal.Raise(c, "OnDoubleClick", EventArgs.Empty)
     End Sub
 
     ' The part types of the canvas in table order, spaces shown as "_".
@@ -91,12 +86,6 @@ Public Class DrawingToolsTests
     Private Sub Finish()
         Modal.Answering(Sub() w.Close(), AddressOf Modal.Yes)
         [global].DrawSW = False : [global].DrawParts = ""
-    End Sub
-
-    ' Mono's file dialog: the file name box takes pFile and Open or Save is pressed.
-    Private Shared Sub FileAnswer(ByVal f As Form, ByVal pFile As String)
-        f.Controls.OfType(Of ComboBox)().First(Function(b) b.GetType() Is GetType(ComboBox) AndAlso b.DropDownStyle = ComboBoxStyle.DropDown).Text = pFile
-        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
 
     Private Function PartsPicture() As PictureBox
@@ -206,12 +195,12 @@ Public Class DrawingToolsTests
             Click(144, 144)
             w.selTop2.PerformClick() : w.selTop2_2.PerformClick()
             Dim picker = Application.OpenForms.OfType(Of selTg)().Last()
-            Raise(picker.Controls("2"), "OnClick", EventArgs.Empty)
+            Modal.Raise(picker.Controls("2"), "OnClick", EventArgs.Empty)
             Assert.Equal(2, [global].TGNo)
             Click(600, 300)
             picker.btnClose.PerformClick()
             w.selTop3.PerformClick() : w.selTop3_1.PerformClick()
-            Raise(PartsPicture(), "OnClick", EventArgs.Empty)
+            Modal.Raise(PartsPicture(), "OnClick", EventArgs.Empty)
             Click(696, 600)
             w.selBase2.PerformClick() : w.selBase2_1.PerformClick()
             w.lstParts.SelectedIndex = 0
@@ -265,9 +254,9 @@ Public Class DrawingToolsTests
             w.saveDefFile(c, c.DefNo, c.Def, plan)
             NewCanvas(w.mnuNewZumen)
             Assert.Equal(1, c.G_CurCbus)
-            Modal.Answering(Sub() w.mnuInsPic.PerformClick(), Sub(f) FileAnswer(f, pic))
+            Modal.Answering(Sub() w.mnuInsPic.PerformClick(), Sub(f) Modal.ChooseFile(f, pic))
             Drag(100, 100, 400, 300)
-            Modal.Answering(Sub() w.mnuInsRoom.PerformClick(), Sub(f) FileAnswer(f, plan))
+            Modal.Answering(Sub() w.mnuInsRoom.PerformClick(), Sub(f) Modal.ChooseFile(f, plan))
             Drag(500, 100, 800, 300)
             Assert.Equal("__SZ __PI __RM __XY XYHD XYHD XYHD XYHD XYTX", Types())
             Dim tmp = CStr(c.Def(30, 1))
@@ -297,7 +286,7 @@ Public Class DrawingToolsTests
                                     CType(f, selUnderPic).selFile.Checked = True
                                     CType(f, selUnderPic).btnOk.PerformClick()
                                 Else
-                                    FileAnswer(f, pic)
+                                    Modal.ChooseFile(f, pic)
                                 End If
                             End Sub)
             Assert.Equal("UP", [global].DrawParts)
@@ -389,8 +378,8 @@ Public Class DrawingToolsTests
             ' A click in the middle of the text selects it.
             Dim tx = CInt(w.getScrPosFromDef_X(c, c.Zoom, (CSng(c.Def(3, 2)) + CSng(c.Def(5, 2))) / 2))
             Dim ty = CInt(w.getScrPosFromDef_Y(c, c.Zoom, (CSng(c.Def(4, 2)) + CSng(c.Def(6, 2))) / 2))
-            Raise(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, tx, ty, 0))
-            Raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, tx, ty, 0))
+            Modal.Raise(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, tx, ty, 0))
+            Modal.Raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, tx, ty, 0))
             Assert.Equal({2}, Selected())
             Modal.Answering(Sub() w.mnuEditText.PerformClick(),
                             Sub(f)
@@ -422,7 +411,7 @@ Public Class DrawingToolsTests
             Assert.Equal("__TG __LI", Types())
             w.mnuDrawLine.PerformClick()
             Drag(CSng(c.Def(3, 0)), CSng(c.Def(4, 0)), CSng(c.Def(5, 0)), CSng(c.Def(6, 0)))
-            Modal.Answering(Sub() w.mnuSaveAs.PerformClick(), Sub(f) If f.GetType().Name = "DialogForm" Then FileAnswer(f, own) Else Modal.Yes(f))
+            Modal.Answering(Sub() w.mnuSaveAs.PerformClick(), Sub(f) If f.GetType().Name = "DialogForm" Then Modal.ChooseFile(f, own) Else Modal.Yes(f))
             Assert.True(File.Exists(own))
             NewCanvas(w.mnuNewRoom)
             w.selTop2.PerformClick() : w.selTop2_8.PerformClick()
@@ -444,7 +433,7 @@ Public Class DrawingToolsTests
             Dim size0 = CStr(picker.Controls("0").Tag)
             Assert.Equal("00072", size0.Substring(0, 5))
             Assert.Equal(size0.Substring(5, 5) & size0.Substring(0, 5), picker.Controls("2").Tag)
-            Raise(picker.Controls("2"), "OnClick", EventArgs.Empty)
+            Modal.Raise(picker.Controls("2"), "OnClick", EventArgs.Empty)
             Assert.Equal({CSng(size0.Substring(5, 5)), 72.0F}, {[global].sFileWidthX, [global].sFileWidthY})
             picker.btnClose.PerformClick()
             Assert.False([global].DrawSW)

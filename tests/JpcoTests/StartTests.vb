@@ -36,6 +36,18 @@ Public Module Modal
         f.Controls.OfType(Of Button)().First().PerformClick()
     End Sub
 
+    ' Types pPath into the file name box of Mono's file dialog and presses Open or Save.
+    Public Sub ChooseFile(ByVal f As Form, ByVal pPath As String)
+        f.Controls.OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = pPath
+        CType(f.AcceptButton, Button).PerformClick()
+    End Sub
+
+    ' Raises a protected On* event method of a control, as the system would.
+    Public Sub Raise(ByVal c As Control, ByVal pMethod As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(pMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(c, New Object() {e})
+        Application.DoEvents()
+    End Sub
+
     ' The text of a message box (Mono's message box form keeps it in msgbox_text).
     Public Function MessageText(ByVal f As Form) As String
         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)

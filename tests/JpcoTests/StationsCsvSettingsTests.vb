@@ -79,10 +79,7 @@ Public Class StationsCsvSettingsTests
     Private Shared Function FileName(ByVal path As String) As Func(Of Form, Boolean)
         Return Function(f)
                    If f.GetType().Name <> "DialogForm" Then Return False
-                   f.BeginInvoke(New MethodInvoker(Sub()
-                                                       f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                                                       f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                                                   End Sub))
+                   f.BeginInvoke(New MethodInvoker(Sub() Modal.ChooseFile(f, path)))
                    Return True
                End Function
     End Function
