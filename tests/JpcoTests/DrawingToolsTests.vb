@@ -243,8 +243,8 @@ Public Class DrawingToolsTests
     ' JPEG under Temp.
     <Fact>
     Public Sub InsertsPictureAndPlanIntoFlyer()
-        Dim pic = Path.Combine(Path.GetTempPath(), "i7_large.png")
-        Dim plan = Path.Combine(Path.GetTempPath(), "i7_plan.rom")
+        Dim pic = Modal.InOwnFolder("large.png")
+        Dim plan = Modal.InOwnFolder("plan.rom")
         Start(Function(m) m.mnuNewRoom)
         Using b As New Bitmap([global].ImageImportX + 200, [global].ImageImportY + 100)
             b.Save(pic, Imaging.ImageFormat.Png)
@@ -264,7 +264,7 @@ Public Class DrawingToolsTests
             Using img = Image.FromFile(tmp)
                 Assert.Equal(New Size([global].ImageImportX, [global].ImageImportY), img.Size)
             End Using
-            Assert.Equal(Path.GetTempPath().TrimEnd("/"c), [global].ImagePath)
+            Assert.Equal(Path.GetDirectoryName(pic), [global].ImagePath)
         Finally
             Finish()
             File.Delete(pic) : File.Delete(plan)
@@ -274,7 +274,7 @@ Public Class DrawingToolsTests
     ' Job 25: an underlay picture chosen through selUnderPic, placed by a drag, then deleted.
     <Fact>
     Public Sub InsertsAndDeletesUnderlay()
-        Dim pic = Path.Combine(Path.GetTempPath(), "i7_under.png")
+        Dim pic = Modal.InOwnFolder("under.png")
         Using b As New Bitmap(400, 300)
             b.Save(pic, Imaging.ImageFormat.Png)
         End Using

@@ -13,6 +13,7 @@ Friend Class Script
     Public ReadOnly Said As New List(Of String)
     Private WithEvents tmr As New Timer With {.Interval = 20}
     Private waiting As Boolean
+    Private answered As Form
     Private limit As Date
 
     Public Function [Then](ByVal name As String, ByVal act As Action(Of Form)) As Script
@@ -46,10 +47,13 @@ Friend Class Script
             If top.GetType().Name = "MessageBoxForm" Then top.DialogResult = DialogResult.Cancel Else top.Close()
             Exit Sub
         End If
+        ' A message box already answered runs its loop until its window is gone: the next step waits for that.
+        If answered IsNot Nothing AndAlso answered.IsHandleCreated Then Exit Sub
         If steps.Count = 0 OrElse top.GetType().Name <> steps.Peek().Item1 Then Exit Sub
         Dim s As Tuple(Of String, Action(Of Form)) = steps.Dequeue()
         If s.Item1 = "MessageBoxForm" Then
             Said.Add(CStr(top.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(top)))
+            answered = top
         End If
         waiting = True
         ' Acts outside the tick, so that a window the action opens gets its own ticks.

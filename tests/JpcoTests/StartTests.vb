@@ -14,13 +14,27 @@ Public Class MainWindow
 End Class
 
 ' Answers the modal windows that a job opens: each window that appears while the job runs is handed to answer.
+' A window that answer fails on, or that is still open after a minute, is closed, and the job fails naming it.
 Public Module Modal
     Public Sub Answering(ByVal job As Action, ByVal answer As Action(Of Form))
-        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
+        Dim seen As New HashSet(Of Form)(before)
+        Dim left As New List(Of String)
+        Dim started As Date = Now
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If f.Visible AndAlso seen.Add(f) Then answer(f)
+                                   If Not f.Visible Then Continue For
+                                   Try
+                                       If seen.Add(f) Then answer(f)
+                                   Catch ex As Exception
+                                       left.Add(f.GetType().Name & " """ & MessageText(f) & """: " & ex.Message)
+                                       f.Close()
+                                   End Try
+                                   If (Now - started).TotalSeconds > 60 AndAlso Not before.Contains(f) Then
+                                       left.Add(f.GetType().Name & " """ & MessageText(f) & """ left open")
+                                       f.Close()
+                                   End If
                                Next
                            End Sub
         t.Start()
@@ -29,6 +43,7 @@ Public Module Modal
         Finally
             t.Stop()
         End Try
+        If left.Count > 0 Then Throw New Xunit.Sdk.XunitException("Unanswered: " & String.Join("; ", left))
     End Sub
 
     ' Answers a message box with its first button (Yes, OK).
@@ -47,6 +62,11 @@ Public Module Modal
         GetType(Control).GetMethod(pMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(c, New Object() {e})
         Application.DoEvents()
     End Sub
+
+    ' A path for pName in a new folder of its own, so that a file dialog opened there lists only it.
+    Public Function InOwnFolder(ByVal pName As String) As String
+        Return Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N"))).FullName, pName)
+    End Function
 
     ' The text of a message box (Mono's message box form keeps it in msgbox_text).
     Public Function MessageText(ByVal f As Form) As String

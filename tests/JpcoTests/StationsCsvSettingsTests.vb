@@ -243,7 +243,7 @@ Public Class StationsCsvSettingsTests
 
     <Fact>
     Public Sub ExportsListingsInASavedLayout()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim csv As String = Modal.InOwnFolder("listings.csv")
         WithMainWindow(Sub(w)
                            Dim conn = UseNewDb()
                            AddListings(conn)
@@ -279,7 +279,7 @@ Public Class StationsCsvSettingsTests
 
     <Fact>
     Public Sub ImportsAnExportedFileBackToEqualRecords()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim csv As String = Modal.InOwnFolder("listings.csv")
         WithMainWindow(Sub(w)
                            Dim source = UseNewDb()
                            AddListings(source)
@@ -393,7 +393,7 @@ Public Class StationsCsvSettingsTests
     ' already committed, is deleted again, so nothing of the file stays.
     <Fact>
     Public Sub ABadRowTakesTheWholeImportBack()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim csv As String = Modal.InOwnFolder("listings.csv")
         File.WriteAllLines(csv, {"B-1,65000", "B-1,72000", "B-2,&H10"})
         Dim conn = UseNewDb()
         Dim frm As New frmInPutCsv("1", "")
