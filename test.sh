@@ -11,8 +11,10 @@ trap 'kill $sqlserver 2>/dev/null' EXIT
 sleep 1
 out=$(mktemp)
 runner="$(dotnet nuget locals global-packages -l | sed "s/^global-packages: //")/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-timeout 2400 mono "$runner" apptest/bin/JpcoTests.dll -parallel none -noshadow 2>&1 | tee "$out"
+# into a file, not a pipe: a program that a failed test leaves open would hold a pipe open
+timeout 2400 mono "$runner" apptest/bin/JpcoTests.dll -parallel none -noshadow > "$out" 2>&1
 rc=$?
+cat "$out"
 total=$(grep -oP 'Total: \K[0-9]+' "$out" | tail -1)
 failed=$(grep -oP 'Failed: \K[0-9]+' "$out" | tail -1)
 errors=$(grep -oP 'Errors: \K[0-9]+' "$out" | tail -1)
