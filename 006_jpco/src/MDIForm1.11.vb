@@ -629,6 +629,7 @@ Partial Class MDIForm1
         ' open.
         frmDlg.ShowInTaskbar = False
         frmDlg.ShowDialog(Me)
+        frmDlg.Dispose()
 
     End Sub
     Public Sub editCopy()

@@ -277,8 +277,9 @@ Partial Public Class MDIForm1
 
         ' The silhouette: every part of the canvas, drawn pale, over the area the parts cover.
         Dim wArea() As PointF = getDefArea(objCbus.Def, False, objCbus.getCanbusWidth, objCbus.getCanbusHeight)
-        Dim wWidth As Single = Math.Abs(wArea(1).X - wArea(0).X)
-        Dim wHeight As Single = Math.Abs(wArea(1).Y - wArea(0).Y)
+        ' With no part to cover, getDefArea's box stays inverted and the width negative.
+        Dim wWidth As Single = wArea(1).X - wArea(0).X
+        Dim wHeight As Single = wArea(1).Y - wArea(0).Y
         If UBound(objCbus.Def, 2) <= 0 Or wWidth <= 0 Or wHeight <= 0 Then
             MsgBox("シルエットにする部品がありません。", MsgBoxStyle.Exclamation, "下絵の挿入")
             Exit Sub
@@ -308,8 +309,8 @@ Partial Public Class MDIForm1
     ''' when it could not be written.
     ''' </summary>
     Private Function saveSilhouette(ByVal pObj As MainCanbus, ByVal pArea As PointF, ByVal pWidth As Single, ByVal pHeight As Single) As String
-        Dim sPath As String = RootPath & "\Temp"
-        Dim sFile As String = sPath & "\_underpic" & Format(Now, "yyyyMMddHHmmss") & ".png"
+        Dim sPath As String = IO.Path.Combine(RootPath, "Temp")
+        Dim sFile As String = IO.Path.Combine(sPath, "_underpic" & Format(Now, "yyyyMMddHHmmss") & ".png")
         Dim bmp As New Bitmap(CInt(Math.Ceiling(pWidth)) + 1, CInt(Math.Ceiling(pHeight)) + 1)
         Dim img As Image = bmp
         Dim pale As Bitmap = Nothing

@@ -254,10 +254,10 @@ Partial Public Class MDIForm1
 
                 On Error Resume Next
                 Err.Clear()
-                ' The older database is looked for in data\DB one level above the older bin
+                ' The older database is looked for in Data\DB one level above the older bin
                 ' folder. File.Copy without overwrite fails when Reg2 already exists or the source
                 ' is missing, and either failure falls back to copying Reg1.
-                File.Copy(Path.GetDirectoryName(objRootPath) & "\data\DB\SuperV3.mdb", Reg2)
+                File.Copy(Path.GetDirectoryName(objRootPath) & "\Data\DB\SuperV3.mdb", Reg2)
                 If Err.Number <> 0 Then
                     File.Copy(Reg1, Reg2)
                 Else

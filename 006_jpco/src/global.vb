@@ -736,11 +736,11 @@ Public Class [global]
 
     Public Shared rTest As Region
     ''' <summary>
-    ''' Four points, indexes 0–3. Likewise myColor has 17 entries and DfltColor has 49.
+    ''' Four points, indexes 0–3. Likewise myColor has 16 entries (C0-C15) and DfltColor has 49.
     ''' </summary>
     Public Shared FocusPoint(3) As Point
     Public Shared lstFont(0) As String
-    Public Shared myColor(16) As Int32
+    Public Shared myColor(15) As Int32
     Public Shared DfltColor(48) As Int32
 
     Public Shared DBColBai(0) As String

@@ -271,7 +271,8 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 25: an underlay picture chosen through selUnderPic, placed by a drag, then deleted.
+    ' Job 25: an underlay picture chosen through selUnderPic, placed by a drag, then deleted; the
+    ' plan's silhouette is refused while the plan has no parts, then made of a room under Temp.
     <Fact>
     Public Sub InsertsAndDeletesUnderlay()
         Dim pic = Modal.InOwnFolder("under.png")
@@ -297,6 +298,23 @@ Public Class DrawingToolsTests
             w.mnuEdtSitae.PerformClick()
             Assert.Equal("__SZ", Types())
             Assert.False(c.bUnderSW)
+            Dim message As String = Nothing
+            Dim silhouette = Sub(f As Form)
+                                 If TypeOf f Is selUnderPic Then
+                                     CType(f, selUnderPic).selRoom.Checked = True
+                                     CType(f, selUnderPic).btnOk.PerformClick()
+                                 Else
+                                     message = Modal.MessageText(f)
+                                     Modal.Yes(f)
+                                 End If
+                             End Sub
+            Modal.Answering(Sub() w.mnuInsSitae.PerformClick(), silhouette)
+            Assert.Equal("シルエットにする部品がありません。", message)
+            w.mnuDrawRect.PerformClick() : Drag(96, 96, 204, 204)
+            Modal.Answering(Sub() w.mnuInsSitae.PerformClick(), silhouette)
+            Assert.Equal("__SZ __RC __UP", Types())
+            Assert.Equal(Path.Combine([global].RootPath, "Temp"), Path.GetDirectoryName(c.Def(30, Last("UP"))))
+            Assert.True(File.Exists(c.Def(30, Last("UP"))))
         Finally
             Finish()
             File.Delete(pic)
@@ -330,7 +348,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 30: line, corner, fill (a texture from images\模様) and text dialogs on selected parts; the
+    ' Job 30: line, colour, corner, fill (a texture from images\模様) and text dialogs on selected parts; the
     ' text dialog's station picker fills the text.
     <Fact>
     Public Sub FormatsSelectedParts()
@@ -359,6 +377,8 @@ Public Class DrawingToolsTests
                                                                       End Sub)
             Assert.Equal(7, CInt(c.Def(18, 1)))
             Assert.Equal("2110", c.Def(17, 1))
+            Modal.Answering(Sub() w.mnuColorLine.PerformClick(), Sub(f) Modal.ChooseColor(f, Color.Red))
+            Assert.Equal({255, 0, 0}, {CInt(c.Def(22, 1)), CInt(c.Def(23, 1)), CInt(c.Def(24, 1))})
             Modal.Answering(Sub() w.mnuRound.PerformClick(), Sub(f)
                                                                       CType(f, setRoundInfo).rAll.Value = 10
                                                                       CType(f, setRoundInfo).btnOk.PerformClick()

@@ -24,13 +24,12 @@ Public Class FirstStartTests
         Dim ini As String = Path.Combine(TestDb.AppDir, "ini/config.xml"), config As String = File.ReadAllText(ini)
         Dim db As String = Path.Combine(TestDb.AppDir, "Data/DB/SuperV3.mdb"), drawing As String = Path.Combine(TestDb.AppDir, "Data/図面/旧図面.zmn")
         Directory.CreateDirectory(old & "/bin")
-        Directory.CreateDirectory(old & "/data/DB")
-        For Each d As String In {"図面", "間取図", "案内図", "部屋", "建具", "住宅設備"}
+        For Each d As String In {"DB", "図面", "間取図", "案内図", "部屋", "建具", "住宅設備"}
             Directory.CreateDirectory(old & "/Data/" & d)
         Next
         File.WriteAllText(old & "/Data/図面/旧図面.zmn", "Ver3.0")
-        File.Copy(Path.Combine(TestDb.AppDir, "Data/DB/SuperV3.3.mdb"), old & "/data/DB/SuperV3.mdb")
-        Using c As New OdbcConnection("Driver={Microsoft Access Driver (*.mdb)};DBQ=" & old & "/data/DB/SuperV3.mdb")
+        File.Copy(Path.Combine(TestDb.AppDir, "Data/DB/SuperV3.3.mdb"), old & "/Data/DB/SuperV3.mdb")
+        Using c As New OdbcConnection("Driver={Microsoft Access Driver (*.mdb)};DBQ=" & old & "/Data/DB/SuperV3.mdb")
             c.Open()
             Dim cmd As New OdbcCommand("INSERT INTO 売買_建物 (物件コード, 物件番号) VALUES (?, ?)", c)
             cmd.Parameters.AddWithValue("a", "B000000001")

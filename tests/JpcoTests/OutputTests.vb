@@ -119,6 +119,7 @@ Public Class OutputTests
     End Sub
 
     ' File → 用紙設定: B4 upright with a wider left margin; the canvas takes it, 規定値に登録 makes it the default.
+    ' The dialog is disposed when it closes: left to the finalizer, its Dispose ends the program.
     <Fact>
     Public Sub PageSetupChangesTheCanvas()
         Dim w As New MainWindow
@@ -143,6 +144,9 @@ Public Class OutputTests
         Dim deflt = [global].PaperInfo
         [global].PaperInfo = keep
         Try
+            Assert.True(d.IsDisposed)
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             Assert.Equal("B4", cb.PaperInfo.sSizeZumen)
             Assert.False(cb.PaperInfo.bOrient)
             Assert.Equal(960, cb.PaperInfo.iMaxWidth)
@@ -154,7 +158,6 @@ Public Class OutputTests
             Assert.Equal("B4", deflt.sSizeZumen)
             Assert.Equal(40, deflt.iMarginLeft)
         Finally
-            d.Dispose()
             cb.Dispose()
             w.Close()
         End Try

@@ -203,6 +203,36 @@ Public Class PropertyRecordsTests
         Assert.Equal(60.0, CDbl(Scalar("SELECT 建ぺい率 FROM 売買_建物 WHERE 物件コード = ?", "0000000001")))
         Assert.Equal(3980.0, CDbl(Scalar("SELECT 価格 FROM 売買_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
     End Sub
+    ' Jobs 35 and 38: a row with blank cells (a building without rooms, a room without its number
+    ' fields) opens from the list below a row that has them.
+    <Fact>
+    Public Sub RowsWithBlankCellsOpenFromTheLists()
+        Scalar("INSERT INTO 賃貸_建物 (物件コード, 物件名称) VALUES (?, ?)", "0000000001", "一号荘")
+        Scalar("INSERT INTO 賃貸_部屋 (物件コード, 枝番, 賃料, 間取部屋数) VALUES (?, 1, 65000, 2)", "0000000001")
+        Scalar("INSERT INTO 賃貸_建物 (物件コード, 物件名称) VALUES (?, ?)", "0000000002", "二号荘")
+        Scalar("INSERT INTO 売買_建物 (物件コード, 物件種類) VALUES (?, ?)", "0000000001", "売マンション")
+        Scalar("INSERT INTO 売買_部屋 (物件コード, 枝番, 価格, 間取１部屋数) VALUES (?, 1, 3980, 3)", "0000000001")
+        Scalar("INSERT INTO 売買_建物 (物件コード, 物件種類) VALUES (?, ?)", "0000000002", "売マンション")
+        Scalar("INSERT INTO 売買_部屋 (物件コード, 枝番, 物件名称) VALUES (?, 1, ?)", "0000000002", "二号室")
+        Dim mdi As New MDIForm1()
+        Dim opened As New List(Of String)
+        For Each list In {"Chintai", "Baibai"}
+            Dim view As String = "frm" & list & "View", form As String = If(list = "Chintai", "frmChintaiTatemono", "frmBaibaiHeya")
+            Dim s As New Script()
+            s.Then(view, Sub(f)
+                             CType(Script.Ctl(f, "DataGrid"), DataGrid).CurrentCell = New DataGridCell(1, 0)
+                             Script.Press(f, If(list = "Chintai", "butTatemono", "butHeya"))
+                         End Sub) _
+             .Then(form, Sub(f)
+                             opened.Add(Script.Ctl(f, "物件名称").Text)
+                             Script.Press(f, "butClosed")
+                         End Sub) _
+             .Then(view, Sub(f) Script.Press(f, "butClosed"))
+            Dim item As MenuItem = If(list = "Chintai", mdi.mnuChintai, mdi.mnuBaibai)
+            s.Run(Sub() item.PerformClick())
+        Next
+        Assert.Equal({"二号荘", "二号室"}, opened.ToArray())
+    End Sub
     ' Job 41: with no company yet the list opens the entry form by itself; the trade name is required,
     ' and a second company under the same member number gets the form's own message.
     <Fact>

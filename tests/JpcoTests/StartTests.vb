@@ -57,6 +57,14 @@ Public Module Modal
         CType(f.AcceptButton, Button).PerformClick()
     End Sub
 
+    ' Clicks the base colour pColor in Mono's colour dialog and presses OK.
+    Public Sub ChooseColor(ByVal f As Form, ByVal pColor As Color)
+        Dim base As Control = f.Controls.Cast(Of Control).First(Function(k) k.GetType().Name = "BaseColorControl")
+        Dim chip As Control = base.Controls.Cast(Of Control).First(Function(k) CType(k.GetType().GetProperty("InternalColor", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(k), Color).ToArgb() = pColor.ToArgb())
+        Raise(chip, "OnClick", EventArgs.Empty)
+        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+    End Sub
+
     ' Raises a protected On* event method of a control, as the system would.
     Public Sub Raise(ByVal c As Control, ByVal pMethod As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(pMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(c, New Object() {e})

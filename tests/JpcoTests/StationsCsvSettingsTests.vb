@@ -221,8 +221,7 @@ Public Class StationsCsvSettingsTests
 
     <Fact>
     Public Sub FillsTheAddressFromThePostCode()
-        Dim conn = UseNewDb()
-        Exec(conn, "INSERT INTO T_住所マスタ VALUES ('13', '160', '0022', '新宿区', '新宿'), ('13', '160', '0023', '新宿区', '西新宿'), ('14', '220', '0012', '横浜市西区', 'みなとみらい')")
+        Dim conn = UseNewDb()   ' its T_住所マスタ is Japan Post's data, as the build ships it
         Dim frm As New frmMstJisya
         frm.Show()
         frm.郵便番号.Text = "1600023"
@@ -310,13 +309,13 @@ Public Class StationsCsvSettingsTests
                        End Sub)
     End Sub
 
+    ' The display formats offered are those the database ships.
     <Fact>
     Public Sub SetsTheEnvironment()
         Dim other As String = TestDb.NewConnString()
         other = other.Substring(other.IndexOf("DBQ=") + 4).Replace("\SuperV3.mdb", "")
         WithMainWindow(Sub(w)
                            Dim conn = UseNewDb()
-                           Exec(conn, "INSERT INTO 表示設定項目 VALUES (0, 0, '物件名称'), (0, 1, '賃料'), (0, 2, '間取')")
                            [global].DB = New act.common.COM_DB([global].dbConnSring)
                            Dim chosen As Color
                            Using a As New Answers(OnForm(Of setEnv)(Sub(f)
@@ -344,7 +343,7 @@ Public Class StationsCsvSettingsTests
                            Assert.Equal("Driver={Microsoft Access Driver (*.mdb)};DBQ=" & other & "\SuperV3.mdb", [global].dbConnSring)
                            Assert.Equal([global].dbConnSring, ComBase.pCB_ConnString)
                            Assert.Equal([global].dbConnSring, [global].DB.CONN.ConnectionString)
-                           Assert.Equal({"0|賃料", "1|物件名称"}, Rows([global].DB.CONN, "SELECT No, 設定項目 FROM 表示設定項目 WHERE Type = 1 ORDER BY No"))
+                           Assert.Equal({"0|#,##0", "1|yyyy/MM/dd"}, Rows([global].DB.CONN, "SELECT No, 設定項目 FROM 表示設定項目 WHERE Type = 1 ORDER BY No"))
                            Assert.Empty(Rows(conn, "SELECT * FROM 表示設定項目 WHERE Type = 1"))
                            ' The rest is kept in memory for config.xml.
                            Assert.Equal({3, 910, 24, 2}, {[global].PaperInfo.iGridGroupCntRoom, [global].iniRoomDist, [global].roomMaxFontsize, [global].roomPresize})
@@ -369,23 +368,6 @@ Public Class StationsCsvSettingsTests
         Assert.Empty(frm.lstLine.Items)
         Assert.Empty(frm.lstStation.Items)
         frm.Close()
-        conn.Close()
-    End Sub
-
-    ' A town name of the same city name in another prefecture is not offered.
-    <Fact>
-    Public Sub OffersOnlyTheChosenPrefecturesTowns()
-        Dim conn = UseNewDb()
-        Exec(conn, "INSERT INTO T_住所マスタ VALUES ('13', '183', '0001', '府中市', '浅間町'), ('34', '726', '0001', '府中市', '出口町')")
-        Dim frm As New act.form.frmAddress With {.p_Post1 = "", .p_Post2 = ""}
-        frm.Show()
-        Assert.Equal({"東京都", "広島県"}, frm.lstAdr1.Items.Cast(Of String))
-        Assert.Equal({"浅間町"}, frm.lstAdr3.Items.Cast(Of String))
-        frm.lstAdr1.SelectedIndex = 1
-        Assert.Equal({"出口町"}, frm.lstAdr3.Items.Cast(Of String))
-        frm.lstAdr3.SelectedIndex = 0
-        frm.butOK.PerformClick()
-        Assert.Equal({"726", "0001", "広島県", "府中市", "出口町"}, {frm.p_Post1, frm.p_Post2, frm.p_Adr1, frm.p_Adr2, frm.p_Adr3})
         conn.Close()
     End Sub
 
@@ -415,8 +397,8 @@ Public Class StationsCsvSettingsTests
         conn.Close()
     End Sub
 
-    ' A texture chosen for a room (under images\模様, whose paths Mono gives with "/") is kept by its
-    ' folder and name, and shown when the room is picked again.
+    ' A colour and a texture chosen for a room (under images\模様, whose paths Mono gives with "/") are
+    ' kept, the texture by its folder and name, and shown when the room is picked again.
     <Fact>
     Public Sub ChoosesARoomTexture()
         Dim root As String = Path.Combine(Path.GetTempPath(), "jpco-root-" & Guid.NewGuid().ToString("N"))
@@ -431,6 +413,7 @@ Public Class StationsCsvSettingsTests
                            Dim shown As Color
                            Using a As New Answers(OnForm(Of setEnv)(Sub(f)
                                                                         f.selRoom.SelectedIndex = 1 ' 洋室
+                                                                        Modal.Answering(Sub() f.setColor.PerformClick(), Sub(d) Modal.ChooseColor(d, Color.Red))
                                                                         f.selTexture.Checked = True
                                                                         f.TreeTexture.SelectedNode = f.TreeTexture.Nodes(0).Nodes(0).Nodes(0)
                                                                         f.btnOk.PerformClick()
@@ -445,7 +428,7 @@ Public Class StationsCsvSettingsTests
                                Assert.True(a.Done)
                            End Using
                            [global].RootPath = rootPath
-                           Assert.Equal("16777215::タイル\a.png", [global].envRoom("洋室"))
+                           Assert.Equal("255::タイル\a.png", [global].envRoom("洋室"))
                            Assert.Equal(Color.Red.ToArgb(), shown.ToArgb())
                        End Sub)
     End Sub

@@ -468,7 +468,7 @@ CREATE TABLE T_駅マスタ (
     PRIMARY KEY (沿線ＩＤ, 駅ＩＤ)
 );
 
--- Postal addresses, read by frmAddress (its rows are the postal code data, not shipped here).
+-- Postal addresses, read by frmAddress; make-db.sh fills it from Japan Post's data (addresses.js).
 CREATE TABLE T_住所マスタ (
     県コード VARCHAR(2),
     郵便番号１ VARCHAR(3),
@@ -478,13 +478,19 @@ CREATE TABLE T_住所マスタ (
 );
 
 -- Display formats for database text on drawings (setEnv, setTextInfo): Type 0 = offered,
--- Type 1 = chosen, No = position. Its format box also takes typed formats, so no rows ship.
+-- Type 1 = chosen, No = position. The formats offered are those setDbdata applies: a date
+-- pattern, a number pattern, 和暦 (era in kanji) and a longer 和暦… form (era as one letter).
 CREATE TABLE 表示設定項目 (
     Type INTEGER NOT NULL,
     No INTEGER NOT NULL,
     設定項目 VARCHAR(255),
     PRIMARY KEY (Type, No)
 );
+INSERT INTO 表示設定項目 (Type, No, 設定項目) VALUES
+    (0, 0, 'yyyy/MM/dd'),
+    (0, 1, '#,##0'),
+    (0, 2, '和暦'),
+    (0, 3, '和暦略');
 
 -- Saved CSV column choices (ComCsv): 種別 "1" = 賃貸, "2" = 売買. SetListBox reads ordinals 2..251
 -- as 項目1..項目250, so the column order matters.
@@ -747,10 +753,11 @@ CREATE TABLE CSV表示項目 (
 
 -- The list screens' saved queries (DataGrid.Tag of frmChintaiView and frmBaibaiView): one row per
 -- room, or one per building without rooms. No cell is Null: the list buttons Trim every cell of
--- the row, and a building without rooms has a blank 枝番.
+-- the row, and a building without rooms has a blank 枝番. Number columns are cast to text, since
+-- ODBC types a view's column by its first row and would hand a later '' on as Null.
 CREATE VIEW Q_賃貸一覧 AS
 SELECT b.物件コード AS 物件コード,
-       COALESCE(h.枝番, '') AS 枝番,
+       COALESCE(CAST(h.枝番 AS TEXT), '') AS 枝番,
        COALESCE(b.物件種別, '') AS 物件種別,
        COALESCE(b.物件種目, '') AS 物件種目,
        COALESCE(b.物件番号, '') AS 物件番号,
@@ -762,15 +769,15 @@ SELECT b.物件コード AS 物件コード,
        COALESCE(b.所在地２, '') AS 所在地２,
        COALESCE(b.備考, '') AS 備考,
        COALESCE(b.沿線１, '') AS 沿線１,
-       COALESCE(h.賃料 / 10000.0, '') AS 賃料_万円,
-       COALESCE(h.間取部屋数, '') AS 間取部屋数,
+       COALESCE(CAST(h.賃料 / 10000.0 AS TEXT), '') AS 賃料_万円,
+       COALESCE(CAST(h.間取部屋数 AS TEXT), '') AS 間取部屋数,
        COALESCE(h.間取, '') AS 間取
 FROM 賃貸_建物 b LEFT JOIN 賃貸_部屋 h ON h.物件コード = b.物件コード;
 
 -- 価格 is entered in 万円 (frmBaibaiHeya); 物件名称 is the room's.
 CREATE VIEW Q_売買一覧 AS
 SELECT b.物件コード AS 物件コード,
-       COALESCE(h.枝番, '') AS 枝番,
+       COALESCE(CAST(h.枝番 AS TEXT), '') AS 枝番,
        COALESCE(b.物件種類, '') AS 物件種類,
        COALESCE(b.物件番号, '') AS 物件番号,
        COALESCE(h.物件名称, '') AS 物件名称,
@@ -781,7 +788,7 @@ SELECT b.物件コード AS 物件コード,
        COALESCE(b.所在地２, '') AS 所在地２,
        COALESCE(b.備考, '') AS 備考,
        COALESCE(b.沿線１, '') AS 沿線１,
-       COALESCE(h.価格, '') AS 価格_万円,
-       COALESCE(h.間取１部屋数, '') AS 間取１部屋数,
+       COALESCE(CAST(h.価格 AS TEXT), '') AS 価格_万円,
+       COALESCE(CAST(h.間取１部屋数 AS TEXT), '') AS 間取１部屋数,
        COALESCE(h.間取１, '') AS 間取１
 FROM 売買_建物 b LEFT JOIN 売買_部屋 h ON h.物件コード = b.物件コード;
