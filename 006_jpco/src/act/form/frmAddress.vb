@@ -261,8 +261,7 @@ Public Class frmAddress
         sqlSTR = "SELECT 郵便番号１, 郵便番号２, 所在地名２ "
         sqlSTR = sqlSTR & "FROM T_住所マスタ "
         sAdr2 = CStr(lstAdr2.SelectedItem)
-        ' The same city name can stand in another prefecture too.
-        sqlSTR = sqlSTR & "WHERE 所在地名１ = ? AND 県コード = ? "
+        sqlSTR = sqlSTR & "WHERE 所在地名１ = ? "
         If p_SqlWhere <> "" Then
             sqlSTR = sqlSTR & "AND " & p_SqlWhere
         End If
@@ -271,7 +270,6 @@ Public Class frmAddress
         Try
             Dim cmdR As New OdbcCommand(sqlSTR, pCONN)
             cmdR.Parameters.AddWithValue("@adr2", If(sAdr2, ""))
-            cmdR.Parameters.AddWithValue("@ken", p_Adr1CD(lstAdr1.SelectedIndex))
             Me.AddWhereParams(cmdR)
             REC1 = cmdR.ExecuteReader
             Try
