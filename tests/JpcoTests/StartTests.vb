@@ -13,27 +13,34 @@ Public Class MainWindow
     End Sub
 End Class
 
-' Answers the modal windows that a job opens: each window that appears while the job runs is handed to answer.
-' A window that answer fails on, or that is still open after a minute, is closed, and the job fails naming it.
+' Answers the modal windows that a job opens, as a user would: each window that appears while the job runs
+' is handed to answer, which runs outside the timer's tick, so that a window it opens in turn is answered too
+' and it can go on once that window has closed. A window that answer fails on, or that is still open after
+' a minute, is closed, and the job fails naming it.
 Public Module Modal
     Public Sub Answering(ByVal job As Action, ByVal answer As Action(Of Form))
         Dim before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
         Dim seen As New HashSet(Of Form)(before)
         Dim left As New List(Of String)
         Dim started As Date = Now
-        Dim t As New Timer With {.Interval = 200}
+        Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                    If Not f.Visible Then Continue For
-                                   Try
-                                       If seen.Add(f) Then answer(f)
-                                   Catch ex As Exception
-                                       left.Add(f.GetType().Name & " """ & MessageText(f) & """: " & ex.Message)
-                                       f.Close()
-                                   End Try
+                                   If seen.Add(f) Then
+                                       Dim shown As Form = f
+                                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                                           Try
+                                                                               answer(shown)
+                                                                           Catch ex As Exception
+                                                                               left.Add(shown.GetType().Name & " """ & MessageText(shown) & """: " & ex.Message)
+                                                                               shown.Close()
+                                                                           End Try
+                                                                       End Sub))
+                                   End If
                                    If (Now - started).TotalSeconds > 60 AndAlso Not before.Contains(f) Then
                                        left.Add(f.GetType().Name & " """ & MessageText(f) & """ left open")
-                                       f.Close()
+                                       If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Cancel Else f.Close()
                                    End If
                                Next
                            End Sub
@@ -45,6 +52,14 @@ Public Module Modal
         End Try
         If left.Count > 0 Then Throw New Xunit.Sdk.XunitException("Unanswered: " & String.Join("; ", left))
     End Sub
+
+    ' An answer that keeps each message box's text in said and answers it with its first button.
+    Public Function Saying(ByVal said As List(Of String)) As Action(Of Form)
+        Return Sub(f)
+                   said.Add(MessageText(f))
+                   Yes(f)
+               End Sub
+    End Function
 
     ' Answers a message box with its first button (Yes, OK).
     Public Sub Yes(ByVal f As Form)
