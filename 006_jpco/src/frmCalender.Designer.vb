@@ -22,12 +22,10 @@ Partial Public Class frmCalender
     'Windows フォーム デザイナを使用して変更できます。  
     'コード エディタを使って変更しないでください。
     Friend WithEvents calDate As System.Windows.Forms.MonthCalendar
-    Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents btnOk As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.calDate = New System.Windows.Forms.MonthCalendar
-        Me.dtpDate = New System.Windows.Forms.DateTimePicker
         Me.btnOk = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.SuspendLayout()
@@ -41,22 +39,11 @@ Partial Public Class frmCalender
         Me.calDate.ShowTodayCircle = True
         Me.calDate.TabIndex = 0
         '
-        'dtpDate
-        '
-        Me.dtpDate.CustomFormat = "yyyy/MM/dd"
-        Me.dtpDate.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpDate.Location = New System.Drawing.Point(8, 176)
-        Me.dtpDate.Name = "dtpDate"
-        Me.dtpDate.ShowUpDown = True
-        Me.dtpDate.Size = New System.Drawing.Size(120, 22)
-        Me.dtpDate.TabIndex = 1
-        '
         'btnOk
         '
         Me.btnOk.BackColor = System.Drawing.SystemColors.Control
         Me.btnOk.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.btnOk.Location = New System.Drawing.Point(64, 208)
+        Me.btnOk.Location = New System.Drawing.Point(64, 176)
         Me.btnOk.Name = "btnOk"
         Me.btnOk.Size = New System.Drawing.Size(80, 28)
         Me.btnOk.TabIndex = 2
@@ -67,7 +54,7 @@ Partial Public Class frmCalender
         Me.btnCancel.BackColor = System.Drawing.SystemColors.Control
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnCancel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.btnCancel.Location = New System.Drawing.Point(152, 208)
+        Me.btnCancel.Location = New System.Drawing.Point(152, 176)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(88, 28)
         Me.btnCancel.TabIndex = 3
@@ -79,10 +66,9 @@ Partial Public Class frmCalender
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(248, 244)
+        Me.ClientSize = New System.Drawing.Size(248, 212)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnOk)
-        Me.Controls.Add(Me.dtpDate)
         Me.Controls.Add(Me.calDate)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
