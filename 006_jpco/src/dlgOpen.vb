@@ -108,12 +108,6 @@ Partial Public Class dlgOpen
         PaperInfo.bGridSW = False
         PaperInfo.bPicSW = False
 
-        ' Without a template folder only a blank sheet can be made.
-        If Not Directory.Exists(CStr(NVL(TenplatePath, ""))) Then
-            selOff.Checked = True
-        End If
-        grpTemplate.Enabled = selOn.Checked
-
         bLoadSW = True
         iSel = 0
         HScrollBar1.Value = 0
@@ -237,9 +231,8 @@ Partial Public Class dlgOpen
     ''' Draws a thumbnail of template pFileName, pSize large. The file is read with the owner's
     ''' loader (getPartsDef into CurDef) and painted with its drawCanbus_core off screen: pObj
     ''' carries the frame (PaperInfo margins, in template units) and gets the ZoomEtc and OffsetP
-    ''' that fit the template's paper into pSize, centred. The paper is outlined in grey. CurDef and
-    ''' CurCtr are put back afterwards. A file that cannot be read or drawn gives a blank, or
-    ''' partly drawn, picture.
+    ''' that fit the template's paper into pSize, centred. CurDef and CurCtr are put back afterwards.
+    ''' A file that cannot be read or drawn gives a blank, or partly drawn, picture.
     ''' </summary>
     Friend Shared Function drawTemplate(ByVal pOwner As MDIForm1, ByVal pObj As Object, ByVal pFileName As String, ByVal pSize As System.Drawing.Size) As System.Drawing.Bitmap
         Dim bmp As New System.Drawing.Bitmap(Math.Max(pSize.Width, 1), Math.Max(pSize.Height, 1))
@@ -268,15 +261,6 @@ Partial Public Class dlgOpen
             Dim fZoom As Single = Math.Min(pSize.Width / fW, pSize.Height / fH)
             pObj.ZoomEtc = fZoom
             pObj.OffsetP = New System.Drawing.Point(CInt((pSize.Width / fZoom - fW) / 2), CInt((pSize.Height / fZoom - fH) / 2))
-
-            ' The sheet itself, where the painter's origin is.
-            GDI.setPenColor(System.Drawing.Color.Silver)
-            GDI.setPenWidth(1)
-            GDI.setPenStyle(System.Drawing.Drawing2D.DashStyle.Solid)
-            GDI.drawRect(False, False, New System.Drawing.PointF(0, 0), _
-                New System.Drawing.RectangleF((pObj.OffsetP.X + pObj.PaperInfo.iMarginLeft) * fZoom, _
-                                              (pObj.OffsetP.Y + pObj.PaperInfo.iMarginTop) * fZoom, _
-                                              wInfo.iMaxWidth * fZoom, wInfo.iMaxHeight * fZoom))
 
             ' drawCanbus_core releases the GDI when it is done.
             Dim wGDI As jp.co.act.graphics.classGDI = GDI
@@ -327,31 +311,6 @@ Partial Public Class dlgOpen
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         _Owner.bCancelSW = True
         Close()
-    End Sub
-
-    ''' <summary>
-    ''' The templates are only shown, and can only be picked, with 「ひな型を使って作成」.
-    ''' </summary>
-    Private Sub selOn_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles selOn.CheckedChanged, selOff.CheckedChanged
-        If grpTemplate Is Nothing Then Return
-        grpTemplate.Enabled = selOn.Checked
-    End Sub
-
-    ''' <summary>
-    ''' 自社情報登録: the company details that templates show, as in the menu 自社情報の登録.
-    ''' </summary>
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim set_form As Object = New frmJisyaView(False)
-        Me.TopMost = False
-        Try
-            With set_form
-                .ShowInTaskbar = False
-                .ShowDialog(Me)
-                .Dispose()
-            End With
-        Finally
-            Me.TopMost = True
-        End Try
     End Sub
 
     Private Sub Tab1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab1.Click
@@ -445,19 +404,6 @@ Partial Public Class dlgOpen
         _Owner.bCancelSW = False
         ' Turns the 1-based selection into the 0-based file index.
         _Owner.openCanbus(sSumFileName(pSelNo - 1), _Cbus_Type, "TNP")
-    End Sub
-
-    ''' <summary>
-    ''' The thumbnails are the form's own bitmaps.
-    ''' </summary>
-    Private Sub dlgOpen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        For i As Integer = 0 To MAX_DISP - 1
-            If Not lblSum(i) Is Nothing AndAlso Not lblSum(i).Image Is Nothing Then
-                Dim oldImg As System.Drawing.Image = lblSum(i).Image
-                lblSum(i).Image = Nothing
-                oldImg.Dispose()
-            End If
-        Next
     End Sub
 
 End Class
