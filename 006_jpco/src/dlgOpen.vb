@@ -38,7 +38,6 @@ Partial Public Class dlgOpen
     Dim sSelNo As Short '選択No
 
     Dim files() As System.Collections.ArrayList
-    Dim iScrollPos As Integer
     Dim iSelCatego As Integer
     Dim iSel As Integer
     Dim iSubCnt As Integer
@@ -117,75 +116,95 @@ Partial Public Class dlgOpen
     End Sub
 
     ''' <summary>
-    ''' Shows category pTab (1 to 3): its kinds in KindList, and the page of thumbnails at the
-    ''' scroll bar's position for kind iSel. The kinds and their files are read again only when the
-    ''' category changes. bLoadSW is held while the controls are reset, so their handlers do not
-    ''' call this again, and is cleared at the end.
+    ''' Shows category pTab (1 to 3) with showTemplates. bLoadSW is held while the controls are
+    ''' reset, so their handlers do not call this again, and is cleared at the end.
     ''' </summary>
     Public Sub selectTab(ByVal pTab As Integer)
-        Dim i As Integer
         bLoadSW = True
         Try
-            If pTab < 1 Or pTab > UBound(TabList) Then pTab = 1
+            showTemplates(Me, _Owner, _Cbus_Type, pTab, TabList, Line1.BackColor, FolderList, KindList, HScrollBar1, _
+                          lblSum, lblSumName, sSumFileName, files, bIniSW, iSelCatego, iSel, iSubCnt)
+            selectFile(1)
+        Finally
+            bLoadSW = False
+        End Try
+    End Sub
 
-            For i = 1 To UBound(TabList)
-                If Not TabList(i) Is Nothing Then
+    ''' <summary>
+    ''' The template listing of this dialog and of dlgSellatraOpen, each passing its own controls
+    ''' and state. Shows category pTab (1 to 3) of pDlg: the tab in pTabList marked in pTabColor,
+    ''' the category's kinds in pKindList, and the page of thumbnails at pScroll's position for kind
+    ''' pSel. The kinds and their files (pFiles, pSubCnt) are read again only when the category
+    ''' changes (pIniSW, pSelCatego). The caller holds its bLoadSW meanwhile.
+    ''' </summary>
+    Friend Shared Sub showTemplates(ByVal pDlg As System.Windows.Forms.Form, ByVal pOwner As MDIForm1, ByVal pType As Short, ByVal pTab As Integer, _
+                                    ByVal pTabList() As System.Windows.Forms.Label, ByVal pTabColor As System.Drawing.Color, ByVal pFolderList() As String, _
+                                    ByVal pKindList As System.Windows.Forms.ComboBox, ByVal pScroll As System.Windows.Forms.HScrollBar, _
+                                    ByVal pSum() As System.Windows.Forms.Label, ByVal pSumName() As System.Windows.Forms.Label, ByVal pSumFileName() As String, _
+                                    ByRef pFiles() As System.Collections.ArrayList, ByRef pIniSW As Boolean, ByRef pSelCatego As Integer, _
+                                    ByRef pSel As Integer, ByRef pSubCnt As Integer)
+        Dim i As Integer
+        Try
+            If pTab < 1 Or pTab > UBound(pTabList) Then pTab = 1
+
+            For i = 1 To UBound(pTabList)
+                If Not pTabList(i) Is Nothing Then
                     If i = pTab Then
-                        TabList(i).BackColor = Line1.BackColor
-                        TabList(i).Font = New System.Drawing.Font(TabList(i).Font, System.Drawing.FontStyle.Bold)
+                        pTabList(i).BackColor = pTabColor
+                        pTabList(i).Font = New System.Drawing.Font(pTabList(i).Font, System.Drawing.FontStyle.Bold)
                     Else
-                        TabList(i).BackColor = System.Drawing.Color.DarkGray
-                        TabList(i).Font = New System.Drawing.Font(TabList(i).Font, System.Drawing.FontStyle.Regular)
+                        pTabList(i).BackColor = System.Drawing.Color.DarkGray
+                        pTabList(i).Font = New System.Drawing.Font(pTabList(i).Font, System.Drawing.FontStyle.Regular)
                     End If
                 End If
             Next
 
-            If Not bIniSW Or pTab <> iSelCatego Then
+            If Not pIniSW Or pTab <> pSelCatego Then
                 Dim sKind() As String = Nothing
-                files = getTemplateKinds(_Owner, FolderList(pTab - 1), _Cbus_Type, sKind)
-                iSubCnt = sKind.Length
-                KindList.Items.Clear()
-                KindList.Items.AddRange(sKind)
-                bIniSW = True
+                pFiles = getTemplateKinds(pOwner, pFolderList(pTab - 1), pType, sKind)
+                pSubCnt = sKind.Length
+                pKindList.Items.Clear()
+                pKindList.Items.AddRange(sKind)
+                pIniSW = True
             End If
-            iSelCatego = pTab
+            pSelCatego = pTab
 
-            If iSel >= iSubCnt Then iSel = iSubCnt - 1
-            If iSel < 0 Then iSel = 0
-            If iSubCnt > 0 Then
-                KindList.SelectedIndex = iSel
+            ' A kind index past the last kind (for example from dlgSellatraOpen's property count)
+            ' shows the last.
+            If pSel >= pSubCnt Then pSel = pSubCnt - 1
+            If pSel < 0 Then pSel = 0
+            If pSubCnt > 0 Then
+                pKindList.SelectedIndex = pSel
             End If
 
             ' One arrow click moves one page; the largest value reachable is the first index of
             ' the last page. For example 6 files give Maximum 7 and pages at 0 and 4.
             Dim iCnt As Integer = 0
-            If iSel < iSubCnt Then iCnt = files(iSel).Count
+            If pSel < pSubCnt Then iCnt = pFiles(pSel).Count
             Dim iPage As Integer = Math.Max(1, (iCnt + MAX_DISP - 1) \ MAX_DISP)
-            HScrollBar1.Minimum = 0
-            HScrollBar1.LargeChange = MAX_DISP
-            HScrollBar1.SmallChange = MAX_DISP
-            HScrollBar1.Maximum = (iPage - 1) * MAX_DISP + MAX_DISP - 1
-            If HScrollBar1.Value > (iPage - 1) * MAX_DISP Then HScrollBar1.Value = (iPage - 1) * MAX_DISP
-            iScrollPos = (HScrollBar1.Value \ MAX_DISP) * MAX_DISP
+            pScroll.Minimum = 0
+            pScroll.LargeChange = MAX_DISP
+            pScroll.SmallChange = MAX_DISP
+            pScroll.Maximum = (iPage - 1) * MAX_DISP + MAX_DISP - 1
+            If pScroll.Value > (iPage - 1) * MAX_DISP Then pScroll.Value = (iPage - 1) * MAX_DISP
+            Dim iScrollPos As Integer = (pScroll.Value \ MAX_DISP) * MAX_DISP
 
-            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            pDlg.Cursor = System.Windows.Forms.Cursors.WaitCursor
             For i = 0 To MAX_DISP - 1
-                Dim oldImg As System.Drawing.Image = lblSum(i).Image
-                lblSum(i).Image = Nothing
+                Dim oldImg As System.Drawing.Image = pSum(i).Image
+                pSum(i).Image = Nothing
                 If Not oldImg Is Nothing Then oldImg.Dispose()
                 If iScrollPos + i < iCnt Then
-                    sSumFileName(i) = CStr(files(iSel)(iScrollPos + i))
-                    lblSumName(i).Text = Path.GetFileNameWithoutExtension(sSumFileName(i))
-                    lblSum(i).Image = drawTemplate(_Owner, Me, sSumFileName(i), lblSum(i).Size)
+                    pSumFileName(i) = CStr(pFiles(pSel)(iScrollPos + i))
+                    pSumName(i).Text = Path.GetFileNameWithoutExtension(pSumFileName(i))
+                    pSum(i).Image = drawTemplate(pOwner, pDlg, pSumFileName(i), pSum(i).Size)
                 Else
-                    sSumFileName(i) = ""
-                    lblSumName(i).Text = ""
+                    pSumFileName(i) = ""
+                    pSumName(i).Text = ""
                 End If
             Next
-            selectFile(1)
         Finally
-            Me.Cursor = System.Windows.Forms.Cursors.Default
-            bLoadSW = False
+            pDlg.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
 

@@ -61,75 +61,17 @@ Partial Public Class dlgSellatraOpen
     End Sub
 
     ''' <summary>
-    ''' Shows category pTab (1 to 3): its kinds in KindList, and the page of thumbnails at the
-    ''' scroll bar's position for kind iSel, as dlgOpen.selectTab does. The kinds and their files
-    ''' are read again only when the category changes. bLoadSW is held while the controls are
-    ''' reset, so their handlers do not call this again, and is cleared at the end.
+    ''' Shows category pTab (1 to 3) with dlgOpen.showTemplates, the listing both template
+    ''' dialogs share. bLoadSW is held while the controls are reset, so their handlers do not call
+    ''' this again, and is cleared at the end.
     ''' </summary>
     Public Sub selectTab(ByVal pTab As Integer)
-        Dim i As Integer
         bLoadSW = True
         Try
-            If pTab < 1 Or pTab > UBound(TabList) Then pTab = 1
-
-            For i = 1 To UBound(TabList)
-                If Not TabList(i) Is Nothing Then
-                    If i = pTab Then
-                        TabList(i).BackColor = Line1.BackColor
-                        TabList(i).Font = New System.Drawing.Font(TabList(i).Font, System.Drawing.FontStyle.Bold)
-                    Else
-                        TabList(i).BackColor = System.Drawing.Color.DarkGray
-                        TabList(i).Font = New System.Drawing.Font(TabList(i).Font, System.Drawing.FontStyle.Regular)
-                    End If
-                End If
-            Next
-
-            If Not bIniSW Or pTab <> iSelCatego Then
-                Dim sKind() As String = Nothing
-                files = dlgOpen.getTemplateKinds(_Owner, FolderList(pTab - 1), _Cbus_Type, sKind)
-                iSubCnt = sKind.Length
-                KindList.Items.Clear()
-                KindList.Items.AddRange(sKind)
-                bIniSW = True
-            End If
-            iSelCatego = pTab
-
-            ' A kind index past the last kind (for example from the property count) shows the last.
-            If iSel >= iSubCnt Then iSel = iSubCnt - 1
-            If iSel < 0 Then iSel = 0
-            If iSubCnt > 0 Then
-                KindList.SelectedIndex = iSel
-            End If
-
-            ' One arrow click moves one page; the largest value reachable is the first index of
-            ' the last page.
-            Dim iCnt As Integer = 0
-            If iSel < iSubCnt Then iCnt = files(iSel).Count
-            Dim iPage As Integer = Math.Max(1, (iCnt + MAX_DISP - 1) \ MAX_DISP)
-            HScrollBar1.Minimum = 0
-            HScrollBar1.LargeChange = MAX_DISP
-            HScrollBar1.SmallChange = MAX_DISP
-            HScrollBar1.Maximum = (iPage - 1) * MAX_DISP + MAX_DISP - 1
-            If HScrollBar1.Value > (iPage - 1) * MAX_DISP Then HScrollBar1.Value = (iPage - 1) * MAX_DISP
-            iScrollPos = (HScrollBar1.Value \ MAX_DISP) * MAX_DISP
-
-            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            For i = 0 To MAX_DISP - 1
-                Dim oldImg As System.Drawing.Image = lblSum(i).Image
-                lblSum(i).Image = Nothing
-                If Not oldImg Is Nothing Then oldImg.Dispose()
-                If iScrollPos + i < iCnt Then
-                    sSumFileName(i) = CStr(files(iSel)(iScrollPos + i))
-                    lblSumName(i).Text = System.IO.Path.GetFileNameWithoutExtension(sSumFileName(i))
-                    lblSum(i).Image = dlgOpen.drawTemplate(_Owner, Me, sSumFileName(i), lblSum(i).Size)
-                Else
-                    sSumFileName(i) = ""
-                    lblSumName(i).Text = ""
-                End If
-            Next
+            dlgOpen.showTemplates(Me, _Owner, _Cbus_Type, pTab, TabList, Line1.BackColor, FolderList, KindList, HScrollBar1, _
+                                  lblSum, lblSumName, sSumFileName, files, bIniSW, iSelCatego, iSel, iSubCnt)
             selectFile(1)
         Finally
-            Me.Cursor = System.Windows.Forms.Cursors.Default
             bLoadSW = False
         End Try
     End Sub
