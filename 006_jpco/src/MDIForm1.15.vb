@@ -244,7 +244,7 @@ Partial Public Class MDIForm1
     ''' chosen with getPictureInfo("UP") and then placed by a click or a drag on the canvas
     ''' (setUnderPic(canvas, True) arms the "UP" tool), or the silhouette of the plan shown, which
     ''' is drawn pale into a picture under Temp and inserted at once over the plan's own area. A
-    ''' canvas shows one underlay, so an existing one is removed first, after the user agrees.
+    ''' canvas shows one underlay, so an existing one is removed first.
     ''' </summary>
     Public Overloads Sub setUnderPic()
         Dim objCbus As MainCanbus = CType(chkOpenCanbus(), MainCanbus)
@@ -264,7 +264,6 @@ Partial Public Class MDIForm1
         End If
 
         If objCbus.bUnderSW Then
-            If MsgBox("挿入済みの下絵を削除して、新しい下絵に入れ替えます。よろしいですか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "下絵の挿入") <> MsgBoxResult.Ok Then Exit Sub
             setUnderPic(objCbus, False)
         End If
 
@@ -670,10 +669,9 @@ Partial Public Class MDIForm1
     End Sub
 
     ''' <summary>
-    ''' Lets the user pick a picture file and returns its full path, or "" when cancelled or when the
-    ''' file cannot be read as a picture. pKind "PI" is a picture put on a flyer, "UP" an underlay
-    ''' (下絵) traced over on a canvas; it sets the dialog's title. The dialog opens in ImagePath,
-    ''' the picture folder.
+    ''' Lets the user pick a picture file and returns its full path, or "" when cancelled. pKind "PI"
+    ''' is a picture put on a flyer, "UP" an underlay (下絵) traced over on a canvas; it sets the
+    ''' dialog's title. The dialog opens in ImagePath, the picture folder.
     ''' </summary>
     Private Function getPictureInfo(ByVal pKind As String) As String
         Dim dlg As New OpenFileDialog()
@@ -691,16 +689,6 @@ Partial Public Class MDIForm1
             dlg.RestoreDirectory = True
             dlg.CheckFileExists = True
             If dlg.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Return ""
-
-            ' The part is drawn from this file later, so a file that is not a picture is refused
-            ' here.
-            Try
-                Dim objImg As System.Drawing.Image = System.Drawing.Image.FromFile(dlg.FileName)
-                objImg.Dispose()
-            Catch ex As Exception
-                MsgBox("選択したファイルは画像として読み込めません。", MsgBoxStyle.Exclamation, "画像の選択")
-                Return ""
-            End Try
             Return dlg.FileName
         Finally
             dlg.Dispose()
