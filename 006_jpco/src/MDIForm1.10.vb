@@ -226,9 +226,6 @@ Partial Public Class MDIForm1
         Next
 
         pd.DefaultPageSettings.Landscape = vCBus.PaperInfo.bOrient
-        ' The canvas's paper and margins are in 1/100 inch, as the page's: A4 landscape is 1120 x 780
-        ' inside margins of 20.
-        pd.DefaultPageSettings.Margins = New Margins(vCBus.PaperInfo.iMarginLeft, vCBus.PaperInfo.iMarginRight, vCBus.PaperInfo.iMarginTop, vCBus.PaperInfo.iMarginBottom)
         If sPrintSize = "" Then
             sPrintSize = "A4"
         End If
@@ -279,7 +276,7 @@ Partial Public Class MDIForm1
 
     ''' <summary>
     ''' Prints the active canvas on one page. The paper (PaperInfo.iMaxWidth by iMaxHeight canvas
-    ''' units) is scaled to fit inside the page margins, keeping its proportions, and drawn off
+    ''' units) is scaled to fit inside the canvas's margins, keeping its proportions, and drawn off
     ''' screen by drawCanbus_core as the canvas paints itself, without the background grid, the
     ''' underlay and the selection handles. It is drawn into a picture of twice the page units
     ''' (200 dpi) first, because the drawing routines release the Graphics they draw on.
@@ -290,12 +287,17 @@ Partial Public Class MDIForm1
 
         Dim vCBus As MainCanbus = CType(chkOpenCanbus(), MainCanbus)
         If IsNothing(vCBus) Then Exit Sub
-        Dim rPage As Rectangle = e.MarginBounds
+        ' Mono gives the bounds of a landscape page upright.
+        Dim rSheet As Rectangle = e.PageBounds
+        If e.PageSettings.Landscape And rSheet.Width < rSheet.Height Then rSheet.Size = New Size(rSheet.Height, rSheet.Width)
+        ' The canvas's paper and margins are in 1/100 inch, as the page's: A4 landscape is 1120 x 780
+        ' inside margins of 20.
+        Dim rPage As Rectangle = Rectangle.FromLTRB(rSheet.Left + vCBus.PaperInfo.iMarginLeft, rSheet.Top + vCBus.PaperInfo.iMarginTop, rSheet.Right - vCBus.PaperInfo.iMarginRight, rSheet.Bottom - vCBus.PaperInfo.iMarginBottom)
         ' Mono's preview draws a landscape page upright, narrower than the margins: the paper then
-        ' goes inside that page's own margins.
+        ' goes inside the canvas's margins on that page.
         Dim rClip As RectangleF = e.Graphics.VisibleClipBounds
         If rClip.Width > 0 And rClip.Right < rPage.Right Then
-            rPage.Size = New Size(rClip.Width - rPage.Left - e.PageSettings.Margins.Right, rClip.Height - rPage.Top - e.PageSettings.Margins.Bottom)
+            rPage.Size = New Size(rClip.Width - rPage.Left - vCBus.PaperInfo.iMarginRight, rClip.Height - rPage.Top - vCBus.PaperInfo.iMarginBottom)
         End If
         Dim fW As Single = vCBus.PaperInfo.iMaxWidth
         Dim fH As Single = vCBus.PaperInfo.iMaxHeight
