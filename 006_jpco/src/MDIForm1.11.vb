@@ -187,8 +187,7 @@ Partial Class MDIForm1
     ''' only while a part is selected: cut, copy, delete, text, colour, fill, line type, corners,
     ''' order and fixing. Grouping needs two or more parts, rotating exactly one; paste needs
     ''' something in the copy buffer, and undo and redo follow the undo table as in setMenuItem.
-    ''' The same state goes to the tool bar buttons and to the canvas's own pop-up menu, whose map
-    ''' and room entries are shown only on a map and a room plan canvas.
+    ''' The same state goes to the tool bar buttons and to the canvas's own pop-up menu.
     ''' </summary>
     Public Sub setMenuSelItem(ByVal pObj As MainCanbus)
         If IsNothing(pObj) Then Exit Sub
@@ -261,23 +260,6 @@ Partial Class MDIForm1
         pObj.mnuReverse.Enabled = bSel
         pObj.mnuRotate.Enabled = bOne
         pObj.mnuFixOn.Enabled = bSel
-
-        Dim bMap As Boolean = (pObj.G_CurCbus = 3)
-        Dim bRoom As Boolean = (pObj.G_CurCbus = 2)
-        pObj.PartitionMap.Visible = bMap
-        pObj.mnuMapW.Visible = bMap
-        pObj.PartitionRoom.Visible = bRoom
-        pObj.mnuInsPoll.Visible = bRoom
-        pObj.mnuInsWall.Visible = bRoom
-        pObj.mnuWallW.Visible = bRoom
-        pObj.mnuWallOff.Visible = bRoom
-        pObj.mnuScale.Visible = bRoom
-        pObj.mnuSetPosWall.Visible = bRoom
-        pObj.mnuHeyaMarge.Visible = bRoom
-        pObj.mnuDivName.Visible = bRoom
-        pObj.mnuConnDraw.Visible = bRoom
-        pObj.mnuConnDrawOff.Visible = bRoom
-        pObj.mnuM2.Visible = bRoom
     End Sub
 
     ''' <summary>
@@ -303,9 +285,8 @@ Partial Class MDIForm1
 
     ''' <summary>
     ''' Opens group pNo of the base group box (0 text, 1 figures, 2 common parts) and closes the
-    ''' others, those of the room plan box too: only the open group's buttons show under its head
-    ''' button, and the box and the groups below it follow its new height. A negative pNo closes
-    ''' every group of the box.
+    ''' others: only the open group's buttons show under its head button, and the box and the
+    ''' groups below it follow its new height. A negative pNo closes every group of the box.
     ''' </summary>
     Public Sub setGrpBase(ByVal pNo As Integer)
         bBase0 = (pNo = 0)
@@ -318,9 +299,6 @@ Partial Class MDIForm1
                     New Control() {selBase1_1, selBase1_2, selBase1_3, selBase1_4, selBase1_5, selBase1_6}, _
                     New Control() {selBase2_1, selBase2_2, selBase2_3, selBase2_4, selBase2_5, selBase2_6}}, _
                   pNo)
-        ' One group of tool bar 1 is open at a time, so the palette's part kind (see pbSum_core)
-        ' follows the group last opened.
-        If pNo >= 0 And getOpenGrp(New Boolean() {bRoom0, bRoom1, bRoom2, bRoom3, bRoom4}) >= 0 Then setGrpInsRoom(-1)
     End Sub
 
     ''' <summary>
@@ -337,9 +315,9 @@ Partial Class MDIForm1
 
     ''' <summary>
     ''' Opens group pNo of the room plan group box (0 hand-drawn rooms, 1 room parts, 2 fittings,
-    ''' 3 equipment) and closes the others, those of the base box too, as setGrpBase does. The open
-    ''' group also tells pbSum_core which kind of part a palette picture inserts. A negative pNo, or
-    ''' 4 (a group with no head button), closes every group of the box.
+    ''' 3 equipment) and closes the others, as setGrpBase does. The open group also tells
+    ''' pbSum_core which kind of part a palette picture inserts. A negative pNo, or 4 (a group with
+    ''' no head button), closes every group of the box.
     ''' </summary>
     Public Sub setGrpInsRoom(ByVal pNo As Integer)
         bRoom0 = (pNo = 0)
@@ -355,7 +333,6 @@ Partial Class MDIForm1
                     New Control() {selTop2_1, selTop2_2, selTop2_3, selTop2_4, selTop2_5, selTop2_6, selTop2_7, selTop2_8}, _
                     New Control() {selTop3_1, selTop3_2, selTop3_3, selTop3_4, selTop3_5, selTop3_6, selTop3_7, selTop3_8, selTop3_9, selTop3_10}}, _
                   pNo)
-        If pNo >= 0 And getOpenGrp(New Boolean() {bBase0, bBase1, bBase2}) >= 0 Then setGrpBase(-1)
     End Sub
 
     ''' <summary>
