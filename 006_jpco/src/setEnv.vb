@@ -43,9 +43,8 @@ Public Class setEnv
     End Sub
 
     ''' <summary>
-    ''' A room with no entry (as in a new config.xml) is white with no hatch or texture, as the
-    ''' drawing takes it. The hatch part cannot contain ":", but the texture takes everything
-    ''' after the second colon.
+    ''' pRoom must already be a key in hRoom. The hatch part cannot contain ":", but the texture
+    ''' takes everything after the second colon.
     ''' </summary>
     Private Sub getEnvRoom(ByVal pRoom As String)
         Dim s As String
@@ -53,7 +52,7 @@ Public Class setEnv
         Dim idx2 As Integer
         Dim lColor As Int32
 
-        s = NVL(hRoom(pRoom), "16777215::")
+        s = hRoom(pRoom)
         idx1 = s.IndexOf(":", 0)
         idx2 = s.IndexOf(":", idx1 + 1)
 
@@ -110,7 +109,7 @@ Public Class setEnv
             hRoom(s1) = envRoom(s1)
         Next
 
-        ' The dialog opens on this room.
+        ' The dialog opens on this room, so envRoom must contain this key.
         envRoomName = "和室"
         getEnvRoom(envRoomName)
 
