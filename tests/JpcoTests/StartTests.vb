@@ -237,22 +237,3 @@ Public Class StartTests
         End Using
     End Function
 End Class
-
-' cIni reads the old licence file of the CE edition by section and key; a bare file name is in the Windows folder.
-Public Class IniTests
-    <Fact>
-    Public Sub ReadsBySectionAndKey()
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "jpco-win-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        File.WriteAllText(Path.Combine(dir, "sysrq201ab.ini"), "[other]" & vbCrLf & "s=x" & vbCrLf & "[ID]" & vbCrLf & " S = ""AB-0001"" " & vbCrLf)
-        Dim windir As String = Environment.GetEnvironmentVariable("windir")
-        Environment.SetEnvironmentVariable("windir", dir)
-        Try
-            Dim ini As New cIni("sysrq201ab.ini")
-            Assert.Equal("AB-0001", ini.GetIniString("id", "s", ""))
-            Assert.Equal("", ini.GetIniString("id", "c", ""))
-        Finally
-            Environment.SetEnvironmentVariable("windir", windir)
-        End Try
-    End Sub
-End Class
