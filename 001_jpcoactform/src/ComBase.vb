@@ -21,7 +21,7 @@ Public Class ComBase
     Public pCB_BuSyuName As String = "売マンション"
 
     ' Fills the grid from the table or query named by its Tag with the pCB_FieldName columns,
-    ' filtered by pWhere, pIniWhere and the search keys, read-only; pRecCnt gets the row count.
+    ' filtered by pWhere, pIniWhere and the search keys; pRecCnt gets the row count.
     Public Function SetGrid(ByVal pGrid As DataGrid, ByVal pCONN As OdbcConnection, ByRef pRecCnt As Long, _
                             Optional ByVal pWhere As String = "", Optional ByVal pIniWhere As String = "") As String
         Dim wTable As String = CStr(pGrid.Tag)
@@ -83,8 +83,6 @@ Public Class ComBase
             Next
             pGrid.TableStyles.Clear()
             pGrid.TableStyles.Add(ts)
-            ' A list to choose a row from: no editing and no new-row line.
-            pGrid.ReadOnly = True
             pGrid.DataSource = dt
             pRecCnt = dt.Rows.Count
             Return ""
