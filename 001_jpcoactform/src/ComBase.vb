@@ -21,9 +21,11 @@ Public Class ComBase
     Public pCB_BuSyuName As String = "売マンション"
 
     ' Fills the grid from the table or query named by its Tag with the pCB_FieldName columns,
-    ' filtered by pWhere, pIniWhere and the search keys; pRecCnt gets the row count.
+    ' filtered by pWhere, pIniWhere and the search keys; pRecCnt gets the row count. pWhereValue is
+    ' the value of the ? in pWhere, where it has one.
     Public Function SetGrid(ByVal pGrid As DataGrid, ByVal pCONN As OdbcConnection, ByRef pRecCnt As Long, _
-                            Optional ByVal pWhere As String = "", Optional ByVal pIniWhere As String = "") As String
+                            Optional ByVal pWhere As String = "", Optional ByVal pIniWhere As String = "", _
+                            Optional ByVal pWhereValue As Object = Nothing) As String
         Dim wTable As String = CStr(pGrid.Tag)
         Dim wSql As String = ""
         Dim wWhere As String = ""
@@ -39,6 +41,7 @@ Public Class ComBase
         wSql = "SELECT " & wSql & " FROM " & wTable
 
         If Trim(pWhere) <> "" Then wWhere = "(" & pWhere & ")"
+        If Not IsNothing(pWhereValue) Then cmd.Parameters.AddWithValue("@pWhere", pWhereValue)
         If Trim(pIniWhere) <> "" Then wWhere = wWhere & IIf(wWhere = "", "", " AND ") & "(" & pIniWhere & ")"
         If Not IsNothing(pCB_SearchKey) Then
             For lp1 = 0 To UBound(pCB_SearchKey)

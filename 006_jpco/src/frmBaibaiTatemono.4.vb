@@ -291,7 +291,6 @@ Partial Public Class frmBaibaiTatemono
         Dim db As jp.co.act.common.COM_DB
         Dim Msg As String
         Dim MsgStyle As Integer = 32
-        Dim WhereCmd As String = ""
         Dim BufErrMSG As String
         Dim Table_Heya As String = "売買_部屋"
 
@@ -305,13 +304,12 @@ Partial Public Class frmBaibaiTatemono
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         db = New jp.co.act.common.COM_DB(dbConnSring)
-        Call MakeDeleteSql(WhereCmd)
         ' The rooms go first, by the same 物件コード.
         If p_HeyaRecCnt > 0 Then
-            BufErrMSG = UpDateData("DELETE FROM " & Table_Heya & " WHERE " & WhereCmd, db.CONN)
+            BufErrMSG = DeleteData(Table_Heya, db.CONN)
             If BufErrMSG <> "" Then MsgBox(Table_Heya & ":" & BufErrMSG, 48)
         End If
-        BufErrMSG = UpDateData("DELETE FROM " & Me.p_TblName & " WHERE " & WhereCmd, db.CONN)
+        BufErrMSG = DeleteData(Me.p_TblName, db.CONN)
         db.DisConnect()
         If BufErrMSG = "" Then
             MsgBox("削除しました。", 64)
@@ -322,6 +320,18 @@ Partial Public Class frmBaibaiTatemono
         MyBase.Close()
     End Sub
 
+    ' Deletes the rows of this building's 物件コード from pTblName; returns the error message, or "".
+    Private Function DeleteData(ByVal pTblName As String, ByVal pCONN As System.Data.Odbc.OdbcConnection) As String
+        Try
+            Dim cmd As New System.Data.Odbc.OdbcCommand("DELETE FROM " & pTblName & " WHERE 物件コード = ?", pCONN)
+            cmd.Parameters.AddWithValue("@物件コード", Me.物件コード.Text)
+            cmd.ExecuteNonQuery()
+            Return ""
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
     Private Sub butClosed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butClosed.Click
         MyBase.Close()
     End Sub
@@ -331,13 +341,15 @@ Partial Public Class frmBaibaiTatemono
         Dim db As New jp.co.act.common.COM_DB(dbConnSring)
         Dim wMaxCount As Long = 0
         Dim WhereString As String = ""
+        Dim WhereValue As Object = Nothing
         Dim CheckMSG As String
 
         If Me.p_UpdMode <> "INSERT" Then
-            WhereString = Me.物件コード.Name & " = '" & Replace(Me.物件コード.Text, "'", "''") & "'"
+            WhereString = Me.物件コード.Name & " = ?"
+            WhereValue = Me.物件コード.Text
         End If
         p_GridRecCnt = 0
-        CheckMSG = SetGrid(Me.DataGrid, db.CONN, wMaxCount, WhereString, "")
+        CheckMSG = SetGrid(Me.DataGrid, db.CONN, wMaxCount, WhereString, "", WhereValue)
         If CheckMSG <> "" Then MsgBox(CheckMSG, 48)
         Dim cmd As New System.Data.Odbc.OdbcCommand("SELECT COUNT(*) FROM 売買_部屋 WHERE 物件コード = ?", db.CONN)
         cmd.Parameters.AddWithValue("@物件コード", Me.物件コード.Text)
