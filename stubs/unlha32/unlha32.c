@@ -7,11 +7,9 @@
  *     int Unlha(HWND hwnd, const char *cmdline, char *output, DWORD size)
  * and does the extraction through Debian's LHA library liblhasa.
  *
- * Command line understood: `x|e [-switches] "<archive>" ["<dest dir>\"] [names...]`
- *   x  extract with the stored paths, e  extract without them (names only).
- *   Switches (e.g. -c) are accepted and ignored: every file is (over)written.
+ * Command line understood: `x -c "<archive>" "<dest dir>\"`, the one the copier sends:
+ *   x  extract with the stored paths; -c is accepted and ignored: every file is (over)written.
  *   Tokens may be quoted; backslashes in paths become slashes.
- *   Optional names are shell wildcards matched against the stored path.
  * Directories are created as needed; stored paths keep no "..", "." or
  * leading "/". Names that are not UTF-8 are read as Shift_JIS (CP932).
  *
@@ -20,7 +18,6 @@
  * hwnd is not used: no window is shown.
  */
 #include <errno.h>
-#include <fnmatch.h>
 #include <iconv.h>
 #include <stdarg.h>
 #include <stdio.h>
@@ -169,8 +166,7 @@ static void clean_relative(char *rel)
 int Unlha(void *hwnd, const char *cmdline, char *output, unsigned int size)
 {
 	char *buf, *tok[MAX_TOKENS], *archive = NULL, *dest = NULL;
-	char *names[MAX_TOKENS];
-	int quoted[MAX_TOKENS], ntok, i, nnames = 0, keep_paths = 1;
+	int quoted[MAX_TOKENS], ntok, i;
 	int result = 0, entries = 0;
 	LHAInputStream *stream;
 	LHAReader *reader;
@@ -184,14 +180,13 @@ int Unlha(void *hwnd, const char *cmdline, char *output, unsigned int size)
 	if (buf == NULL)
 		return UNLHA_ERR_MEMORY;
 	ntok = tokenize(buf, tok, quoted, MAX_TOKENS);
-	if (ntok < 2 || (strcmp(tok[0], "x") != 0 && strcmp(tok[0], "e") != 0)) {
+	if (ntok < 2 || strcmp(tok[0], "x") != 0) {
 		report(output, size, "unlha32: command not understood: %s\n", cmdline);
 		free(buf);
 		return UNLHA_ERR_COMMAND;
 	}
-	keep_paths = tok[0][0] == 'x';
 	for (i = 1; i < ntok; i++) {
-		if (!quoted[i] && tok[i][0] == '-')
+		if (!quoted[i] && strcmp(tok[i], "-c") == 0)
 			continue; /* switch */
 		backslash_to_slash(tok[i]);
 		if (archive == NULL)
@@ -199,15 +194,13 @@ int Unlha(void *hwnd, const char *cmdline, char *output, unsigned int size)
 		else if (dest == NULL && tok[i][0] && tok[i][strlen(tok[i]) - 1] == '/')
 			dest = tok[i];
 		else
-			names[nnames++] = tok[i];
+			break;
 	}
-	if (archive == NULL) {
-		report(output, size, "unlha32: no archive named\n");
+	if (i < ntok || archive == NULL || dest == NULL) {
+		report(output, size, "unlha32: command not understood: %s\n", cmdline);
 		free(buf);
 		return UNLHA_ERR_COMMAND;
 	}
-	if (dest == NULL)
-		dest = "./";
 	if (make_dirs(dest) != 0) {
 		report(output, size, "unlha32: cannot make %s: %s\n", dest, strerror(errno));
 		free(buf);
@@ -233,15 +226,13 @@ int Unlha(void *hwnd, const char *cmdline, char *output, unsigned int size)
 		size_t len;
 
 		entries++;
-		if (!keep_paths && is_dir)
-			continue;
 		len = (hdr->path ? strlen(hdr->path) : 0) + (hdr->filename ? strlen(hdr->filename) : 0) + 2;
 		stored = malloc(len);
 		if (stored == NULL) {
 			result = UNLHA_ERR_MEMORY;
 			break;
 		}
-		snprintf(stored, len, "%s%s", (keep_paths && hdr->path) ? hdr->path : "",
+		snprintf(stored, len, "%s%s", hdr->path ? hdr->path : "",
 		         hdr->filename ? hdr->filename : "");
 		rel = to_utf8(stored);
 		free(stored);
@@ -251,15 +242,6 @@ int Unlha(void *hwnd, const char *cmdline, char *output, unsigned int size)
 		}
 		backslash_to_slash(rel);
 		clean_relative(rel);
-		if (nnames > 0) {
-			int hit = 0;
-			for (i = 0; i < nnames && !hit; i++)
-				hit = fnmatch(names[i], rel, 0) == 0;
-			if (!hit) {
-				free(rel);
-				continue;
-			}
-		}
 		len = strlen(dest) + strlen(rel) + 2;
 		target = malloc(len);
 		if (target == NULL) {
