@@ -1,9 +1,9 @@
 /*
  * accdriver.c - a stand-in for the Microsoft Access ODBC driver.
  *
- * Registered in a project-local odbcinst.ini under the name "Microsoft Access Driver (*.mdb)",
+ * Registered by build.sh under the name "Microsoft Access Driver (*.mdb)",
  * it hands every ODBC call on to Debian's SQLite ODBC driver (libsqlite3odbc.so, package
- * libsqliteodbc) and mends only what the program needs (see shared/DATABASE.md):
+ * libsqliteodbc) and mends only what the program needs:
  *  - the connect string: DBQ=<path> becomes Database=<path> with '\' turned to '/', and
  *    NoCreat=1, so that a missing file is an error as with Access;
  *  - Unicode: the W functions that carry SQL text, column names and messages are done here,
@@ -464,7 +464,7 @@ SQLRETURN SQL_API SQLPrepareW(SQLHSTMT h, SQLWCHAR *s, SQLINTEGER n) { return te
 
 /* ---- Connect -------------------------------------------------------------------------- */
 
-/* "...;DBQ=C:\x\SuperV3.mdb;..." -> "...;Database=C:/x/SuperV3.mdb;...;NoCreat=1" */
+/* "...;DBQ=<path>;..." -> "...;Database=<path>;...;NoCreat=1" */
 static char *connect_string(const char *in)
 {
     char *out = malloc(strlen(in) + 32), *o = out;
