@@ -57,10 +57,19 @@ Public Class CopierTests
         Dim t As String = MakeInstall(New String() {"parts.lzh", "a.txt"}, New String() {"parts2.lzh", "x.txt"})
         File.WriteAllText(Path.Combine(t, "app", "parts", "parts.lzh"), "not an archive")
         Using p As Process = StartCopier(t)
-            ' The message box holds the program until somebody answers it.
-            Assert.False(p.WaitForExit(8000))
-            p.Kill()
+            ' The error message (captioned 部品インストール) holds the program, before the second archive, until
+            ' it is answered; then the program ends.
+            Dim id As String = ""
+            For i As Integer = 1 To 120
+                id = Modal.Shell("sh -c ""xwininfo -root -tree | grep '\""部品インストール\""' | awk '{print $1}' | head -1""")
+                If id <> "" OrElse p.HasExited Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.NotEqual("", id)
+            Assert.False(Directory.Exists(Path.Combine(t, "Data")))
+            Threading.Thread.Sleep(1000)
+            Modal.Shell("xdotool key --window " & id & " space")
+            Assert.True(p.WaitForExit(20000))
         End Using
-        Assert.False(Directory.Exists(Path.Combine(t, "Data")))
     End Sub
 End Class

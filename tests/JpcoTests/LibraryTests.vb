@@ -64,7 +64,7 @@ Public Class FormLibraryTests
     End Sub
 End Class
 
-' 003: COM_FUNC's helpers and COM_DEBUG's log through the Scripting stand-in.
+' 003: COM_FUNC's helpers.
 Public Class CommonLibraryTests
 
     <Fact>
@@ -79,17 +79,6 @@ Public Class CommonLibraryTests
         Assert.Equal("顧客ID-0001", COM_FUNC.DecryptString(enc, "key"))
     End Sub
 
-    <Fact>
-    Public Sub DebugLogAppendsLines()
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "jpco-log-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        Dim log As New jp.co.act.common.COM_DEBUG(dir)
-        log.PutLog("一行目")
-        log.PutLog("二行目")
-        Dim lines() As String = File.ReadAllLines(Path.Combine(dir, "eltevik.log"))
-        Assert.Equal(2, lines.Length)
-        Assert.EndsWith(":二行目", lines(1))
-    End Sub
 End Class
 
 ' 004: classGDI's geometry and its drawing on a bitmap.

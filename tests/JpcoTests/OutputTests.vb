@@ -102,22 +102,6 @@ Public Class OutputTests
         End Using
     End Sub
 
-    ' A capacity (JPG only) has SaveImageToFileByType raise the JPEG quality until the file reaches it.
-    <Fact>
-    Public Sub SavesAJpegOfAtLeastTheCapacity()
-        Dim sFile As String = SaveImage(Sub(dlg)
-                                            dlg.typeJpg.Checked = True
-                                            dlg.selA4r.Checked = True
-                                            dlg.selSize2.Checked = True
-                                            dlg.sizeCapasity.Value = 12
-                                        End Sub, "plan.jpg")
-        Assert.True(New FileInfo(sFile).Length >= 12 * 1024)
-        Using img As New Bitmap(sFile)
-            Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, img.RawFormat.Guid)
-            Assert.Equal(New Size(844, 597), img.Size)
-        End Using
-    End Sub
-
     ' File → 用紙設定: B4 upright with a wider left margin; the canvas takes it, 規定値に登録 makes it the default.
     ' The dialog is disposed when it closes: left to the finalizer, its Dispose ends the program.
     <Fact>

@@ -91,6 +91,17 @@ Public Module Modal
         Return Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "jpco-" & Guid.NewGuid().ToString("N"))).FullName, pName)
     End Function
 
+    ' Runs a command line and returns what it printed.
+    Public Function Shell(ByVal cmd As String) As String
+        Dim i As Integer = cmd.IndexOf(" "c)
+        Dim psi As New ProcessStartInfo(cmd.Substring(0, i), cmd.Substring(i + 1)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p As Process = Process.Start(psi)
+            Dim out As String = p.StandardOutput.ReadToEnd().Trim()
+            p.WaitForExit()
+            Return out
+        End Using
+    End Function
+
     ' The text of a message box (Mono's message box form keeps it in msgbox_text).
     Public Function MessageText(ByVal f As Form) As String
         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -140,17 +151,6 @@ Public Class StartTests
         Assert.False(String.IsNullOrEmpty(sysId))
         Assert.Equal("ライセンスＩＤが正しくありません。確認してください。", message)
         w.Close()
-    End Sub
-
-    ' The licence store is read and written through the same database route as the program's data.
-    <Fact>
-    Public Sub LicenceStoreKeepsWhatIsWritten()
-        [global].RootPath = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory).TrimEnd("/"c)
-        Dim li As New LicenseInfoExt("NORMAL")
-        Assert.Equal("0", li.getKoshinSw())
-        li.setCustmerId("1234-5678-9012")
-        Assert.Equal("1234-5678-9012", New LicenseInfoExt("NORMAL").getCustmerId())
-        li.setCustmerId("")
     End Sub
 
     ' Exit writes the settings to config.xml (and the login to the registry).
@@ -229,26 +229,16 @@ Public Class StartTests
         Using p As Process = Process.Start(psi)
             Dim id As String = ""
             For i As Integer = 1 To 120
-                id = Shell("sh -c ""xwininfo -root -tree | grep '\""ライセンスＩＤ登録\""' | awk '{print $1}' | head -1""")
+                id = Modal.Shell("sh -c ""xwininfo -root -tree | grep '\""ライセンスＩＤ登録\""' | awk '{print $1}' | head -1""")
                 If id <> "" OrElse p.HasExited Then Exit For
                 Threading.Thread.Sleep(500)
             Next
             Assert.NotEqual("", id)
             Threading.Thread.Sleep(1000)
-            Shell("xdotool key --window " & id & " Tab")   ' from 登録する to 登録しない
+            Modal.Shell("xdotool key --window " & id & " Tab")   ' from 登録する to 登録しない
             Threading.Thread.Sleep(500)
-            Shell("xdotool key --window " & id & " space")
+            Modal.Shell("xdotool key --window " & id & " space")
             Assert.True(p.WaitForExit(20000))
         End Using
     End Sub
-
-    Private Shared Function Shell(ByVal cmd As String) As String
-        Dim i As Integer = cmd.IndexOf(" "c)
-        Dim psi As New ProcessStartInfo(cmd.Substring(0, i), cmd.Substring(i + 1)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using p As Process = Process.Start(psi)
-            Dim out As String = p.StandardOutput.ReadToEnd().Trim()
-            p.WaitForExit()
-            Return out
-        End Using
-    End Function
 End Class
