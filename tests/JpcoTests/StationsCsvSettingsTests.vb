@@ -2,7 +2,6 @@ Option Strict Off
 Imports System.IO
 Imports System.Linq
 Imports System.Data.Odbc
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports jp.co
@@ -11,78 +10,6 @@ Imports jp.co.act.form
 ' Jobs 42-47: the station picker and its line and station upkeep, the address from a post code, CSV
 ' export and import of listings, and the environment settings; each on a fresh database.
 Public Class StationsCsvSettingsTests
-
-    ' Answers the modal windows a click opens, one step per new window, from a timer as a user
-    ' would: a step returns True when it took the window (and acts on it later, through BeginInvoke).
-    Private Class Answers
-        Implements IDisposable
-        Private ReadOnly steps As New Queue(Of Func(Of Form, Boolean))
-        Private ReadOnly taken As New List(Of Form)
-        Private WithEvents t As New Timer With {.Interval = 50}
-        Private ReadOnly until As Date = Now.AddSeconds(30)
-        Public ReadOnly Messages As New List(Of String)
-        Public Shared ReadOnly Failures As New List(Of Exception)
-
-        Public Sub New(ParamArray s() As Func(Of Form, Boolean))
-            For Each x In s : steps.Enqueue(x) : Next
-            Failures.Clear()
-            t.Start()
-        End Sub
-
-        ' All steps taken; a step's own failure is thrown here.
-        Public ReadOnly Property Done As Boolean
-            Get
-                If Failures.Count > 0 Then Throw New Exception("A step failed", Failures(0))
-                Return steps.Count = 0
-            End Get
-        End Property
-
-        Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles t.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
-                If Now > until OrElse Failures.Count > 0 Then f.Close() : Continue For ' a step that never comes: the test fails, not hangs
-                If steps.Count = 0 OrElse Not f.Visible OrElse taken.Contains(f) Then Continue For
-                If f.GetType().Name = "MessageBoxForm" Then Messages.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                If steps.Peek()(f) Then taken.Add(f) : steps.Dequeue() : Exit For
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            t.Dispose()
-        End Sub
-    End Class
-
-    ' A step: on a window of type T, do act once the timer has returned.
-    Private Shared Function OnForm(Of T As Form)(ByVal act As Action(Of T)) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If Not TypeOf f Is T Then Return False
-                   f.BeginInvoke(New MethodInvoker(Sub()
-                                                       Try
-                                                           act(CType(f, T))
-                                                       Catch ex As Exception
-                                                           Answers.Failures.Add(ex)
-                                                       End Try
-                                                   End Sub))
-                   Return True
-               End Function
-    End Function
-
-    ' A step: answer a message box with its first button (Yes or OK).
-    Private Shared Function Yes() As Func(Of Form, Boolean)
-        Return Function(f)
-                   If f.GetType().Name <> "MessageBoxForm" Then Return False
-                   f.BeginInvoke(New MethodInvoker(Sub() f.Controls.OfType(Of Button).First(Function(b) b.Text = "Yes" OrElse b.Text = "OK").PerformClick()))
-                   Return True
-               End Function
-    End Function
-
-    ' A step: type a path into a file dialog and accept it.
-    Private Shared Function FileName(ByVal path As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If f.GetType().Name <> "DialogForm" Then Return False
-                   f.BeginInvoke(New MethodInvoker(Sub() Modal.ChooseFile(f, path)))
-                   Return True
-               End Function
-    End Function
 
     ' A fresh database as the program's connection.
     Private Shared Function UseNewDb() As OdbcConnection
@@ -172,46 +99,53 @@ Public Class StationsCsvSettingsTests
         Dim conn = UseNewDb()
         Dim frm As New frmStation With {.p_Ken = "", .p_Line = "", .p_SetStation = ""}
         frm.Show()
-        Using a As New Answers(
-                OnForm(Of frmMentLine)(Sub(f)
-                                           f.txtLine.Text = "中央線"
-                                           f.combKen1.SelectedIndex = 13 ' item 0 is blank: 13 is 東京都
-                                           f.butAdd.PerformClick()
-                                       End Sub), Yes(),
-                OnForm(Of frmMentStation)(Sub(f)
-                                              f.txtStation.Text = "三鷹"
-                                              f.butAdd.PerformClick()
-                                          End Sub), Yes(),
-                OnForm(Of frmMentStation)(Sub(f)
-                                              f.txtStation.Text = "東京"
-                                              f.butAdd.PerformClick()
-                                          End Sub), Yes(),
-                OnForm(Of frmMentStation)(Sub(f)
-                                              f.txtStation.Text = "吉祥寺"
-                                              f.butUpd.PerformClick()
-                                          End Sub), Yes())
-            frm.butMentLine.PerformClick()
-            Assert.Equal({"中央線"}, frm.lstLine.Items.Cast(Of String))
-            frm.butMenteStation.PerformClick()
-            frm.butMenteStation.PerformClick()
-            Assert.Equal({"指定なし", "三鷹", "東京"}, frm.lstStation.Items.Cast(Of String))
-            frm.lstStation.SelectedIndex = 1
-            frm.butMenteStation.PerformClick()
-            Assert.True(a.Done)
-        End Using
+        Dim said As New List(Of String)
+        Dim stations As New Queue(Of String)({"三鷹", "東京", "吉祥寺"}) ' two added, then the first renamed
+        Modal.Answering(Sub()
+                            frm.butMentLine.PerformClick()
+                            Assert.Equal({"中央線"}, frm.lstLine.Items.Cast(Of String))
+                            frm.butMenteStation.PerformClick()
+                            frm.butMenteStation.PerformClick()
+                            Assert.Equal({"指定なし", "三鷹", "東京"}, frm.lstStation.Items.Cast(Of String))
+                            frm.lstStation.SelectedIndex = 1
+                            frm.butMenteStation.PerformClick()
+                        End Sub,
+                        Sub(f)
+                            If TypeOf f Is frmMentLine Then
+                                With CType(f, frmMentLine)
+                                    .txtLine.Text = "中央線"
+                                    .combKen1.SelectedIndex = 13 ' item 0 is blank: 13 is 東京都
+                                    .butAdd.PerformClick()
+                                End With
+                            ElseIf TypeOf f Is frmMentStation Then
+                                With CType(f, frmMentStation)
+                                    .txtStation.Text = stations.Dequeue()
+                                    If stations.Count = 0 Then .butUpd.PerformClick() Else .butAdd.PerformClick()
+                                End With
+                            ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                            End If
+                        End Sub)
+        Assert.Empty(stations)       ' each station window answered
+        Assert.Equal(4, said.Count)  ' and each window's question
         Assert.Equal({"0001|中央線|13"}, Rows(conn, "SELECT 沿線ＩＤ, 沿線名, 都道府県ＩＤ１ FROM T_沿線マスタ"))
         Assert.Equal({"0001|001|吉祥寺", "0001|002|東京"}, Rows(conn, "SELECT * FROM T_駅マスタ ORDER BY 駅ＩＤ"))
 
         ' The line opens with its prefectures (the other nine slots are NULL); deleting it deletes its stations.
         Dim shown As String = Nothing
-        Using a As New Answers(OnForm(Of frmMentLine)(Sub(f)
-                                                          shown = f.combKen1.Text & "," & f.combKen2.Text
-                                                          f.butDel.PerformClick()
-                                                      End Sub), Yes())
-            frm.butMentLine.PerformClick()
-            Assert.True(a.Done)
-            Assert.Equal({"沿線名を削除してよろしいですか？"}, a.Messages)
-        End Using
+        said.Clear()
+        Modal.Answering(Sub() frm.butMentLine.PerformClick(),
+                        Sub(f)
+                            If TypeOf f Is frmMentLine Then
+                                With CType(f, frmMentLine)
+                                    shown = .combKen1.Text & "," & .combKen2.Text
+                                    .butDel.PerformClick()
+                                End With
+                            ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                            End If
+                        End Sub)
+        Assert.Equal({"沿線名を削除してよろしいですか？"}, said)
         Assert.Equal("東京都,", shown)
         Assert.Empty(frm.lstLine.Items)
         Assert.Empty(Rows(conn, "SELECT * FROM T_駅マスタ"))
@@ -226,14 +160,16 @@ Public Class StationsCsvSettingsTests
         frm.Show()
         frm.郵便番号.Text = "1600023"
         Dim lists As String() = Nothing
-        Using a As New Answers(OnForm(Of act.form.frmAddress)(Sub(f)
-                                                                  lists = {f.lstAdr1, f.lstAdr2, f.lstAdr3}.Select(Function(l) String.Join(",", l.Items.Cast(Of String))).ToArray()
-                                                                  f.lstAdr3.SelectedIndex = 0
-                                                                  f.butOK.PerformClick()
-                                                              End Sub))
-            frm.butAddr所在地.PerformClick()
-            Assert.True(a.Done)
-        End Using
+        Modal.Answering(Sub() frm.butAddr所在地.PerformClick(),
+                        Sub(f)
+                            If TypeOf f Is act.form.frmAddress Then
+                                With CType(f, act.form.frmAddress)
+                                    lists = { .lstAdr1, .lstAdr2, .lstAdr3}.Select(Function(l) String.Join(",", l.Items.Cast(Of String))).ToArray()
+                                    .lstAdr3.SelectedIndex = 0
+                                    .butOK.PerformClick()
+                                End With
+                            End If
+                        End Sub)
         Assert.Equal({"東京都", "新宿区", "西新宿"}, lists)
         Assert.Equal({"160-0023", "東京都", "新宿区", "西新宿"}, {frm.郵便番号.Text, frm.所在地_都道府県.Text, frm.所在地１.Text, frm.所在地２.Text})
         frm.Close()
@@ -247,29 +183,37 @@ Public Class StationsCsvSettingsTests
                            Dim conn = UseNewDb()
                            AddListings(conn)
                            Dim layout As String() = Nothing
-                           Using a As New Answers(
-                                   OnForm(Of frmOutPutCsv)(Sub(f)
-                                                               f.lstDb.SelectedIndex = f.lstDb.Items.IndexOf(f.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith("物件名称 ")))
-                                                               f.butSet.PerformClick()
-                                                               f.lstDb.SelectedIndex = f.lstDb.Items.IndexOf(f.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith("賃料 ")))
-                                                               f.butSet.PerformClick()
-                                                               f.butSave.PerformClick()
-                                                               f.chkHeader.Checked = True
-                                                               f.cmbKugiri.SelectedIndex = 0
-                                                               f.butCSV.PerformClick()
-                                                               f.butClosed.PerformClick()
-                                                           End Sub), Yes(), FileName(csv), Yes(),
-                                   OnForm(Of frmOutPutCsv)(Sub(f)
-                                                               layout = f.lstCsv.Items.Cast(Of String).ToArray()
-                                                               f.butClosed.PerformClick()
-                                                           End Sub))
-                               Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick()
-                               ' The layout is saved under the name the program opens with.
-                               Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick()
-                               Assert.True(a.Done)
-                               Assert.Equal({"CSV出力しました。"}, a.Messages.Skip(1))
-                               Assert.Equal({"物件名称", "賃料"}, layout.Select(Function(x) x.Split(" "c)(0)))
-                           End Using
+                           Dim said As New List(Of String)
+                           Modal.Answering(Sub() Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is frmOutPutCsv Then
+                                                   With CType(f, frmOutPutCsv)
+                                                       .lstDb.SelectedIndex = .lstDb.Items.IndexOf(.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith("物件名称 ")))
+                                                       .butSet.PerformClick()
+                                                       .lstDb.SelectedIndex = .lstDb.Items.IndexOf(.lstDb.Items.Cast(Of String).First(Function(x) x.StartsWith("賃料 ")))
+                                                       .butSet.PerformClick()
+                                                       .butSave.PerformClick()
+                                                       .chkHeader.Checked = True
+                                                       .cmbKugiri.SelectedIndex = 0
+                                                       .butCSV.PerformClick()
+                                                       .butClosed.PerformClick()
+                                                   End With
+                                               ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                                   said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                               ElseIf f.GetType().Name = "DialogForm" Then
+                                                   Modal.ChooseFile(f, csv)
+                                               End If
+                                           End Sub)
+                           ' The layout is saved under the name the program opens with.
+                           Modal.Answering(Sub() Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is frmOutPutCsv Then
+                                                   layout = CType(f, frmOutPutCsv).lstCsv.Items.Cast(Of String).ToArray()
+                                                   CType(f, frmOutPutCsv).butClosed.PerformClick()
+                                               End If
+                                           End Sub)
+                           Assert.Equal({"CSV出力しました。"}, said.Skip(1))
+                           Assert.Equal({"物件名称", "賃料"}, layout.Select(Function(x) x.Split(" "c)(0)))
                            Assert.Equal({"""物件名称"",""賃料""", """青葉'荘 """"本館"""""",65000", """青葉'荘 """"本館"""""",72000", """空き地"","},
                                         File.ReadAllLines(csv, Text.Encoding.Default))
                            conn.Close()
@@ -282,26 +226,41 @@ Public Class StationsCsvSettingsTests
         WithMainWindow(Sub(w)
                            Dim source = UseNewDb()
                            AddListings(source)
-                           Using a As New Answers(OnForm(Of frmOutPutCsv)(Sub(f)
-                                                                              f.ButSetAll.PerformClick()
-                                                                              f.chkHeader.Checked = True
-                                                                              f.cmbKugiri.SelectedIndex = 0
-                                                                              f.butCSV.PerformClick()
-                                                                              f.butClosed.PerformClick()
-                                                                          End Sub), FileName(csv), Yes())
-                               Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick()
-                           End Using
+                           Modal.Answering(Sub() Menu(w, "データ(&D)", "外部データ", "CSV出力", "賃貸物件").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is frmOutPutCsv Then
+                                                   With CType(f, frmOutPutCsv)
+                                                       .ButSetAll.PerformClick()
+                                                       .chkHeader.Checked = True
+                                                       .cmbKugiri.SelectedIndex = 0
+                                                       .butCSV.PerformClick()
+                                                       .butClosed.PerformClick()
+                                                   End With
+                                               ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                                   Modal.Yes(f)
+                                               ElseIf f.GetType().Name = "DialogForm" Then
+                                                   Modal.ChooseFile(f, csv)
+                                               End If
+                                           End Sub)
                            Dim target = UseNewDb()
-                           Using a As New Answers(OnForm(Of frmInPutCsv)(Sub(f)
-                                                                             f.ButSetAll.PerformClick()
-                                                                             f.chkHeader.Checked = True
-                                                                             f.cmbKugiri.SelectedIndex = 0
-                                                                             f.butCSV.PerformClick()
-                                                                             f.butClosed.PerformClick()
-                                                                         End Sub), FileName(csv), Yes())
-                               Menu(w, "データ(&D)", "外部データ", "CSV取込", "賃貸物件").PerformClick()
-                               Assert.Equal({"CSV取込しました。"}, a.Messages)
-                           End Using
+                           Dim said As New List(Of String)
+                           Modal.Answering(Sub() Menu(w, "データ(&D)", "外部データ", "CSV取込", "賃貸物件").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is frmInPutCsv Then
+                                                   With CType(f, frmInPutCsv)
+                                                       .ButSetAll.PerformClick()
+                                                       .chkHeader.Checked = True
+                                                       .cmbKugiri.SelectedIndex = 0
+                                                       .butCSV.PerformClick()
+                                                       .butClosed.PerformClick()
+                                                   End With
+                                               ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                                   said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                               ElseIf f.GetType().Name = "DialogForm" Then
+                                                   Modal.ChooseFile(f, csv)
+                                               End If
+                                           End Sub)
+                           Assert.Equal({"CSV取込しました。"}, said)
                            Assert.Equal(Rows(source, "SELECT * FROM 賃貸_建物 ORDER BY 物件コード"), Rows(target, "SELECT * FROM 賃貸_建物 ORDER BY 物件コード"))
                            Assert.Equal(Rows(source, "SELECT * FROM 賃貸_部屋 ORDER BY 物件コード, 枝番"), Rows(target, "SELECT * FROM 賃貸_部屋 ORDER BY 物件コード, 枝番"))
                            source.Close()
@@ -318,26 +277,30 @@ Public Class StationsCsvSettingsTests
                            Dim conn = UseNewDb()
                            [global].DB = New act.common.COM_DB([global].dbConnSring)
                            Dim chosen As Color
-                           Using a As New Answers(OnForm(Of setEnv)(Sub(f)
-                                                                        f.TabControl1.SelectedTab = f.TabDb
-                                                                        f.lstDb.SelectedIndex = 1
-                                                                        f.butSet.PerformClick()
-                                                                        f.lstDb.SelectedIndex = 0
-                                                                        f.butSet.PerformClick()
-                                                                        f.TabControl1.SelectedTab = f.TabGrid
-                                                                        f.span3.PerformClick()
-                                                                        f.selLen.Value = 910
-                                                                        f.selFontSize.Text = "24"
-                                                                        f.selSizePre.SelectedIndex = 2
-                                                                        f.RadioButton3.Checked = True
-                                                                        chosen = f.RadioButton3.BackColor
-                                                                        f.TabControl1.SelectedTab = f.TabPage1
-                                                                        f.btnDbPath.PerformClick()
-                                                                        f.btnOk.PerformClick()
-                                                                    End Sub), FileName(other & "/SuperV3.mdb"))
-                               Menu(w, "設定(&E)").PerformClick()
-                               Assert.True(a.Done)
-                           End Using
+                           Modal.Answering(Sub() Menu(w, "設定(&E)").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is setEnv Then
+                                                   With CType(f, setEnv)
+                                                       .TabControl1.SelectedTab = .TabDb
+                                                       .lstDb.SelectedIndex = 1
+                                                       .butSet.PerformClick()
+                                                       .lstDb.SelectedIndex = 0
+                                                       .butSet.PerformClick()
+                                                       .TabControl1.SelectedTab = .TabGrid
+                                                       .span3.PerformClick()
+                                                       .selLen.Value = 910
+                                                       .selFontSize.Text = "24"
+                                                       .selSizePre.SelectedIndex = 2
+                                                       .RadioButton3.Checked = True
+                                                       chosen = .RadioButton3.BackColor
+                                                       .TabControl1.SelectedTab = .TabPage1
+                                                       .btnDbPath.PerformClick()
+                                                       .btnOk.PerformClick()
+                                                   End With
+                                               ElseIf f.GetType().Name = "DialogForm" Then
+                                                   Modal.ChooseFile(f, other & "/SuperV3.mdb")
+                                               End If
+                                           End Sub)
                            ' The database folder: the program reconnects to it and writes the display items there at once.
                            Assert.Equal(other, [global].DbPath)
                            Assert.Equal("Driver={Microsoft Access Driver (*.mdb)};DBQ=" & other & "\SuperV3.mdb", [global].dbConnSring)
@@ -385,12 +348,21 @@ Public Class StationsCsvSettingsTests
             frm.butSet.PerformClick()
         Next
         frm.cmbKugiri.SelectedIndex = 2
-        Using a As New Answers(FileName(csv), Yes())
-            frm.butCSV.PerformClick()
-            Assert.True(a.Done)
-            Assert.DoesNotContain("件目のデータがエラーです", a.Messages(0)) ' past the check, failed in the database
-            Assert.DoesNotContain("ロールバック処理に失敗しました", a.Messages(0))
-        End Using
+        Dim said As New List(Of String)
+        Dim chosen As Boolean = False
+        Modal.Answering(Sub() frm.butCSV.PerformClick(),
+                        Sub(f)
+                            If f.GetType().Name = "DialogForm" Then
+                                chosen = True
+                                Modal.ChooseFile(f, csv)
+                            ElseIf f.GetType().Name = "MessageBoxForm" Then
+                                said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                            End If
+                        End Sub)
+        Assert.True(chosen)
+        Assert.NotEmpty(said)
+        Assert.DoesNotContain("件目のデータがエラーです", said(0)) ' past the check, failed in the database
+        Assert.DoesNotContain("ロールバック処理に失敗しました", said(0))
         Assert.Empty(Rows(conn, "SELECT * FROM 賃貸_建物"))
         Assert.Empty(Rows(conn, "SELECT * FROM 賃貸_部屋"))
         frm.Close()
@@ -411,22 +383,28 @@ Public Class StationsCsvSettingsTests
                            Dim rootPath As String = [global].RootPath
                            [global].RootPath = root
                            Dim shown As Color
-                           Using a As New Answers(OnForm(Of setEnv)(Sub(f)
-                                                                        f.selRoom.SelectedIndex = 1 ' 洋室
-                                                                        Modal.Answering(Sub() f.setColor.PerformClick(), Sub(d) Modal.ChooseColor(d, Color.Red))
-                                                                        f.selTexture.Checked = True
-                                                                        f.TreeTexture.SelectedNode = f.TreeTexture.Nodes(0).Nodes(0).Nodes(0)
-                                                                        f.btnOk.PerformClick()
-                                                                    End Sub),
-                                                  OnForm(Of setEnv)(Sub(f)
-                                                                        f.selRoom.SelectedIndex = 1
-                                                                        shown = CType(f.dspRoom.Image, Bitmap).GetPixel(f.dspRoom.Width \ 2, f.dspRoom.Height \ 2)
-                                                                        f.btnCancel.PerformClick()
-                                                                    End Sub))
-                               Menu(w, "設定(&E)").PerformClick()
-                               Menu(w, "設定(&E)").PerformClick()
-                               Assert.True(a.Done)
-                           End Using
+                           Modal.Answering(Sub() Menu(w, "設定(&E)").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is setEnv Then
+                                                   With CType(f, setEnv)
+                                                       .selRoom.SelectedIndex = 1 ' 洋室
+                                                       Modal.Answering(Sub() .setColor.PerformClick(), Sub(d) Modal.ChooseColor(d, Color.Red))
+                                                       .selTexture.Checked = True
+                                                       .TreeTexture.SelectedNode = .TreeTexture.Nodes(0).Nodes(0).Nodes(0)
+                                                       .btnOk.PerformClick()
+                                                   End With
+                                               End If
+                                           End Sub)
+                           Modal.Answering(Sub() Menu(w, "設定(&E)").PerformClick(),
+                                           Sub(f)
+                                               If TypeOf f Is setEnv Then
+                                                   With CType(f, setEnv)
+                                                       .selRoom.SelectedIndex = 1
+                                                       shown = CType(.dspRoom.Image, Bitmap).GetPixel(.dspRoom.Width \ 2, .dspRoom.Height \ 2)
+                                                       .btnCancel.PerformClick()
+                                                   End With
+                                               End If
+                                           End Sub)
                            [global].RootPath = rootPath
                            Assert.Equal("255::タイル\a.png", [global].envRoom("洋室"))
                            Assert.Equal(Color.Red.ToArgb(), shown.ToArgb())
