@@ -123,7 +123,7 @@ Public Class StationsCsvSettingsTests
                                     If stations.Count = 0 Then .butUpd.PerformClick() Else .butAdd.PerformClick()
                                 End With
                             ElseIf f.GetType().Name = "MessageBoxForm" Then
-                                said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                Modal.Saying(said)(f)
                             End If
                         End Sub)
         Assert.Empty(stations)       ' each station window answered
@@ -142,7 +142,7 @@ Public Class StationsCsvSettingsTests
                                     .butDel.PerformClick()
                                 End With
                             ElseIf f.GetType().Name = "MessageBoxForm" Then
-                                said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                Modal.Saying(said)(f)
                             End If
                         End Sub)
         Assert.Equal({"沿線名を削除してよろしいですか？"}, said)
@@ -199,7 +199,7 @@ Public Class StationsCsvSettingsTests
                                                        .butClosed.PerformClick()
                                                    End With
                                                ElseIf f.GetType().Name = "MessageBoxForm" Then
-                                                   said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                                   Modal.Saying(said)(f)
                                                ElseIf f.GetType().Name = "DialogForm" Then
                                                    Modal.ChooseFile(f, csv)
                                                End If
@@ -255,7 +255,7 @@ Public Class StationsCsvSettingsTests
                                                        .butClosed.PerformClick()
                                                    End With
                                                ElseIf f.GetType().Name = "MessageBoxForm" Then
-                                                   said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                                   Modal.Saying(said)(f)
                                                ElseIf f.GetType().Name = "DialogForm" Then
                                                    Modal.ChooseFile(f, csv)
                                                End If
@@ -356,7 +356,7 @@ Public Class StationsCsvSettingsTests
                                 chosen = True
                                 Modal.ChooseFile(f, csv)
                             ElseIf f.GetType().Name = "MessageBoxForm" Then
-                                said.Add(Modal.MessageText(f)) : Modal.Yes(f)
+                                Modal.Saying(said)(f)
                             End If
                         End Sub)
         Assert.True(chosen)
