@@ -19,7 +19,7 @@ Public Class COM_DEBUG
 
         Dim objFso As Scripting.FileSystemObject = New Scripting.FileSystemObject
 
-        Dim objData As Scripting.TextStream
+        Dim objData As Scripting.TextStream = objFso.OpenTextFile(APP_LOGPATH & "\" & objFso.GetBaseName(APP_EXEPATH) & ".log", Scripting.IOMode.ForAppending, True)
         objData.WriteLine(Format(Now, "yyyy/MM/dd HH:mm:ss") & ":" & pTxt)
 
         objData.Close()

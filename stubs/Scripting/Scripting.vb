@@ -1,6 +1,6 @@
 ' Stand-in for the Microsoft Scripting Runtime (scrrun.dll, "Scripting"), which has no COM here.
 ' Only the members that COM_DB, both COM_DEBUG and ComCsv call (OpenTextFile for appending with create,
-' DeleteFile, WriteLine, Close); the files are really written through System.IO.
+' GetBaseName, DeleteFile, WriteLine, Close); the files are really written through System.IO.
 Imports System.IO
 Imports System.Text
 
@@ -19,6 +19,11 @@ Namespace Scripting
         ' Opens a text file for appending; with create the file is made when it does not exist.
         Public Function OpenTextFile(ByVal FileName As String, ByVal IOMode As IOMode, ByVal Create As Boolean, Optional ByVal Format As Tristate = Tristate.TristateFalse) As TextStream
             Return New TextStream(New StreamWriter(FileName, True, Encoding.Default))
+        End Function
+
+        ' The last name of the path, with either separator, less its extension.
+        Public Function GetBaseName(ByVal Path As String) As String
+            Return System.IO.Path.GetFileNameWithoutExtension(Path.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
         End Function
 
         ' Deletes a file; without force a read-only file is not deleted.
