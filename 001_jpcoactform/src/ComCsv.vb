@@ -157,7 +157,7 @@ Public Class ComCsv
             Else
                 For ii = 0 To pCC_FieldCount - 1
                     wTarget = False
-                    For jj = 0 To wField2.Length - 1
+                    For jj = 0 To wLp - 1
                         If pCC_DataField(ii) = wField2(jj) Then
                             wTarget = True
                             Exit For
@@ -181,7 +181,7 @@ Public Class ComCsv
                 plst1.SelectedIndex = 0
             End If
 
-            If cnt1 > 0 Then
+            If cnt1 > 0 And Not wField2 Is Nothing Then
                 plst2.Items.AddRange(wField2)
                 plst2.SelectedIndex = 0
             End If
@@ -572,7 +572,7 @@ Public Class ComCsv
         End If
 
         '区切り文字が有り、文字属性の場合
-        If wKugiriPre <> "" And pField(2, wLp) = "Char" Then
+        If wLp < pItemCnt AndAlso wKugiriPre <> "" AndAlso pField(2, wLp) = "Char" Then
             Dim wLeft As String
             Dim wRight As String
 
@@ -909,13 +909,16 @@ Public Class ComCsv
                 Return ""
             Finally
                 REC1.Close()
-                ts.Close()
             End Try
 
         Catch e1 As OdbcException
             Return e1.Message
         Catch eEx As Exception
             Return eEx.Message
+        Finally
+            If Not ts Is Nothing Then
+                ts.Close()
+            End If
         End Try
 
     End Function
