@@ -473,6 +473,8 @@ Public Class ComDataAdd
                             str_Str = "#"
                         Case "Num"
                             str_Str = ""
+                        Case Else
+                            str_Str = ""
                     End Select
 
                     If pCDA_DataType(lp1) = "Char" Then
@@ -481,7 +483,7 @@ Public Class ComDataAdd
                     Else
                         If Trim(pCDA_objForm(lp1).Text) <> "" Then
                             If pCDA_DataType(lp1) = "Num" Then
-                                pSqlField = pSqlField & str_s & pCDA_objForm(lp1).Name & "=" & str_Str & Replace(pCDA_objForm(lp1).Text, ",", "") & str_Str
+                                pSqlField = pSqlField & str_s & pCDA_objForm(lp1).Name & "=" & str_Str & Str(Val(Replace(pCDA_objForm(lp1).Text, ",", ""))) & str_Str
                             Else
                                 pSqlField = pSqlField & str_s & pCDA_objForm(lp1).Name & "=" & str_Str & pCDA_objForm(lp1).Text & str_Str
                             End If
@@ -549,13 +551,15 @@ Public Class ComDataAdd
                         str_Str = "#"
                     Case "Num"
                         str_Str = ""
+                    Case Else
+                        str_Str = ""
                 End Select
 
                 If vNextflg = True Then
                     If Trim(pCDA_objForm(lp1).Text) <> "" Then
                         pSqlField = pSqlField & str_v & pCDA_objForm(lp1).Name
                         If pCDA_DataType(lp1) = "Num" Then
-                            pSqlValue = pSqlValue & str_v & str_Str & Replace(pCDA_objForm(lp1).Text, ",", "") & str_Str
+                            pSqlValue = pSqlValue & str_v & str_Str & Str(Val(Replace(pCDA_objForm(lp1).Text, ",", ""))) & str_Str
                         Else
                             '2016/12/06 追加　シングルコーテーションが入っている時の考慮
                             pSqlValue = pSqlValue & str_v & str_Str & Replace(pCDA_objForm(lp1).Text, "'", "’") & str_Str
@@ -650,6 +654,8 @@ Public Class ComDataAdd
                         str_Str = "#"
                     Case "Num"
                         str_Str = ""
+                    Case Else
+                        str_Str = ""
                 End Select
 
                 Select Case pCDA_objForm(lp1).GetType.Name
@@ -688,7 +694,7 @@ Public Class ComDataAdd
         Catch ex As Exception
             Rtn = ex.Message
         Finally
-            REC1.Close()
+            If REC1 IsNot Nothing Then REC1.Close()
         End Try
 
         Return Rtn
@@ -767,10 +773,11 @@ Public Class ComDataAdd
         If Trim(obj.Text) <> "" Then
             If IsDate(Trim(obj.Text)) Then
                 vDate = CDate(Trim(obj.Text))
-            Else
+                frm.p_Date = CStr(vDate)
+            ElseIf IsDate(Trim(obj.Text) & "/01") Then
                 vDate = CDate(Trim(obj.Text) & "/01")
+                frm.p_Date = CStr(vDate)
             End If
-            frm.p_Date = CStr(vDate)
         End If
 
         frm.ShowDialog(Me)
