@@ -45,7 +45,8 @@ Public Class ComFunc
 
     ' YYYYMMDDの形式をチェックする
     Public Shared Function CheckYMD(ByVal pYmd As String) As Boolean
-        If IsDate(pYmd) Then
+        Dim dtParsed As Date
+        If IsDate(pYmd) OrElse Date.TryParseExact(pYmd, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, dtParsed) Then
             Return True
         Else
             Return False
