@@ -10,7 +10,7 @@ Public Class COM_DEBUG
         Dim FSO As New Scripting.FileSystemObject
         Dim TS As Scripting.TextStream
         TS = FSO.OpenTextFile(PATH_LOG & "\eltevik.log", Scripting.IOMode.ForAppending, True)      '書込を追加
-        TS.WriteLine(Format$(Now(), "yyyy/MM/dd hh:mm:ss") & ":" & pTxt)                        'ログファイルへの情報追記
+        TS.WriteLine(Format$(Now(), "yyyy/MM/dd HH:mm:ss") & ":" & pTxt)                        'ログファイルへの情報追記
         TS.Close()                                  '後処理
     End Sub
 End Class
