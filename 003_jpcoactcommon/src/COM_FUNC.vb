@@ -36,7 +36,7 @@ Public Class COM_FUNC
             NVL0 = pOut
         ElseIf Len(pIn) <= 0 Then   ''' NVL関数
             NVL0 = pOut
-        ElseIf pIn = 0 Then
+        ElseIf IsNumeric(pIn) AndAlso pIn = 0 Then
             NVL0 = pOut
         Else
             NVL0 = pIn
