@@ -102,15 +102,15 @@ Public Class classGDI
     End If
   End Sub
   ''' <summary>
-  ''' Each code maps 0 or 1 to Flat, 2 to Square, 3 to Round, 4 to Triangle, 5 to SquareAnchor, 6 to
-  ''' RoundAnchor and 7 to Custom. A code outside 0–7 leaves the variable at 0, which is
-  ''' LineCap.Flat.
+  ''' The start and end codes map 0 or 1 to Flat, 2 to Square, 3 to Round, 4 to Triangle, 5 to
+  ''' SquareAnchor, 6 to RoundAnchor and 7 to Custom. The dash code maps 3 and 6 to Round, 4 to
+  ''' Triangle and the rest to Flat. A code outside 0–7 leaves the variable at 0, which is Flat.
   ''' </summary>
   Public Sub setPenCap(ByVal pCapS As Integer, ByVal pCapE As Integer, ByVal pCapD As Integer)
     'Cap bit1:始点 bit1:終点　bit3:補足図形の始点/終端
     Dim vCapS As LineCap 'バージョン1.1.1.0
     Dim vCapE As LineCap
-    Dim vCapD As LineCap
+    Dim vCapD As DashCap
     Select Case pCapS
       Case 0, 1
         vCapS = LineCap.Flat
@@ -145,44 +145,51 @@ Public Class classGDI
     End Select
     Select Case pCapD
       Case 0, 1
-        vCapD = LineCap.Flat
+        vCapD = DashCap.Flat
       Case 2
-        vCapD = LineCap.Square
+        vCapD = DashCap.Flat
       Case 3
-        vCapD = LineCap.Round
+        vCapD = DashCap.Round
       Case 4
-        vCapD = LineCap.Triangle
+        vCapD = DashCap.Triangle
       Case 5
-        vCapD = LineCap.SquareAnchor
+        vCapD = DashCap.Flat
       Case 6
-        vCapD = LineCap.RoundAnchor
+        vCapD = DashCap.Round
       Case 7
-        vCapD = LineCap.Custom
+        vCapD = DashCap.Flat
     End Select
     Pn.SetLineCap(vCapS, vCapE, vCapD)
   End Sub
 
   'Brush 指定 塗り色はBrushで指定、ペンの色とは別。
   Public Sub setBrush(ByVal pColor As Color) '緑(デフォルト）
-    Brush = New SolidBrush(pColor)
+    replaceBrush(Brush, New SolidBrush(pColor), Brushes.SpringGreen)
   End Sub
   Public Sub setBrushText(ByVal pColor As Color) '黒（デフォルト色）
-    BrushText = New SolidBrush(pColor)
+    replaceBrush(BrushText, New SolidBrush(pColor), Brushes.Black)
   End Sub
   Public Sub setBrush(ByVal pHr As HatchStyle, ByVal pForeColor As Color, ByVal pBackColor As Color)
     HatchSW = True
-    Brush = New HatchBrush(pHr, pForeColor, pBackColor)
+    replaceBrush(Brush, New HatchBrush(pHr, pForeColor, pBackColor), Brushes.SpringGreen)
   End Sub
   Public Sub setTextureBrush(ByVal pImg As Image)
-    Brush = New TextureBrush(pImg)
+    replaceBrush(Brush, New TextureBrush(pImg), Brushes.SpringGreen)
   End Sub
   Public Sub setTextureBrush(ByVal pImg As Image, ByVal pRect As RectangleF)
-    Brush = New TextureBrush(pImg, pRect)
+    replaceBrush(Brush, New TextureBrush(pImg, pRect), Brushes.SpringGreen)
+  End Sub
+  Private Sub replaceBrush(ByRef pTarget As Brush, ByVal pNew As Brush, ByVal pShared As Brush)
+    Dim oldBrush As Brush = pTarget
+    pTarget = pNew
+    If Not IsNothing(oldBrush) AndAlso Not oldBrush Is pShared Then
+      oldBrush.Dispose()
+    End If
   End Sub
 
   'クリップ領域の設定
   Public Sub freeClip() 'クリップ領域解除
-    Gr.Clip.Dispose()
+    Gr.ResetClip()
   End Sub
   Public Function getClip() As Region
     getClip = Gr.Clip
@@ -303,6 +310,7 @@ Public Class classGDI
       Trace.WriteLine(ex.StackTrace)
     Finally
       GrPath.Dispose()
+      classGdi1.Pn.Dispose()
       classGdi1 = Nothing
     End Try
 
@@ -708,6 +716,12 @@ Public Class classGDI
     Finally
       Gr.ResetTransform()
       GrPath.Dispose()
+      If Not IsNothing(sf) Then
+        sf.Dispose()
+      End If
+      If Not IsNothing(printFont) Then
+        printFont.Dispose()
+      End If
     End Try
   End Function
   Public Function drawRect(ByVal pResionSW As Boolean, ByVal pFillSW As Boolean, _
@@ -1036,10 +1050,14 @@ Public Class classGDI
                     If System.Math.Round(GetLineLen(pointh, ptmpary(ptk)(0)), 2) <= 8 Then
                       '0番目が近い
 
-                      pointh = getKouten( _
-                        ptary(max1)(UBound(ptary(max1))), _
-                        ptary(max1)(UBound(ptary(max1)) - 1), _
-                        ptmpary(ptk)(0), ptmpary(ptk)(1))
+                      If UBound(ptary(max1)) > 0 And UBound(ptmpary(ptk)) > 0 Then
+                        pointh = getKouten( _
+                          ptary(max1)(UBound(ptary(max1))), _
+                          ptary(max1)(UBound(ptary(max1)) - 1), _
+                          ptmpary(ptk)(0), ptmpary(ptk)(1))
+                      Else
+                        pointh = Nothing
+                      End If
 
                       ' getKouten gives (0,0) when it finds no crossing, so (0,0) is read as none
                       ' and both ends stay where they are.
@@ -1061,11 +1079,15 @@ Public Class classGDI
                     Else
                       If System.Math.Round(GetLineLen(pointh, ptmpary(ptk)(UBound(ptmpary(ptk)))), 2) <= 8 Then
                         'n番目が近い
-                        pointh = getKouten( _
-                          ptary(max1)(UBound(ptary(max1))), _
-                          ptary(max1)(UBound(ptary(max1)) - 1), _
-                          ptmpary(ptk)(UBound(ptmpary(ptk))), _
-                          ptmpary(ptk)(UBound(ptmpary(ptk)) - 1))
+                        If UBound(ptary(max1)) > 0 And UBound(ptmpary(ptk)) > 0 Then
+                          pointh = getKouten( _
+                            ptary(max1)(UBound(ptary(max1))), _
+                            ptary(max1)(UBound(ptary(max1)) - 1), _
+                            ptmpary(ptk)(UBound(ptmpary(ptk))), _
+                            ptmpary(ptk)(UBound(ptmpary(ptk)) - 1))
+                        Else
+                          pointh = Nothing
+                        End If
 
                         If pointh.X <> 0 Or pointh.Y <> 0 Then
                           ptary(max1)(UBound(ptary(max1))) = pointh
@@ -1137,9 +1159,11 @@ Public Class classGDI
       Trace.WriteLine("StackTrace:")
       Trace.WriteLine(ex.StackTrace)
       Dim plp As Integer
-      For plp = 0 To UBound(ptary(pti))
-        Trace.WriteLine("point:" & plp & ":  x=" & ptary(pti)(plp).X & "  y=" & ptary(pti)(plp).Y)
-      Next plp
+      If Not IsNothing(ptary) AndAlso pti >= 0 AndAlso pti <= UBound(ptary) AndAlso Not IsNothing(ptary(pti)) Then
+        For plp = 0 To UBound(ptary(pti))
+          Trace.WriteLine("point:" & plp & ":  x=" & ptary(pti)(plp).X & "  y=" & ptary(pti)(plp).Y)
+        Next plp
+      End If
     Finally
       Erase ptmpary
       ' Every region in pRgn is disposed here, whatever the outcome, so the caller must not use
@@ -1197,7 +1221,9 @@ Public Class classGDI
           GrPath2.StartFigure()
           GrPath2.AddPolygon(tempAry1)
           ReDim Preserve Rgn(RgnCnt)
-          Rgn(RgnCnt) = New Region(GrPath2)
+          If pResionSW Then
+            Rgn(RgnCnt) = New Region(GrPath2)
+          End If
           If RgnCnt = 0 Then
             RgnAll = New Region(GrPath2)
             ' Rings are added unconnected, so no line joins one ring to the next.
@@ -1609,8 +1635,9 @@ Public Class classGDI
   ''' </summary>
   Public Sub freeGDI()
     If Not IsNothing(Brush) Then
-      Brush.Dispose()
+      replaceBrush(Brush, Nothing, Brushes.SpringGreen)
     End If
+    replaceBrush(BrushText, Nothing, Brushes.Black)
     Pn.Dispose()
     Gr.Dispose()
   End Sub
@@ -1667,6 +1694,10 @@ Public Class classGDI
         (pTextInfo.TargetText, printFont, rct, sf)
     printFont.Dispose()
     recScript = MeasureCharRgn(0).GetBounds(Gr)
+    For Each chrRgn As Region In MeasureCharRgn
+      chrRgn.Dispose()
+    Next
+    sf.Dispose()
     getTextRect = recScript
   End Function
 

@@ -312,7 +312,6 @@ Partial Public Class MDIForm1
         Dim keepOffset As PointF = vCBus.OffsetP
         Try
             GDI = New jp.co.act.graphics.classGDI(img)
-            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
             GDI.setBrush(Color.White)
             vCBus.ZoomEtc = fZoom * DOTS_PER_UNIT
             ' drawCanbus_core puts the paper's corner at (OffsetP + margin) * ZoomEtc; the picture

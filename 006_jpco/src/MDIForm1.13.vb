@@ -575,7 +575,6 @@ Partial Public Class MDIForm1
 
         Try
             GDI = New classGDI(img)
-            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
             GDI.setBrush(Color.White)
             If getPartsDef(objReader, sFile) Then
                 Dim wArea() As PointF = getDefArea(CurDef.Def, False, 10000, 10000)

@@ -318,7 +318,6 @@ Partial Public Class MDIForm1
         Dim keepOffset As PointF = pObj.OffsetP
         Try
             GDI = New classGDI(img)
-            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
             GDI.setBrush(Color.White)
             pObj.ZoomEtc = 1
             ' drawCanbus_core puts canvas point p at (OffsetP + margin + p) * ZoomEtc.

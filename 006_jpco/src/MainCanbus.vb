@@ -1443,8 +1443,7 @@ Public Class MainCanbus
                 img = New Bitmap(pSize.Width, pSize.Height)
             End If
             ' classGDI paints the picture white; drawCanbus_core puts canvas point p at
-            ' (OffsetP + margin + p) * ZoomEtc and releases the GDI. freeGDI disposes the fill
-            ' brush, so it must be one of our own.
+            ' (OffsetP + margin + p) * ZoomEtc and releases the GDI.
             Dim GDI As New classGDI(img)
             GDI.setBrush(Color.White)
             pObj.ZoomEtc = fZoom

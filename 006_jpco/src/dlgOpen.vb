@@ -261,7 +261,6 @@ Partial Public Class dlgOpen
         Dim GDI As jp.co.act.graphics.classGDI = Nothing
         Try
             GDI = New jp.co.act.graphics.classGDI(img)
-            ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
             GDI.setBrush(System.Drawing.Color.White)
             If Not pOwner.getPartsDef(pObj, pFileName) Then
                 Return bmp

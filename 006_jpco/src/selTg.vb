@@ -79,7 +79,6 @@ Public Class selTg
         Dim wWidth As Single = Math.Max(Math.Abs(pArea(1).X - pArea(0).X), 1)
         Dim wHeight As Single = Math.Max(Math.Abs(pArea(1).Y - pArea(0).Y), 1)
 
-        ' freeGDI disposes the fill brush, so it must be one of our own, not a system brush.
         GDI.setBrush(Color.White)
         ZoomEtc = Math.Min((pSize.Width - 8) / wWidth, (pSize.Height - 8) / wHeight)
         OffsetP = New Point(CInt(4 / ZoomEtc - Math.Min(pArea(0).X, pArea(1).X)), CInt(4 / ZoomEtc - Math.Min(pArea(0).Y, pArea(1).Y)))
