@@ -135,7 +135,7 @@ Public Class COM_INI
 
         Dim node As XmlNode
         ' Valueの変更
-        For Each node In _document("configuration")("appSettings")
+        For Each node In appSettings
             ' 主キーのValue(アプリケーション名)をキーに探して値変更
             If node.Name = "add" Then
                 If node.Attributes.GetNamedItem("key").Value = "Application Name" Then
@@ -145,11 +145,11 @@ Public Class COM_INI
         Next
 
         ' コメントノードの削除
-        For Each node In _document("configuration")("appSettings")
+        For Each node In appSettings
             ' 主キーのValue(アプリケーション名)をキーに探してコメントノード削除
             If node.Name = "add" Then
                 If node.Attributes.GetNamedItem("key").Value = "Comment" Then
-                    _document("configuration")("appSettings").RemoveChild(node)
+                    appSettings.RemoveChild(node)
                 End If
             End If
         Next
