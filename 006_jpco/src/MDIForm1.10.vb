@@ -131,9 +131,9 @@ Partial Public Class MDIForm1
                 sfd.CheckPathExists = True
                 If sfd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     vCBus._fileName = sfd.FileName
-                    ' The extension check is case-sensitive. A name ending in another extension,
-                    ' such as ".tpl" from the flyer filter, still gets sExt appended.
-                    If vCBus._fileName.Substring(vCBus._fileName.Length - sExt.Length, sExt.Length) <> sExt Then
+                    ' The extension check ignores case. A flyer name ending in ".tpl" is kept; any
+                    ' other extension still gets sExt appended.
+                    If Not String.Equals(System.IO.Path.GetExtension(vCBus._fileName), sExt, StringComparison.OrdinalIgnoreCase) AndAlso Not (vCBus.G_CurCbus = 1 AndAlso String.Equals(System.IO.Path.GetExtension(vCBus._fileName), ".tpl", StringComparison.OrdinalIgnoreCase)) Then
                         vCBus._fileName = vCBus._fileName & sExt
                     End If
                     vCBus.Text = Trim(editFileName(vCBus._fileName, True))
@@ -224,6 +224,7 @@ Partial Public Class MDIForm1
                 End If
             End If
         Next
+        sPrintSize = getPaperSize(pd.DefaultPageSettings.PaperSize)
 
         pd.DefaultPageSettings.Landscape = vCBus.PaperInfo.bOrient
         If sPrintSize = "" Then
