@@ -664,6 +664,7 @@ Partial Class MDIForm1
             objCbus.refresh()
             Call setMenuSelItem(objCbus)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SUPERLinks Ver3.52")
         End Try
     End Sub
     Public Sub editMove(ByVal pKeyCode As Integer)
