@@ -115,6 +115,7 @@ Partial Public Class MDIForm1
                         ' RM and MP chains go on while the next part's column 41 holds the same
                         ' type.
                         If parts_Right <> pDef(41, j) Then Exit For ' 同一リンク内だけ（複数ライン）
+                        parts_NextRight = Me.getDefType("R", pDef, j) ' (2)先端のタイプ
                     Else
                         parts_Left = Me.getDefType("L", pDef, j)  ' (1)終端のタイプ
                         parts_NextRight = Me.getDefType("R", pDef, j) ' (2)先端のタイプ
