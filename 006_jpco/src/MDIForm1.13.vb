@@ -335,6 +335,9 @@ Partial Public Class MDIForm1
         objWork = chkOpenCanbus()
         ' The palette is emptied for every key, including the drawing-tool keys. An unknown key
         ' exits further down and leaves the palette empty.
+        For c1 = pnlParts.Controls.Count - 1 To 0 Step -1
+            pnlParts.Controls(c1).Dispose()
+        Next
         pnlParts.Controls.Clear()
         lstParts.Items.Clear()
 
