@@ -548,31 +548,31 @@ Partial Public Class MDIForm1
 	End Sub
 	
 	Private Sub ROT_90_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ROT_90.Click
-		Dim ttObj As Object = chkOpenCanbus()
+		Dim ttObj As Object = chkOpenCanbus() : If IsNothing(ttObj) Then Exit Sub
 		setRotatePoints(ttObj, "ROT_90")
 		ttObj.refresh()
 	End Sub
 	
 	Private Sub ROT_270_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ROT_270.Click
-		Dim ttObj As Object = chkOpenCanbus()
+		Dim ttObj As Object = chkOpenCanbus() : If IsNothing(ttObj) Then Exit Sub
 		setRotatePoints(ttObj, "ROT_270")
 		ttObj.refresh()
 	End Sub
 	
 	Private Sub ROT_180_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ROT_180.Click
-		Dim ttObj As Object = chkOpenCanbus()
+		Dim ttObj As Object = chkOpenCanbus() : If IsNothing(ttObj) Then Exit Sub
 		setRotatePoints(ttObj, "ROT_180")
 		ttObj.refresh()
 	End Sub
 	
 	Private Sub REV_V_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles REV_V.Click
-		Dim ttObj As Object = chkOpenCanbus()
+		Dim ttObj As Object = chkOpenCanbus() : If IsNothing(ttObj) Then Exit Sub
 		setReversePoints(ttObj, "REV_V")
 		ttObj.refresh()
 	End Sub
 	
 	Private Sub REV_H_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles REV_H.Click
-		Dim ttObj As Object = chkOpenCanbus()
+		Dim ttObj As Object = chkOpenCanbus() : If IsNothing(ttObj) Then Exit Sub
 		setReversePoints(ttObj, "REV_H")
 		ttObj.refresh()
 	End Sub
@@ -594,7 +594,7 @@ Partial Public Class MDIForm1
 	End Sub
 	
 	Private Sub mnuWallW1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWallW1.Click
-		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) 'Mod
+		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) : If IsNothing(ttObj) Then Exit Sub 'Mod
 		
 		' The check marks are set on both the canvas menu and this form's menu so the two stay in
 		' step.
@@ -613,7 +613,7 @@ Partial Public Class MDIForm1
 	End Sub
 	
 	Private Sub mnuWallW2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWallW2.Click
-		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) 'Mod
+		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) : If IsNothing(ttObj) Then Exit Sub 'Mod
 		
 		ttObj.mnuWallW0.Checked = False
 		ttObj.mnuWallW1.Checked = False
@@ -629,7 +629,7 @@ Partial Public Class MDIForm1
 	End Sub
 	
 	Private Sub mnuWallW3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWallW3.Click
-		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) 'Mod
+		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) : If IsNothing(ttObj) Then Exit Sub 'Mod
 		
 		ttObj.mnuWallW0.Checked = False
 		ttObj.mnuWallW1.Checked = False
@@ -645,7 +645,7 @@ Partial Public Class MDIForm1
 	End Sub
 	
 	Private Sub mnuWallW0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWallW0.Click
-		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) 'Mod
+		Dim ttObj As MainCanbus = CType(chkOpenCanbus(), MainCanbus) : If IsNothing(ttObj) Then Exit Sub 'Mod
 		
 		ttObj.mnuWallW0.Checked = True
 		ttObj.mnuWallW1.Checked = False
