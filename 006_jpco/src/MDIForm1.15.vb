@@ -51,35 +51,35 @@ Partial Public Class MDIForm1
     Private Sub Rotate90r_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rotate90r.Click
         Dim oBj As Object = chkOpenCanbus()
         setRotatePoints(oBj, "ROT_90")
-        oBj.refresh()
+        If Not IsNothing(oBj) Then oBj.refresh()
     End Sub
 
     '反時計回りに９０度回転
     Private Sub Rotate90l_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rotate90l.Click
         Dim oBj As Object = chkOpenCanbus()
         setRotatePoints(oBj, "ROT_270")
-        oBj.refresh()
+        If Not IsNothing(oBj) Then oBj.refresh()
     End Sub
 
     '１８０度回転
     Private Sub Rotate180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rotate180.Click
         Dim oBj As Object = chkOpenCanbus()
         setRotatePoints(oBj, "ROT_180")
-        oBj.refresh()
+        If Not IsNothing(oBj) Then oBj.refresh()
     End Sub
 
     '上下回転
     Private Sub RotateV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RotateV.Click
         Dim oBj As Object = chkOpenCanbus()
         setReversePoints(oBj, "REV_V")
-        oBj.refresh()
+        If Not IsNothing(oBj) Then oBj.refresh()
     End Sub
 
     '左右回転
     Private Sub RotateH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RotateH.Click
         Dim oBj As Object = chkOpenCanbus()
         setReversePoints(oBj, "REV_H")
-        oBj.refresh()
+        If Not IsNothing(oBj) Then oBj.refresh()
     End Sub
 
     Private Sub rotate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rotate.Click
