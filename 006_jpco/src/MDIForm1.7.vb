@@ -448,7 +448,7 @@ Partial Public Class MDIForm1
         '
         Me.mnuEdit.Index = 1
         Me.mnuEdit.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuUndo, Me.mnuRedo, Me.MenuItem7, Me.mnuCut, Me.mnuCopy, Me.mnuPaste, Me.mnuDel, Me.MenuItem16, Me.mnuEditText, Me.mnuEditColor, Me.mnuEditPaint, Me.MenuItem18, Me.mnuEditLine, Me.mnuRound, Me.MenuItem15, Me.mnuGroup, Me.mnuReverse, Me.MenuItem11, Me.mnuRotate, Me.mnuFix})
-        Me.mnuEdit.Shortcut = System.Windows.Forms.Shortcut.CtrlZ
+        Me.mnuEdit.Shortcut = System.Windows.Forms.Shortcut.None
         Me.mnuEdit.Text = "編集(&E)"
         Me.mnuUndo.Index = 0
         Me.mnuUndo.Shortcut = System.Windows.Forms.Shortcut.CtrlZ
