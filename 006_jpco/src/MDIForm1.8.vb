@@ -207,6 +207,8 @@ Partial Public Class MDIForm1
 
                         End If
                     End If
+                Else
+                    reg.Close()
                 End If
             End If
         End If
@@ -408,6 +410,7 @@ Partial Public Class MDIForm1
                 ImagePath = Path.GetDirectoryName(RootPath) & "\Data\イメージ"
 
             End If
+            On Error GoTo 0
         End If
 
         ' When chkSellatraMode returns True, the database is chosen by name further down, so no
