@@ -283,7 +283,7 @@ Public Class MainCanbus
                 wFlg = False
                 ' The columns right after an XY part whose left type is still XY belong to it. The
                 ' text dialog opens only when one of them is a TX part.
-                For wCnt = G_CurParts(wGG) + 1 To DefCtr - 1
+                For wCnt = G_CurParts(wGG) + 1 To DefCtr
                     If IsNothing(Def(0, wCnt)) = True Then Exit For
                     If "XY" <> getDefType("L", Def, wCnt) Then Exit For
                     If getDefType("R", Def, wCnt) = "TX" Then wFlg = True : Exit For
@@ -1810,7 +1810,7 @@ Public Class MainCanbus
         If UBound(wCBus.G_CurParts, 1) <= 0 Then Exit Sub
 
         setPosWall(wCBus, True)
-        PrcAndo(Me, wCBus, "SAVE")  '/2016/05/19
+        PrcAndo(Me._Owner, wCBus, "SAVE")  '/2016/05/19
         wCBus.Refresh()
     End Sub
 
@@ -1820,7 +1820,7 @@ Public Class MainCanbus
         If UBound(wCBus.G_CurParts, 1) <= 0 Then Exit Sub
 
         setPosWall(wCBus, False)
-        PrcAndo(Me, wCBus, "SAVE")  '/2016/05/19
+        PrcAndo(Me._Owner, wCBus, "SAVE")  '/2016/05/19
         wCBus.Refresh()
     End Sub
 

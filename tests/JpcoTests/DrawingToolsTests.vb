@@ -170,6 +170,11 @@ Public Class DrawingToolsTests
         Try
             w.selTop0.PerformClick()
             w.selTop0_1.PerformClick() : Drag(96, 96, 240, 240)
+            ' A double click on the room, chosen by a frame, opens the text dialog for its name.
+            Dim texts As Integer = 0
+            Drag(60, 60, 260, 260)
+            Modal.Answering(Sub() Modal.Raise(c, "OnDoubleClick", EventArgs.Empty), Sub(f) If TypeOf f Is setTextInfo Then texts += 1 : f.Close() Else Modal.Yes(f))
+            Assert.Equal(1, texts)
             w.selTop0_1.PerformClick() : Drag(240, 96, 384, 240)
             Drag(60, 60, 420, 280)
             Assert.Equal(2, Selected().Length)
