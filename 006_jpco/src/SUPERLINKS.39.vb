@@ -296,6 +296,7 @@ Partial Public Class SuperLinks
             'オブジェクト解除
             obj.Def(49, iRgn) = 0
         End If
+        r1.Dispose()
 
         obj.Refresh()
     End Sub
