@@ -38,12 +38,12 @@ Partial Public Class SuperLinks
     Dim sc As Single = 1
 
     ' ddx and ddy must be taken before columns 39 and 40 are overwritten. They are the move of the
-    ' start point since the last call, and every grouped part is shifted by them later. Example:
+    ' start point since the last call, and outside VER every grouped part is shifted by them later. Example:
     ' stored 100 and new sx 112 give ddx 12.
     If dt = "RM" Or dt = "MP" Then
       ddx = sx - pDef(39, pPos)
       ddy = sy - pDef(40, pPos)
-      sc = pDef(26, pPos)
+      sc = NVL(pDef(26, pPos), 1)
       ' Any non-empty mode turns off scaling by column 26.
       If pMode <> "" Then
         sc = 1
@@ -53,6 +53,9 @@ Partial Public Class SuperLinks
       pDef(40, pPos) = sy
       ' VER also keeps the base rectangle in columns 11-14.
       If pMode = "VER" Then
+        ' VER places grouped parts from the new base directly, so no move is applied.
+        ddx = 0
+        ddy = 0
         pDef(11, pPos) = sx
         pDef(12, pPos) = sy
         pDef(13, pPos) = ex
