@@ -142,7 +142,7 @@ Partial Public Class SuperLinks
             GDI.setPenWidth(Nothing)
             ' The text is drawn after the white fill, so it stays visible. The returned region is
             ' the band only.
-            GDI.drawText(False, False, pLoc, p(0), p(1), p(0), p(1), GDI.TextInfo)
+            GDI.drawText(False, False, pLoc, p01(0), p10(0), p01(1), p10(1), GDI.TextInfo)
             drawMapST = reg
         End Using
     End Function
