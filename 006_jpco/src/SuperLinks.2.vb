@@ -213,6 +213,8 @@ Partial Public Class SuperLinks
                                                                 souji = "T"
                                                             Case "明治"
                                                                 souji = "M"
+                                                            Case "令和"
+                                                                souji = "R"
                                                         End Select
                                                         ' Mid from position 3 drops the two-character era
                                                         ' name.
