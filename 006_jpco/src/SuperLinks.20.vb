@@ -323,9 +323,11 @@ Partial Public Class SuperLinks
         ' 鉄塔(X, TW)の場合は複数の線を描く
         If pPoint.Length > 1 Then
             For idx = 1 To pPoint.Length - 1
-                ' With exactly two points the single segment takes this branch, so it gets the
-                ' start cap from the definition and cap 3 at its end; endCap is never applied.
-                If idx = 1 Then
+                ' With exactly two points the single segment gets both the start cap and the
+                ' end cap from the definition.
+                If idx = 1 And idx = pPoint.Length - 1 Then
+                    GDI.setPenCap(getDefLineStyles("startCap", pPos, pDef), getDefLineStyles("endCap", pPos, pDef), 1)
+                ElseIf idx = 1 Then
                     GDI.setPenCap(getDefLineStyles("startCap", pPos, pDef), 3, 1)
                 ElseIf idx = pPoint.Length - 1 Then
                     GDI.setPenCap(3, getDefLineStyles("endCap", pPos, pDef), 1)
