@@ -31,6 +31,7 @@ Partial Public Class SuperLinks
                 bmpOpaque = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(stFillPath)))
                 ' The texture is scaled by the zoom, so a 16x16 image at zoom 1.5 becomes 24x24.
                 bmpFill = New Bitmap(bmpOpaque, CInt(pZoom * (bmpOpaque.Width)), CInt(pZoom * (bmpOpaque.Height)))
+                bmpOpaque.Dispose()
                 GDI.setTextureBrush(bmpFill)
             Else
                 GDI.setBrush(Color.Empty)
@@ -133,7 +134,7 @@ Partial Public Class SuperLinks
         '制御共通キーオブジェクトで連動する場合（選択されている他の制御共通キーに連動する）
         For Idx As Integer = 0 To UBound(pObj.Def, 2) - 1
             If NVL(pObj.Def(enmDefInfo_Y.defShapeCtlNo, pObj.DefNo(Idx)), -1) = iCtlNo Then
-                Dim DefCtlcnt As Integer = pObj.G_CurParts.Length
+                Dim DefCtlcnt As Integer = pObj.G_CurParts.Length - 1
                 bn = True
                 ' This skips objects already in the selection, so shared-key members are never
                 ' added twice.
