@@ -60,6 +60,12 @@ Partial Public Class SuperLinks
         End If
         Dim pG_CurRegion As Object
 
+        If Not IsNothing(pObj.G_CurRegion) Then
+            For Each pOldRegion As Object In pObj.G_CurRegion
+                If Not IsNothing(pOldRegion) Then pOldRegion.Dispose()
+            Next
+        End If
+
         ' One row per handle number, one column per entry of G_CurParts.
         ReDim pG_CurRegion(8, UBound(pObj.G_CurParts))
         pObj.G_CurRegion = pG_CurRegion
