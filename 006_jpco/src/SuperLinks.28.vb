@@ -61,11 +61,11 @@ Partial Public Class SuperLinks
         '          "Ver2.0"
         '
         sVer = 10
-        ' A first line shorter than six characters makes Substring fail. Under Resume Next the
+        ' A first line shorter than six characters matches no header, so the
         ' version then stays 10.
-        If inLine.Substring(0, 6) = "Ver2.0" Then sVer = 20
-        If inLine.Substring(0, 6) = "Ver2.2" Then sVer = 22
-        If inLine.Substring(0, 6) = "Ver3.0" Then sVer = 30
+        If VB.Left(inLine, 6) = "Ver2.0" Then sVer = 20
+        If VB.Left(inLine, 6) = "Ver2.2" Then sVer = 22
+        If VB.Left(inLine, 6) = "Ver3.0" Then sVer = 30
         '
         IsGmnLn = True
 
@@ -115,6 +115,12 @@ Partial Public Class SuperLinks
                                     ctr = ctr - 1
                                     e = 0
                                     inLine = SubStrs & vbCrLf & inLine
+                                Else
+                                    Param(ctr - 1) = SubStrs
+                                    For i = ctr To par_cnt - 1
+                                        Param(i) = Nothing
+                                    Next
+                                    Exit For
                                 End If
                             End If
                         Else
@@ -132,9 +138,8 @@ Partial Public Class SuperLinks
                                 ' Quoted text is joined only for non-empty TX fields 37 and 49 and
                                 ' non-empty SC fields 32 and 37.
                                 If ((DefMd = "TX" And (ctr <> 32) And (SubStrs <> "")) Or (DefMd = "SC" And ((ctr = 32) Or (ctr = 37)) And (SubStrs <> ""))) Then
-                                    ' In version 3 this stops reading the whole file here, and the
-                                    ' current record is not stored.
-                                    If ctr = 32 And sVer = 30 Then GoTo exit_while 'tidak perlu get self defined profile in ver 3
+                                    ' In version 3 field 32 is taken as read, without joining.
+                                    If Not (ctr = 32 And sVer = 30) Then 'tidak perlu get self defined profile in ver 3
 
                                     While (True)
                                         If (SubStrs.Length > 1) Then
@@ -165,6 +170,7 @@ Partial Public Class SuperLinks
                                             Exit While
                                         End If
                                     End While
+                                    End If
 
                                 End If
                                 Param(ctr - 1) = SubStrs
