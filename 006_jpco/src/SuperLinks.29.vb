@@ -211,7 +211,7 @@ Partial Public Class SuperLinks
             Call setTgV3(pDef)
 
             endNo = UBound(pDef, 2)
-            For i = index - 1 To endNo - 1
+            For i = index To endNo - 1
                 DefType = getDefType("R", pDef, i)
                 Select Case DefType
                     Case "RM", "MP", "XY", "TG", "JS", "MK", "ZG", "SW"
