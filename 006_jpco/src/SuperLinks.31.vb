@@ -314,6 +314,7 @@ Partial Public Class SuperLinks
                                     FilePut(hFile, FilePic1)
                                     FilePut(hFile, ControlChars.CrLf)
                                     FileClose(FNo)
+                                    FNo = 0
                                     Exit Do
                                 End If
                             Loop
@@ -329,6 +330,7 @@ Partial Public Class SuperLinks
 L5:
         On Error Resume Next
         FileClose(hFile)
+        If FNo <> 0 Then FileClose(FNo)
         Exit Function
     End Function
 End Class
