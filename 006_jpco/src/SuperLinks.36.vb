@@ -222,7 +222,7 @@ Partial Public Class SuperLinks
                                 Else
                                     pObj.Def(0, iNo) = "JSHD"
                                     pObj.Def(2, iNo) += 1
-                                    pObj.Def(43, iNewArrow + 1) = Nothing
+                                    pObj.Def(43, iNo) = Nothing
                                 End If
                             Next
                         End If
