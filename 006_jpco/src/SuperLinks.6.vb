@@ -62,7 +62,7 @@ Partial Public Class SuperLinks
         End If
         ' NVL turns a missing room type into an empty string, so such a room stops here after the
         ' marking above.
-        If NVL(pDef(44, pPos), "") <> "和室" Then Exit Sub
+        If NVL(pDef(44, pPos), "") <> "和室" Or XYLIP = 0 Then Exit Sub
         ' Width and height are absolute values, but every layout is offset from K1 and K2. The
         ' lines land inside the room only when the first corner is the smaller one.
         K = Math.Abs(K3 - K1)
