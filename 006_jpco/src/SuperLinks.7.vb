@@ -64,7 +64,9 @@ Partial Public Class SuperLinks
                     wRegion = wClassGDI.drawPolygon(True, False, New PointF(0, 0), CType(wPoints2, PointF()))
                 Else
                     ' Several outlines in one room are merged, so an overlap is counted only once.
-                    wRegion.Union(wClassGDI.drawPolygon(True, False, New PointF(0, 0), CType(wPoints2, PointF())))
+                    Using wPart As Region = wClassGDI.drawPolygon(True, False, New PointF(0, 0), CType(wPoints2, PointF()))
+                        wRegion.Union(wPart)
+                    End Using
                 End If
                 wCnt += 1
             Else
@@ -75,7 +77,9 @@ Partial Public Class SuperLinks
                         If wCnt = 0 Then
                             wRegion = wClassGDI.drawPolygon(True, False, New PointF(0, 0), CType(wPoints(wLength), PointF()))
                         Else
-                            wRegion.Union(wClassGDI.drawPolygon(True, False, New PointF(0, 0), CType(wPoints(wLength), PointF())))
+                            Using wPart As Region = wClassGDI.drawPolygon(True, False, New PointF(0, 0), CType(wPoints(wLength), PointF()))
+                                wRegion.Union(wPart)
+                            End Using
                         End If
                         wCnt += 1
                     End If
@@ -89,6 +93,7 @@ Partial Public Class SuperLinks
         wResponse = setSelectDef(pDef, wGetAreas)
         If IsNothing(wResponse) Then
             getMenseki = 0
+            If Not IsNothing(wRegion) Then wRegion.Dispose()
             Exit Function
         End If
         '計測する部屋の最大と最少の座標を取得
@@ -111,6 +116,7 @@ Partial Public Class SuperLinks
                     End If
                 Next lngPox
             Next lngPoy
+            wRegion.Dispose()
 
         End If
         ' For example, 20736 pixels inside give 2.0.
