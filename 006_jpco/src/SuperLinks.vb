@@ -264,14 +264,14 @@ Partial Public Class SuperLinks
             dbConnSring &= ";Pwd=READONLY_DB_PASSWORD"
             dbConnSring &= ";"
 
-            Dim dbConn2 As New SqlClient.SqlConnection(dbConnSring)
+            Using dbConn2 As New SqlClient.SqlConnection(dbConnSring)
             dbConn2.Open()
 
-            Dim dbConnCmd2 As SqlClient.SqlCommand = dbConn2.CreateCommand()
+            Using dbConnCmd2 As SqlClient.SqlCommand = dbConn2.CreateCommand()
             dbConnCmd2.CommandText = "select 権限id from TA_担当者情報 WHERE 担当者ＩＤ=@tantoId"
             dbConnCmd2.Parameters.AddWithValue("@tantoId", tLstBukken)
 
-            Dim dbConnReader2 As SqlClient.SqlDataReader = dbConnCmd2.ExecuteReader()
+            Using dbConnReader2 As SqlClient.SqlDataReader = dbConnCmd2.ExecuteReader()
 
 
             Dim tKengen As String
@@ -301,6 +301,9 @@ Partial Public Class SuperLinks
             dbConnCmd2.Dispose()
             dbConn2.Close()
             dbConn2.Dispose()
+            End Using
+            End Using
+            End Using
         End If
 
 
@@ -310,11 +313,12 @@ Partial Public Class SuperLinks
         dbConnSring &= ";Uid=" & tLstBukken
         dbConnSring &= ";Pwd=" & strPass
         dbConnSring &= ";"
-        Dim SLdbConn As New SqlClient.SqlConnection(dbConnSring)
+        Using SLdbConn As New SqlClient.SqlConnection(dbConnSring)
         SLdbConn.Open()
         Dim SLdbComm As SqlClient.SqlCommand
 
         SLdbComm = SLdbConn.CreateCommand()
+        Using SLdbComm
         SLdbComm.CommandText = "insert into TA_SLちらし " & _
             "(部屋管理No1,部屋管理No2,部屋管理No3,部屋管理No4,部屋管理No5,部屋管理No6,ファイル名,作成日) VALUES "
 
@@ -375,6 +379,8 @@ Partial Public Class SuperLinks
 
         SLdbConn.Close()
         SLdbConn.Dispose()
+        End Using
+        End Using
 
 
         Return True
