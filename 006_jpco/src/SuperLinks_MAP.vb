@@ -75,6 +75,7 @@ Partial Class SuperLinks
                 CType(pObj, MainCanbus).ObjRgn = wRgn2
             Else
                 CType(pObj, MainCanbus).ObjRgn.Union(wRgn2)
+                wRgn2.Dispose()
             End If
             drawMapRD = wRgn
         Finally
