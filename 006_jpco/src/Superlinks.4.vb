@@ -775,6 +775,8 @@ Partial Public Class SuperLinks
                                     pic.Image = PartsImage
                                     pic.Image = New System.Drawing.Bitmap(pic.Image, [global].ImageImportX, [global].ImageImportY)
                                     pic.Image.Save(ImagePath, Imaging.ImageFormat.Jpeg)
+                                    pic.Image.Dispose()
+                                    pic.Dispose()
                                     pObj.Def(30, iEndNo) = ImagePath
                                 Else
                                     pObj.Def(30, iEndNo) = [global].sFilename
@@ -816,6 +818,7 @@ Partial Public Class SuperLinks
                                     Call delDef(pObj.Def, iEndNo)
                                     ' When both sides are under 72 after fitting, the part is
                                     ' removed and the user is asked to insert it elsewhere.
+                                    PartsImage.Dispose()
                                     Return "挿入位置を変更してもう一度挿入してください。"
                                 End If
 
@@ -856,6 +859,7 @@ Partial Public Class SuperLinks
                                 If Math.Abs(pObj.Def(5, iEndNo) - pObj.Def(3, iEndNo)) < 72 And Math.Abs(pObj.Def(6, iEndNo) - pObj.Def(4, iEndNo)) < 72 Then
                                     '小さ過ぎる場合エラー
                                     Call delDef(pObj.Def, iEndNo)
+                                    Image.Dispose()
                                     Return "挿入位置を変更してもう一度挿入してください。"
                                 End If
 
