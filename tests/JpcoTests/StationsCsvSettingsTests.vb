@@ -172,6 +172,20 @@ Public Class StationsCsvSettingsTests
                         End Sub)
         Assert.Equal({"東京都", "新宿区", "西新宿"}, lists)
         Assert.Equal({"160-0023", "東京都", "新宿区", "西新宿"}, {frm.郵便番号.Text, frm.所在地_都道府県.Text, frm.所在地１.Text, frm.所在地２.Text})
+        ' Without a post code: 東京都's 府中市 lists its own towns, not those of 広島県's 府中市.
+        frm.郵便番号.Text = ""
+        Dim towns As Integer = 0
+        Modal.Answering(Sub() frm.butAddr所在地.PerformClick(),
+                        Sub(f)
+                            If TypeOf f Is act.form.frmAddress Then
+                                With CType(f, act.form.frmAddress)
+                                    .lstAdr2.SelectedItem = "府中市"
+                                    towns = .lstAdr3.Items.Count
+                                    .butCancel.PerformClick()
+                                End With
+                            End If
+                        End Sub)
+        Assert.Equal(CInt(New OdbcCommand("SELECT COUNT(*) FROM T_住所マスタ WHERE 県コード = '13' AND 所在地名１ = '府中市'", conn).ExecuteScalar()), towns)
         frm.Close()
         conn.Close()
     End Sub

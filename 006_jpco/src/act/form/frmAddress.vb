@@ -52,6 +52,7 @@ Public Class frmAddress
             Cursor = Cursors.Default
             Exit Sub
         End If
+        db.DisConnect()
         ' p_Adr1NM stays Nothing when SetAdr1 read no rows, so the list stays empty and OK stays
         ' disabled.
         If IsNothing(p_Adr1NM) = False Then
@@ -261,7 +262,7 @@ Public Class frmAddress
         sqlSTR = "SELECT 郵便番号１, 郵便番号２, 所在地名２ "
         sqlSTR = sqlSTR & "FROM T_住所マスタ "
         sAdr2 = CStr(lstAdr2.SelectedItem)
-        sqlSTR = sqlSTR & "WHERE 所在地名１ = ? "
+        sqlSTR = sqlSTR & "WHERE 所在地名１ = ? AND T_住所マスタ.県コード = ? "
         If p_SqlWhere <> "" Then
             sqlSTR = sqlSTR & "AND " & p_SqlWhere
         End If
@@ -270,6 +271,7 @@ Public Class frmAddress
         Try
             Dim cmdR As New OdbcCommand(sqlSTR, pCONN)
             cmdR.Parameters.AddWithValue("@adr2", If(sAdr2, ""))
+            cmdR.Parameters.AddWithValue("@ken", If(p_Adr1CD(lstAdr1.SelectedIndex), ""))
             Me.AddWhereParams(cmdR)
             REC1 = cmdR.ExecuteReader
             Try
