@@ -229,7 +229,7 @@ Public Class frmBaibaiHeya
 
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
-        Me.Close()
+        If Mode = MsgBoxStyle.Information Then Me.Close()
     End Sub
 
     Private Sub butClosed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butClosed.Click
