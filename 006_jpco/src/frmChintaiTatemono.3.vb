@@ -327,9 +327,12 @@ Post_Exit:
 
         '新規CdをGET
         BufErrMSG = Me.GetNewCd(Me.p_TblName, Me.物件コード.Name, db.CONN, NewCd)
-        ' On failure, p_UpdDateWhere and p_UpdMode keep their old values, and NewCd stays 0.
+        ' On failure the copy stops here, and the shown record and its key are kept.
         If BufErrMSG <> "" Then
             MsgBox(BufErrMSG, 48)
+            db.DisConnect()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
         Else
             'wSqlをゼロにする。 Base.vb で wSqlにSQL文が次いて格納され更新の際に利用される =物件IDおよび枝番
             p_UpdDateWhere = ""
@@ -426,9 +429,12 @@ Post_Exit:
             BufSQL = "DELETE FROM " & Table_Heya & " WHERE " & WhereCmd
             'SQL実行
             BufErrMSG = UpDateData(BufSQL, db.CONN)
-            ' A failed room delete is only reported; the building delete still runs.
+            ' A failed room delete is reported, and the building row is kept.
             If BufErrMSG <> "" Then
                 MsgBox(Table_Heya & ":" & BufErrMSG, 48)
+                db.DisConnect()
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                Exit Sub
             End If
 
         End If
