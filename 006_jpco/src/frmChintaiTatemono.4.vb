@@ -61,6 +61,7 @@ Partial Public Class frmChintaiTatemono
         沿線都道府県１.Modified = True
         沿線１.Modified = True
         駅１.Modified = True
+        最寄駅１.Modified = True
         徒歩１.Modified = True
         車１.Modified = True
         距離１.Modified = True
@@ -88,6 +89,7 @@ Partial Public Class frmChintaiTatemono
         沿線都道府県２.Modified = True
         沿線２.Modified = True
         駅２.Modified = True
+        最寄駅２.Modified = True
         徒歩２.Modified = True
         車２.Modified = True
         距離２.Modified = True
