@@ -114,6 +114,9 @@ Public Class frmInPutCsv
         If CsvPath = "" Then
             Exit Sub
         End If
+        If MsgBox(msg, MsgBoxStyle.OkCancel + MsgBoxStyle.Question) = MsgBoxResult.Cancel Then
+            Exit Sub
+        End If
 
         Me.Cursor = Cursors.WaitCursor
         db = New COM_DB(dbConnSring)

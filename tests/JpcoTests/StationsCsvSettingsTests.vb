@@ -274,7 +274,7 @@ Public Class StationsCsvSettingsTests
                                                    Modal.ChooseFile(f, csv)
                                                End If
                                            End Sub)
-                           Assert.Equal({"CSV取込しました。"}, said)
+                           Assert.Equal({"CSV取込してよろしいですか？", "CSV取込しました。"}, said)
                            Assert.Equal(Rows(source, "SELECT * FROM 賃貸_建物 ORDER BY 物件コード"), Rows(target, "SELECT * FROM 賃貸_建物 ORDER BY 物件コード"))
                            Assert.Equal(Rows(source, "SELECT * FROM 賃貸_部屋 ORDER BY 物件コード, 枝番"), Rows(target, "SELECT * FROM 賃貸_部屋 ORDER BY 物件コード, 枝番"))
                            source.Close()
