@@ -170,9 +170,8 @@ Public Class frmMstJisya
             ' UPDATE用のSQL文の作成
             sSql = "UPDATE " & p_TblName & " SET " & sField & " WHERE " & p_UpdDateWhere
             ' The UPDATE above still targets the old key, while its SET also writes the member
-            ' number, so the key can be renamed. From here on the where-condition follows the new
-            ' value.
-            p_UpdDateWhere = sWhere
+            ' number, so the key can be renamed. Once the save succeeds, the where-condition follows
+            ' the new value.
         Else
             '自社情報の登録
             SetInsertSQL(sField, sValue, sWhere)
@@ -204,6 +203,7 @@ Public Class frmMstJisya
                 butUpdate.Text = "更新"
                 butDelete.Enabled = True
             End If
+            p_UpdDateWhere = sWhere
             変更年月日.Text = sNowTime
             sSetCompany = True
             ' 64 shows an information icon; 48 shows an exclamation icon.
@@ -322,7 +322,7 @@ Public Class frmMstJisya
     End Sub
     Private Sub 借地開始日_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 免許登録日.LostFocus
 
-        If 免許登録日.Text <> "" Then
+        If Trim(免許登録日.Text) <> "" Then
             If Not IsDate(免許登録日.Text) Then
                 MsgBox("入力が正しくありません。", MsgBoxStyle.Exclamation)
                 免許登録日.SelectAll()
