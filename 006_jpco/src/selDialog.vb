@@ -28,7 +28,7 @@ Public Class selDialog
     Private Sub selDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'メニューＰG
         Me.Text = "SUPERLinks Ver3.52"
-        chkDisp.Checked = Not DispDialogGrid
+        chkDisp.Checked = Not DispDialogCompany
     End Sub
 
     Private Sub selDialog_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
