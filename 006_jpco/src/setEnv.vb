@@ -328,8 +328,11 @@ Public Class setEnv
         Dim pen As Pen
         Dim hStyle As System.Drawing.Drawing2D.HatchStyle
         Dim pImage As Image
+        Dim brush As Brush
+        Dim oldImage As Image = dspRoom.Image
 
         dspRoom.Image = New Bitmap(dspRoom.Width, dspRoom.Height)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         g = Graphics.FromImage(dspRoom.Image)
         rect = New Rectangle(0, 0, dspRoom.Width, dspRoom.Height)
         pen = New Pen(Color.Black, 10.0F)
@@ -340,18 +343,24 @@ Public Class setEnv
                 ' Read as bytes: GDI+ under Mono does not take the backslash path that the file calls do.
                 pImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sPath & "\" & envTexture)))
                 g.DrawImage(pImage, rect)
+                pImage.Dispose()
             End If
         Else
             If envHatch.Length > 0 Then
                 hStyle = [Enum].Parse(GetType(Drawing2D.HatchStyle), envHatch)
-                g.FillRectangle(New System.Drawing.Drawing2D.HatchBrush(hStyle, Color.Black, envColor), rect)
+                brush = New System.Drawing.Drawing2D.HatchBrush(hStyle, Color.Black, envColor)
+                g.FillRectangle(brush, rect)
+                brush.Dispose()
             Else
-                g.FillRectangle(New SolidBrush(Me.envColor), rect)
+                brush = New SolidBrush(Me.envColor)
+                g.FillRectangle(brush, rect)
+                brush.Dispose()
             End If
         End If
         ' The 10-pixel pen is centred on the edge, so only about half of its width shows inside
         ' the bitmap.
         g.DrawRectangle(pen, rect)
+        pen.Dispose()
         g.Dispose()
 
         dspRoomName.Text = pRoom
@@ -470,8 +479,8 @@ Public Class setEnv
 
     Private Sub TreeTexture_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeTexture.AfterSelect
         Try
-            ' The root node has no parent and throws, and that exception is swallowed. File nodes
-            ' give a path relative to sPath.
+            ' The root and folder nodes are skipped. File nodes give a path relative to sPath.
+            If e.Node.Level <> 2 Then Exit Try
             Dim szTexture As String = TreeTexture.SelectedNode.Parent.Text & "\" & TreeTexture.SelectedNode.Text
             envTexture = szTexture
             setEnvRoom(envRoomName)
