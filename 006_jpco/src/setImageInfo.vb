@@ -25,6 +25,7 @@ Public Class setImageInfo
     Me.BackColor = baseScreenColor
 
     Select Case ImageType
+      Case "jpeg" : typeJpeg.Checked = True
       Case "gif" : typeGif.Checked = True
       Case "bmp" : typeBmp.Checked = True
       Case "png" : typePng.Checked = True
@@ -79,11 +80,11 @@ Public Class setImageInfo
       sizeCapasity.Enabled = True
     End If
 
-    ' This block runs after the mode block and decides sizeCapasity.Enabled on its own. For
-    ' JPG/JPEG it is always enabled; for other formats it is always disabled.
+    ' This block runs after the mode block. For JPG/JPEG sizeCapasity is enabled only in
+    ' capacity mode; for other formats it is always disabled.
     If typeJpg.Checked = True Or typeJpeg.Checked = True Then
       selSize2.Enabled = True
-      sizeCapasity.Enabled = True
+      sizeCapasity.Enabled = selSize2.Checked
     Else
       selSize2.Enabled = False
       sizeCapasity.Enabled = False
@@ -215,9 +216,9 @@ Public Class setImageInfo
         MsgBox("保存しました。", MsgBoxStyle.Information, "SUPERLinks Ver3.52")
 
       Else
-        ' The hint about changing size or capacity is shown only for the JPEG button in capacity
-        ' mode, not for JPG.
-        If typeJpeg.Checked = True And selSize2.Checked = True Then
+        ' The hint about changing size or capacity is shown only for the JPG and JPEG buttons in
+        ' capacity mode.
+        If (typeJpg.Checked = True Or typeJpeg.Checked = True) And selSize2.Checked = True Then
           MsgBox("指定したサイズで保存できませんでした。タテヨコのサイズまたはファイル容量を変更してください。", _
             MsgBoxStyle.Exclamation, "SUPERLinks Ver3.52")
         Else
