@@ -257,7 +257,7 @@ Public Class setTextInfo
         ' procedure are skipped as well.
         On Error Resume Next
         FileOpen(file, RootPath & "\..\Data\InpList.txt", OpenMode.Input, OpenAccess.Read)  '20061120
-        If Not Err.Number Then
+        If Err.Number = 0 Then
             Do While True
                 ' Blank lines in the phrase file are skipped.
                 gmStr = NVL(LineInput(file), "")
@@ -603,7 +603,7 @@ Public Class setTextInfo
 
             getDspFormat = ret
         Finally
-            rsData.Close()
+            If Not rsData Is Nothing Then rsData.Close()
             rsData = Nothing
         End Try
 
