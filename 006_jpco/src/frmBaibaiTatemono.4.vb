@@ -269,6 +269,8 @@ Partial Public Class frmBaibaiTatemono
         db.DisConnect()
         If BufErrMSG <> "" Then
             MsgBox(BufErrMSG, 48)
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
         Else
             p_UpdDateWhere = ""
         End If
@@ -307,7 +309,12 @@ Partial Public Class frmBaibaiTatemono
         ' The rooms go first, by the same 物件コード.
         If p_HeyaRecCnt > 0 Then
             BufErrMSG = DeleteData(Table_Heya, db.CONN)
-            If BufErrMSG <> "" Then MsgBox(Table_Heya & ":" & BufErrMSG, 48)
+            If BufErrMSG <> "" Then
+                MsgBox(Table_Heya & ":" & BufErrMSG, 48)
+                db.DisConnect()
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                Exit Sub
+            End If
         End If
         BufErrMSG = DeleteData(Me.p_TblName, db.CONN)
         db.DisConnect()
@@ -317,7 +324,7 @@ Partial Public Class frmBaibaiTatemono
             MsgBox(BufErrMSG, 48)
         End If
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        MyBase.Close()
+        If BufErrMSG = "" Then MyBase.Close()
     End Sub
 
     ' Deletes the rows of this building's 物件コード from pTblName; returns the error message, or "".

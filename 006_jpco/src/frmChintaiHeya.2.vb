@@ -179,7 +179,7 @@ Partial Public Class frmChintaiHeya
         objDB.DisConnect()
         MsgBox(msg, intMes)
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Close()
+        If intMes = 64 Then Me.Close()
     End Sub
 
     Private Sub butClosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butClosed.Click

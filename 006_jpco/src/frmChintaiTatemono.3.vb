@@ -462,8 +462,8 @@ Post_Exit:
         '画面にコントロールのカーソルを元に戻す
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
-        ' The form closes after the result message, whether the delete succeeded or not.
-        MyBase.Close()
+        ' The form closes after the result message when the delete succeeded.
+        If MsgStyle = 64 Then MyBase.Close()
 
 Post_Exit:
         Exit Sub
