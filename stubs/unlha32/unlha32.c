@@ -1,5 +1,5 @@
 /*
- * unlha32.c - stand-in for the Windows DLL unlha32 (job 49, 002_copier).
+ * unlha32.c - stand-in for the Windows DLL unlha32 (002_copier).
  *
  * Built as libunlha32.so, it is what Mono loads for copier's
  * `Declare Function Unlha Lib "unlha32"`. It exports the one entry the

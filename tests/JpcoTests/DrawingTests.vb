@@ -119,7 +119,7 @@ Public Class DrawingTests
         Next
     End Sub
 
-    ' Job 11: new flyer (template or blank sheet through dlgOpen), room plan (setGrid first) and map; five canvases.
+    ' New flyer (template or blank sheet through dlgOpen), room plan (setGrid first) and map; five canvases.
     <Fact>
     Public Sub NewFlyerRoomPlanAndMapUpToFiveCanvases()
         Dim tpl As String = Path.Combine(TestDb.AppDir, "Template", "賃貸", "見本.tpl")
@@ -185,7 +185,7 @@ Public Class DrawingTests
         End Try
     End Sub
 
-    ' Job 12: open by the menu's file dialog and by dropping the file on the window; the embedded picture comes back.
+    ' Open by the menu's file dialog and by dropping the file on the window; the embedded picture comes back.
     <Fact>
     Public Sub OpensADrawingByMenuAndByDrop()
         Dim f As String = CopyOfPlan()
@@ -205,7 +205,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 13: Save writes over the drawing's own file, Save As asks for a name; what is saved opens again the same.
+    ' Save writes over the drawing's own file, Save As asks for a name; what is saved opens again the same.
     <Fact>
     Public Sub SavedDrawingOpensAgainAsItWas()
         Dim f As String = CopyOfPlan()
@@ -234,7 +234,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 17: closing a canvas asks first; No keeps it open, Yes closes it.
+    ' Closing a canvas asks first; No keeps it open, Yes closes it.
     <Fact>
     Public Sub CloseAsksFirst()
         WithMain(Sub(w)
@@ -254,7 +254,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 26: the mouse selects, moves, resizes and turns parts; Ctrl+arrow moves them by one grid step.
+    ' The mouse selects, moves, resizes and turns parts; Ctrl+arrow moves them by one grid step.
     <Fact>
     Public Sub MouseSelectsMovesResizesAndTurnsParts()
         Dim f As String = CopyOfPlan()
@@ -294,7 +294,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 27: copy, cut, paste and delete through the Edit menu, ToolBar2, the canvas's pop-up menu and the Delete key.
+    ' Copy, cut, paste and delete through the Edit menu, ToolBar2, the canvas's pop-up menu and the Delete key.
     <Fact>
     Public Sub CutCopyPasteAndDelete()
         Dim f As String = CopyOfPlan()
@@ -325,7 +325,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 28: undo and redo keep ten states of the drawing.
+    ' Undo and redo keep ten states of the drawing.
     <Fact>
     Public Sub UndoAndRedoKeepTenStates()
         Dim f As String = CopyOfPlan()
@@ -369,7 +369,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 31: grid on and off, snap, grid span and distance; zoom (setZoom, tool bar 10 % steps within 0.3 to 3).
+    ' Grid on and off, snap, grid span and distance; zoom (setZoom, tool bar 10 % steps within 0.3 to 3).
     <Fact>
     Public Sub GridSnapSpanAndZoom()
         Dim f As String = CopyOfPlan()
@@ -410,7 +410,7 @@ Public Class DrawingTests
                  End Sub)
     End Sub
 
-    ' Job 32: in continuous mode a tool stays armed after each part; the switch button ends it after one.
+    ' In continuous mode a tool stays armed after each part; the switch button ends it after one.
     <Fact>
     Public Sub ContinuousOrSingleInput()
         WithMain(Sub(w)

@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports jp.co
 
-' Drawing tools, room plans, map features, parts, pictures and the format dialogs (jobs 18-25, 29, 30, 33),
+' Drawing tools, room plans, map features, parts, pictures and the format dialogs,
 ' each started from the main window's palettes and menus and drawn with mouse events on the canvas.
 Public Class DrawingToolsTests
 
@@ -92,7 +92,7 @@ Public Class DrawingToolsTests
         Return w.pnlParts.Controls.OfType(Of PictureBox)().First()
     End Function
 
-    ' Job 18: text, rectangle, line, circle, arc, window, compass and zigzag from the menus and palette.
+    ' Text, rectangle, line, circle, arc, window, compass and zigzag from the menus and palette.
     <Fact>
     Public Sub DrawsShapesAndText()
         Start(Function(m) m.mnuNewRoom)
@@ -118,7 +118,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 19: rooms (rectangle, polygon, land, round), stairs, walls, pillar, wall opening and dimension line.
+    ' Rooms (rectangle, polygon, land, round), stairs, walls, pillar, wall opening and dimension line.
     <Fact>
     Public Sub DrawsRoomPlanStructure()
         Start(Function(m) m.mnuNewRoom)
@@ -143,7 +143,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 20: a wall's thickness from the menu, then a free thickness through selSize, then undone.
+    ' A wall's thickness from the menu, then a free thickness through selSize, then undone.
     <Fact>
     Public Sub SetsWallThickness()
         Start(Function(m) m.mnuNewRoom)
@@ -163,7 +163,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 21: two rooms merged into one, the name parted from the room, the area label, name display.
+    ' Two rooms merged into one, the name parted from the room, the area label, name display.
     <Fact>
     Public Sub RoomOperations()
         Start(Function(m) m.mnuNewRoom)
@@ -190,7 +190,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 22: a room, a fitting (through the picker selTg), equipment and a mark from the palettes.
+    ' A room, a fitting (through the picker selTg), equipment and a mark from the palettes.
     <Fact>
     Public Sub InsertsLibraryParts()
         Start(Function(m) m.mnuNewRoom)
@@ -220,7 +220,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 23: the area-map features from the map palette, the rotary and a road width.
+    ' The area-map features from the map palette, the rotary and a road width.
     <Fact>
     Public Sub DrawsMapFeatures()
         Start(Function(m) m.mnuNewMap)
@@ -244,7 +244,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 24: a large picture and a room plan inserted into a flyer; the picture is kept as a smaller
+    ' A large picture and a room plan inserted into a flyer; the picture is kept as a smaller
     ' JPEG under Temp.
     <Fact>
     Public Sub InsertsPictureAndPlanIntoFlyer()
@@ -276,7 +276,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 25: an underlay picture chosen through selUnderPic, placed by a drag, then deleted; the
+    ' An underlay picture chosen through selUnderPic, placed by a drag, then deleted; the
     ' plan's silhouette is refused while the plan has no parts, then made of a room under Temp.
     <Fact>
     Public Sub InsertsAndDeletesUnderlay()
@@ -326,7 +326,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 29: a rectangle turned, mirrored and sent back; two parts grouped and fixed.
+    ' A rectangle turned, mirrored and sent back; two parts grouped and fixed.
     <Fact>
     Public Sub RotatesGroupsAndFixesParts()
         Start(Function(m) m.mnuNewRoom)
@@ -353,7 +353,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 30: line, colour, corner, fill (a texture from images\模様) and text dialogs on selected parts; the
+    ' Line, colour, corner, fill (a texture from images\模様) and text dialogs on selected parts; the
     ' text dialog's station picker fills the text.
     <Fact>
     Public Sub FormatsSelectedParts()
@@ -422,7 +422,7 @@ Public Class DrawingToolsTests
         End Try
     End Sub
 
-    ' Job 33: an own fitting made from the template parts\建具.prt, saved as .prt under Data\建具 and
+    ' An own fitting made from the template parts\建具.prt, saved as .prt under Data\建具 and
     ' then offered by the palette's own-parts button.
     <Fact>
     Public Sub MakesOwnPart()

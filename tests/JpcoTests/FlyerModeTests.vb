@@ -18,7 +18,7 @@ Public Class FlyerWindow
     End Sub
 End Class
 
-' Job 48, `jpco.exe x <mode> <folder>\sl_csv\<csv> <target.zmn>`. Needs the SQL Server stand-in:
+' Flyer mode, `jpco.exe x <mode> <folder>\sl_csv\<csv> <target.zmn>`. Needs the SQL Server stand-in:
 ' python3 stubs/sqlserver/sqlserver.py (its TA_担当者情報 gives staff T001 authority 1).
 Public Class FlyerModeTests
     Implements IDisposable

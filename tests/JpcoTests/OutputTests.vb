@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports jp.co
 
-' Jobs 14, 15, 16 and 50: save as image, page setup, print and preview, on a new flyer (A4 landscape,
+' Save as image, page setup, print and preview, on a new flyer (A4 landscape,
 ' 1120 x 780) holding a rectangle from (200, 150) to (900, 600).
 Public Class OutputTests
 

@@ -5,7 +5,7 @@ Imports Xunit
 Imports jp.co
 Imports jp.co.act.common
 
-' Issue 9: the property record forms (jobs 35-41) and binding their data to a flyer (job 34).
+' The property record forms and binding their data to a flyer.
 Public Class PropertyRecordsTests
     Private ReadOnly conn As String
 
@@ -48,7 +48,7 @@ Public Class PropertyRecordsTests
         End While
     End Sub
 
-    ' Jobs 35-37: a building and a room entered from the list (the move-in month from the calendar),
+    ' A building and a room entered from the list (the move-in month from the calendar),
     ' then found by name.
     <Fact>
     Public Sub RentalBuildingAndRoomAreEnteredFromTheList()
@@ -87,7 +87,7 @@ Public Class PropertyRecordsTests
         Assert.Equal(65000.0, CDbl(Scalar("SELECT 賃料 FROM 賃貸_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
         Assert.Equal("2025/04", Scalar("SELECT 引渡時期_年 || '/' || 引渡時期_月 FROM 賃貸_部屋 WHERE 物件コード = ?", "0000000001"))
     End Sub
-    ' Jobs 38-40: a 売マンション and a 区画 entered from the list; a letter in 建ぺい率 is refused on leaving it.
+    ' A 売マンション and a 区画 entered from the list; a letter in 建ぺい率 is refused on leaving it.
     <Fact>
     Public Sub SaleBuildingAndRoomAreEnteredFromTheList()
         Dim mdi As New MDIForm1()
@@ -128,7 +128,7 @@ Public Class PropertyRecordsTests
         Assert.Equal(60.0, CDbl(Scalar("SELECT 建ぺい率 FROM 売買_建物 WHERE 物件コード = ?", "0000000001")))
         Assert.Equal(3980.0, CDbl(Scalar("SELECT 価格 FROM 売買_部屋 WHERE 物件コード = ? AND 枝番 = 1", "0000000001")))
     End Sub
-    ' Jobs 35 and 38: a row with blank cells (a building without rooms, a room without its number
+    ' A row with blank cells (a building without rooms, a room without its number
     ' fields) opens from the list below a row that has them.
     <Fact>
     Public Sub RowsWithBlankCellsOpenFromTheLists()
@@ -155,7 +155,7 @@ Public Class PropertyRecordsTests
         Modal.Answering(Sub() mdi.mnuBaibai.PerformClick(), answer)
         Assert.Equal({"二号荘", "二号室"}, opened.ToArray())
     End Sub
-    ' Job 41: with no company yet the list opens the entry form by itself; the trade name is required,
+    ' With no company yet the list opens the entry form by itself; the trade name is required,
     ' and a second company under the same member number gets the form's own message.
     <Fact>
     Public Sub CompanyIsEnteredAndADuplicateMemberNumberIsRefused()
@@ -195,7 +195,7 @@ Public Class PropertyRecordsTests
         Return CInt(c.G_CurParts(0))
     End Function
 
-    ' Job 34: on a new flyer a data area (物件を追加) grouped with two texts bound to columns; a
+    ' On a new flyer a data area (物件を追加) grouped with two texts bound to columns; a
     ' double-click on it opens openMentForm, the rental list picks the room, and the texts show it.
     <Fact>
     Public Sub FlyerTextsShowTheChosenRoom()
@@ -236,7 +236,7 @@ Public Class PropertyRecordsTests
         Assert.Equal("65,000", c.Def(36, rent))
         Assert.Equal({"賃貸", "0000000007", "2"}, {c.Def(44, area), c.Def(45, area), c.Def(46, area)})
     End Sub
-    ' Job 36: a building opened from its room's row is deleted with all its rooms, not only the one shown.
+    ' A building opened from its room's row is deleted with all its rooms, not only the one shown.
     <Fact>
     Public Sub RentalBuildingIsDeletedWithItsRooms()
         Scalar("INSERT INTO 賃貸_建物 (物件コード, 物件名称) VALUES (?, ?)", "0000000003", "削除荘")
@@ -258,7 +258,7 @@ Public Class PropertyRecordsTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM 賃貸_建物")))
     End Sub
 
-    ' Job 39: a 売マンション with two 区画 keeps its kind; it is updated, and copied under a new code
+    ' A 売マンション with two 区画 keeps its kind; it is updated, and copied under a new code
     ' without its rooms.
     <Fact>
     Public Sub SaleBuildingKeepsItsKindIsUpdatedAndCopied()

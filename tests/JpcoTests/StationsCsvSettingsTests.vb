@@ -7,7 +7,7 @@ Imports Xunit
 Imports jp.co
 Imports jp.co.act.form
 
-' Jobs 42-47: the station picker and its line and station upkeep, the address from a post code, CSV
+' The station picker and its line and station upkeep, the address from a post code, CSV
 ' export and import of listings, and the environment settings; each on a fresh database.
 Public Class StationsCsvSettingsTests
 
@@ -51,7 +51,7 @@ Public Class StationsCsvSettingsTests
     End Function
 
     ' The main window as the program starts it, behind the licence check; closing it writes
-    ' config.xml (job 5), which is put back for the tests after.
+    ' config.xml, which is put back for the tests after.
     Private Shared Sub WithMainWindow(ByVal act As Action(Of MainWindow))
         Dim ini As String = Path.Combine(TestDb.AppDir, "ini/config.xml")
         Dim saved As Byte() = File.ReadAllBytes(ini)
