@@ -442,11 +442,11 @@ Partial Public Class frmBaibaiTatemono
     Private Sub 接道接面幅１_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 接道接面幅１.LostFocus
         CheckNumLostFocus(接道接面幅１)
     End Sub
-    Private Sub ca_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ca.KeyPress
+    Private Sub 接道高低１_ｍ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 接道高低１_ｍ.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub ca_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ca.LostFocus
-        CheckNumLostFocus(ca)
+    Private Sub 接道高低１_ｍ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 接道高低１_ｍ.LostFocus
+        CheckNumLostFocus(接道高低１_ｍ)
     End Sub
     Private Sub 接道幅員２_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 接道幅員２.KeyPress
         CheckNumKeyPress2(e)
@@ -460,23 +460,23 @@ Partial Public Class frmBaibaiTatemono
     Private Sub 接道接面幅２_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 接道接面幅２.LostFocus
         CheckNumLostFocus(接道接面幅２)
     End Sub
-    Private Sub cb_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cb.KeyPress
+    Private Sub 接道高低２_ｍ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 接道高低２_ｍ.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub cb_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cb.LostFocus
-        CheckNumLostFocus(cb)
+    Private Sub 接道高低２_ｍ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 接道高低２_ｍ.LostFocus
+        CheckNumLostFocus(接道高低２_ｍ)
     End Sub
-    Private Sub cc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cc.KeyPress
+    Private Sub 私道面積_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 私道面積_ｍ2.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub cc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cc.LostFocus
-        CheckNumLostFocus(cc)
+    Private Sub 私道面積_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 私道面積_ｍ2.LostFocus
+        CheckNumLostFocus(私道面積_ｍ2)
     End Sub
-    Private Sub ch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ch.KeyPress
+    Private Sub 私道面積_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 私道面積_坪.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub ch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ch.LostFocus
-        CheckNumLostFocus(ch)
+    Private Sub 私道面積_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 私道面積_坪.LostFocus
+        CheckNumLostFocus(私道面積_坪)
     End Sub
     Private Sub 借地料_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 借地料.KeyPress
         CheckNumKeyPress1(e)

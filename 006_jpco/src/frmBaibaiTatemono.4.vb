@@ -50,7 +50,7 @@ Partial Public Class frmBaibaiTatemono
     ''' <summary>
     ''' The Handles clause, not the method name, ties this handler to 建物面積１階_ｍ2's LostFocus.
     ''' </summary>
-    Private Sub xxx_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物面積１階_ｍ2.LostFocus
+    Private Sub 建物面積１階_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物面積１階_ｍ2.LostFocus
         CheckNumLostFocus(建物面積１階_ｍ2)
     End Sub
 
@@ -108,36 +108,36 @@ Partial Public Class frmBaibaiTatemono
     ''' These four fields use the same pair of checks as the area fields: CheckNumKeyPress2 on each
     ''' key and CheckNumLostFocus on leaving.
     ''' </summary>
-    Private Sub ce_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ce.KeyPress
+    Private Sub 建築面積_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建築面積_ｍ2.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub ce_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ce.LostFocus
-        CheckNumLostFocus(ce)
+    Private Sub 建築面積_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建築面積_ｍ2.LostFocus
+        CheckNumLostFocus(建築面積_ｍ2)
     End Sub
-    Private Sub cd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cd.KeyPress
+    Private Sub 建築面積_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建築面積_坪.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub cd_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cd.LostFocus
-        CheckNumLostFocus(cd)
+    Private Sub 建築面積_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建築面積_坪.LostFocus
+        CheckNumLostFocus(建築面積_坪)
     End Sub
-    Private Sub cg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cg.KeyPress
+    Private Sub 建築延床面積_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建築延床面積_ｍ2.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub cg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cg.LostFocus
-        CheckNumLostFocus(cg)
+    Private Sub 建築延床面積_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建築延床面積_ｍ2.LostFocus
+        CheckNumLostFocus(建築延床面積_ｍ2)
     End Sub
-    Private Sub cf_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cf.KeyPress
+    Private Sub 建築延床面積_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建築延床面積_坪.KeyPress
         CheckNumKeyPress2(e)
     End Sub
-    Private Sub cf_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cf.LostFocus
-        CheckNumLostFocus(cf)
+    Private Sub 建築延床面積_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建築延床面積_坪.LostFocus
+        CheckNumLostFocus(建築延床面積_坪)
     End Sub
 
-    Private Sub ce_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ce.TextChanged
+    Private Sub 建築面積_ｍ2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 建築面積_ｍ2.TextChanged
 
     End Sub
 
-    Private Sub ci_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ci.SelectedIndexChanged
+    Private Sub 建築面積_公簿_現況_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 建築面積_公簿_現況.SelectedIndexChanged
 
     End Sub
 

@@ -475,20 +475,20 @@ Partial Public Class frmChintaiHeya
 #End Region
 
 #Region " ck_LostFocusイベント "
-    Private Sub ck_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ck.KeyPress
+    Private Sub 建物専有面積_ｍ2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建物専有面積_ｍ2.KeyPress
         Call Me.CheckNumKeyPress2(e)
     End Sub
-    Private Sub ck_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ck.LostFocus
-        Call Me.CheckNumLostFocus(ck)
+    Private Sub 建物専有面積_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物専有面積_ｍ2.LostFocus
+        Call Me.CheckNumLostFocus(建物専有面積_ｍ2)
     End Sub
 #End Region
 
 #Region " cj_LostFocusイベント "
-    Private Sub cj_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cj.KeyPress
+    Private Sub 建物専有面積_坪_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建物専有面積_坪.KeyPress
         Call Me.CheckNumKeyPress2(e)
     End Sub
-    Private Sub cj_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cj.LostFocus
-        Call Me.CheckNumLostFocus(cj)
+    Private Sub 建物専有面積_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物専有面積_坪.LostFocus
+        Call Me.CheckNumLostFocus(建物専有面積_坪)
     End Sub
 #End Region
 

@@ -142,9 +142,9 @@ Partial Class frmChintaiHeya
         Me.バルコニー面積 = New System.Windows.Forms.TextBox
         Me.Label149 = New System.Windows.Forms.Label
         Me.Label150 = New System.Windows.Forms.Label
-        Me.cj = New System.Windows.Forms.TextBox
+        Me.建物専有面積_坪 = New System.Windows.Forms.TextBox
         Me.Label141 = New System.Windows.Forms.Label
-        Me.ck = New System.Windows.Forms.TextBox
+        Me.建物専有面積_ｍ2 = New System.Windows.Forms.TextBox
         Me.Label143 = New System.Windows.Forms.Label
         Me.Label144 = New System.Windows.Forms.Label
         Me.butUpdate = New System.Windows.Forms.Button
@@ -1234,9 +1234,9 @@ Partial Class frmChintaiHeya
         Me.GroupBox4.Controls.Add(Me.バルコニー面積)
         Me.GroupBox4.Controls.Add(Me.Label149)
         Me.GroupBox4.Controls.Add(Me.Label150)
-        Me.GroupBox4.Controls.Add(Me.cj)
+        Me.GroupBox4.Controls.Add(Me.建物専有面積_坪)
         Me.GroupBox4.Controls.Add(Me.Label141)
-        Me.GroupBox4.Controls.Add(Me.ck)
+        Me.GroupBox4.Controls.Add(Me.建物専有面積_ｍ2)
         Me.GroupBox4.Controls.Add(Me.Label143)
         Me.GroupBox4.Controls.Add(Me.Label144)
         Me.GroupBox4.Location = New System.Drawing.Point(20, 92)
@@ -1377,16 +1377,16 @@ Partial Class frmChintaiHeya
         Me.Label150.Size = New System.Drawing.Size(72, 16)
         Me.Label150.TabIndex = 124
         Me.Label150.Text = "バルコニー"
-        'cj
-        Me.cj.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.cj.Location = New System.Drawing.Point(180, 68)
-        Me.cj.MaxLength = 9
-        Me.cj.Name = "建物専有面積・坪"
-        Me.cj.Size = New System.Drawing.Size(68, 20)
-        Me.cj.TabIndex = 2
-        Me.cj.Tag = ",#.##"
-        Me.cj.Text = ""
-        Me.cj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '建物専有面積_坪
+        Me.建物専有面積_坪.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.建物専有面積_坪.Location = New System.Drawing.Point(180, 68)
+        Me.建物専有面積_坪.MaxLength = 9
+        Me.建物専有面積_坪.Name = "建物専有面積・坪"
+        Me.建物専有面積_坪.Size = New System.Drawing.Size(68, 20)
+        Me.建物専有面積_坪.TabIndex = 2
+        Me.建物専有面積_坪.Tag = ",#.##"
+        Me.建物専有面積_坪.Text = ""
+        Me.建物専有面積_坪.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         'Label141
         Me.Label141.AutoSize = True
         Me.Label141.Location = New System.Drawing.Point(248, 72)
@@ -1394,16 +1394,16 @@ Partial Class frmChintaiHeya
         Me.Label141.Size = New System.Drawing.Size(18, 16)
         Me.Label141.TabIndex = 117
         Me.Label141.Text = "坪"
-        'ck
-        Me.ck.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ck.Location = New System.Drawing.Point(88, 68)
-        Me.ck.MaxLength = 9
-        Me.ck.Name = "建物専有面積・ｍ2"
-        Me.ck.Size = New System.Drawing.Size(68, 20)
-        Me.ck.TabIndex = 1
-        Me.ck.Tag = ",#.##"
-        Me.ck.Text = ""
-        Me.ck.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '建物専有面積_ｍ2
+        Me.建物専有面積_ｍ2.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.建物専有面積_ｍ2.Location = New System.Drawing.Point(88, 68)
+        Me.建物専有面積_ｍ2.MaxLength = 9
+        Me.建物専有面積_ｍ2.Name = "建物専有面積・ｍ2"
+        Me.建物専有面積_ｍ2.Size = New System.Drawing.Size(68, 20)
+        Me.建物専有面積_ｍ2.TabIndex = 1
+        Me.建物専有面積_ｍ2.Tag = ",#.##"
+        Me.建物専有面積_ｍ2.Text = ""
+        Me.建物専有面積_ｍ2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         'Label143
         Me.Label143.AutoSize = True
         Me.Label143.Location = New System.Drawing.Point(156, 72)

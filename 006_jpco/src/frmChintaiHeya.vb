@@ -120,7 +120,5 @@ Partial Public Class frmChintaiHeya
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents 建物専有面積_坪 As System.Windows.Forms.TextBox
     Friend WithEvents 建物専有面積_ｍ2 As System.Windows.Forms.TextBox
-    Friend WithEvents cj As System.Windows.Forms.TextBox
-    Friend WithEvents ck As System.Windows.Forms.TextBox
 End Class
 #End Region

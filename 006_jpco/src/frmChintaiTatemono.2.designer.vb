@@ -1,15 +1,6 @@
 Partial Public Class frmChintaiTatemono
     Inherits jp.co.act.form.ComDataAdd
-    Friend WithEvents cs As System.Windows.Forms.TextBox
     Friend WithEvents Label43 As System.Windows.Forms.Label
-    Friend WithEvents ct As System.Windows.Forms.TextBox
-    'cl～ct: 列名に「・」を含む面積項目のハンドラ用の名前（InitializeComponent で同じコントロールを指す）
-    Friend WithEvents cl As System.Windows.Forms.TextBox
-    Friend WithEvents cm As System.Windows.Forms.TextBox
-    Friend WithEvents cn As System.Windows.Forms.TextBox
-    Friend WithEvents cp As System.Windows.Forms.TextBox
-    Friend WithEvents cq As System.Windows.Forms.TextBox
-    Friend WithEvents cr As System.Windows.Forms.TextBox
     Friend WithEvents Label46 As System.Windows.Forms.Label
     Friend WithEvents Label47 As System.Windows.Forms.Label
     Friend WithEvents 物件種別 As System.Windows.Forms.ComboBox

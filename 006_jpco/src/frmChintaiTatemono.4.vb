@@ -312,71 +312,71 @@ Partial Public Class frmChintaiTatemono
     End Sub
 
     ''' <summary>
-    ''' ct, cs, cm, cp, cl, cn, cr and cq all use the decimal-allowing key check, together with
+    ''' The land, private-road and building area fields all use the decimal-allowing key check, with
     ''' CheckNumLostFocus on leave.
     ''' </summary>
-    Private Sub ct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ct.KeyPress
+    Private Sub 土地面積_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 土地面積_ｍ2.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub ct_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ct.LostFocus
-        Me.CheckNumLostFocus(ct)
+    Private Sub 土地面積_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 土地面積_ｍ2.LostFocus
+        Me.CheckNumLostFocus(土地面積_ｍ2)
     End Sub
 
-    Private Sub cs_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cs.KeyPress
+    Private Sub 土地面積_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 土地面積_坪.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cs_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cs.LostFocus
-        Me.CheckNumLostFocus(cs)
+    Private Sub 土地面積_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 土地面積_坪.LostFocus
+        Me.CheckNumLostFocus(土地面積_坪)
     End Sub
 
-    Private Sub cm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cm.KeyPress
+    Private Sub 建物面積１_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建物面積１_ｍ2.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cm_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cm.LostFocus
-        Me.CheckNumLostFocus(cm)
+    Private Sub 建物面積１_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物面積１_ｍ2.LostFocus
+        Me.CheckNumLostFocus(建物面積１_ｍ2)
     End Sub
 
-    Private Sub cp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cp.KeyPress
+    Private Sub 建物面積１_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建物面積１_坪.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cp.LostFocus
-        Me.CheckNumLostFocus(cp)
+    Private Sub 建物面積１_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物面積１_坪.LostFocus
+        Me.CheckNumLostFocus(建物面積１_坪)
     End Sub
 
-    Private Sub cl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cl.KeyPress
+    Private Sub 建物面積２_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建物面積２_ｍ2.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cl.LostFocus
-        Me.CheckNumLostFocus(cl)
+    Private Sub 建物面積２_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物面積２_ｍ2.LostFocus
+        Me.CheckNumLostFocus(建物面積２_ｍ2)
     End Sub
 
-    Private Sub cn_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cn.KeyPress
+    Private Sub 建物面積２_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 建物面積２_坪.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cn_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cn.LostFocus
-        Me.CheckNumLostFocus(cn)
+    Private Sub 建物面積２_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建物面積２_坪.LostFocus
+        Me.CheckNumLostFocus(建物面積２_坪)
     End Sub
 
-    Private Sub cr_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cr.KeyPress
+    Private Sub 私道面積_ｍ2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 私道面積_ｍ2.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cr_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cr.LostFocus
-        Me.CheckNumLostFocus(cr)
+    Private Sub 私道面積_ｍ2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 私道面積_ｍ2.LostFocus
+        Me.CheckNumLostFocus(私道面積_ｍ2)
     End Sub
 
-    Private Sub cq_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cq.KeyPress
+    Private Sub 私道面積_坪_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 私道面積_坪.KeyPress
         Me.CheckNumKeyPress2(e)
     End Sub
 
-    Private Sub cq_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cq.LostFocus
-        Me.CheckNumLostFocus(cq)
+    Private Sub 私道面積_坪_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles 私道面積_坪.LostFocus
+        Me.CheckNumLostFocus(私道面積_坪)
     End Sub
 
     ''' <summary>
