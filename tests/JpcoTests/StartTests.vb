@@ -26,7 +26,8 @@ Public Module Modal
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If Not f.Visible Then Continue For
+                                   ' Canvases are the program's own windows, not questions to answer.
+                                   If Not f.Visible OrElse f.IsMdiChild Then Continue For
                                    If seen.Add(f) Then
                                        Dim shown As Form = f
                                        f.BeginInvoke(New MethodInvoker(Sub()
