@@ -118,11 +118,10 @@ namespace SaveImageToFile
                                 else if (ProcMode == 1)
                                 {
                                     // Exact-size band: accepted only when the file lies within
-                                    // SaveSize*0.005 bytes of SaveSize*1024, so for 100 KB the
-                                    // band is 102400 ± 0.5 bytes, effectively the exact byte
-                                    // count.
-                                    if (fileInf.Length <= SaveSize * 1024 + (SaveSize * 0.005) &&
-                                       fileInf.Length >= SaveSize * 1024 - (SaveSize * 0.005))
+                                    // SaveSize*0.005 KB of SaveSize*1024 bytes, so for 100 KB the
+                                    // band is 102400 ± 512 bytes.
+                                    if (fileInf.Length <= SaveSize * 1024 + (SaveSize * 0.005 * 1024) &&
+                                       fileInf.Length >= SaveSize * 1024 - (SaveSize * 0.005 * 1024))
                                     {
                                         blnSaved = true;
                                         break;

@@ -1418,7 +1418,7 @@ Public Class MainCanbus
     ''' area its parts cover, drawn off screen as for printing (no grid, underlay or selection),
     ''' scaled to fit pSize and centred on white. "emf" is recorded as a metafile; the other types go
     ''' to SaveImageToFileByType, a capacity in KB (JPEG only) in its mode 0 (the first quality that
-    ''' reaches it), for "jpeg" in mode 1 (that exact size, else nothing is saved).
+    ''' reaches it), for "jpeg" in mode 1 (that size within 0.5 %, else nothing is saved).
     ''' </summary>
     Public Function saveImage(ByVal pObj As MainCanbus, ByVal pFileName As String, ByVal pType As String, _
                               ByVal pSize As System.Drawing.Size, ByVal pCapasity As Integer, ByVal pTrim As Boolean) As Boolean

@@ -137,6 +137,9 @@ Public Class SaveImageLibraryTests
         Dim jpg As String = Path.Combine(dir, "a.jpg")
         Assert.True(SaveImageToFile.SaveImageLibrary.SaveImageToFileByType(0, pb, jpg, "jpg", 40))
         Assert.True(New FileInfo(jpg).Length >= 40 * 1024)
+        ' Mode 1 keeps that file, as it lies within 0.5 % of 40 KB (41,097 bytes here).
+        Assert.True(SaveImageToFile.SaveImageLibrary.SaveImageToFileByType(1, pb, jpg, "jpg", 40))
+        Assert.True(File.Exists(jpg))
         Assert.Equal(Drawing.Imaging.ImageFormat.Jpeg.Guid, Image.FromFile(jpg).RawFormat.Guid)
     End Sub
 End Class
