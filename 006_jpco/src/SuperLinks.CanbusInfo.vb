@@ -234,7 +234,7 @@ Partial Public Class SuperLinks
                                         ScrX = pObj.getScrPosFromDef_X(pObj, pObj.Zoom, pObj.Def(5, pObj.G_CurParts(0)))
                                         ScrY = pObj.getScrPosFromDef_Y(pObj, pObj.Zoom, pObj.Def(6, pObj.G_CurParts(0)))
                                         CurX = pObj.setCursorPosX(ScrX)
-                                        CurY = pObj.setCursorPosX(ScrY)
+                                        CurY = pObj.setCursorPosY(ScrY)
                                         If ScrX <> CurX Or ScrY <> CurY Then
                                             bFlg = False
                                             OnGridX2 = getDefFromScrPos_X(pObj, pObj.Zoom, CurX) - 288

@@ -245,7 +245,8 @@ Public Class DrawingToolsTests
     End Sub
 
     ' A large picture and a room plan inserted into a flyer; the picture is kept as a smaller
-    ' JPEG under Temp.
+    ' JPEG under Temp. The plan reaches below the paper (y 900 of 780), so a short drag fits it
+    ' to the corner corrected onto the paper, less 288, rather than moving it whole.
     <Fact>
     Public Sub InsertsPictureAndPlanIntoFlyer()
         Dim pic = Modal.InOwnFolder("large.png")
@@ -255,7 +256,7 @@ Public Class DrawingToolsTests
             b.Save(pic, Imaging.ImageFormat.Png)
         End Using
         Try
-            w.selTop0.PerformClick() : w.selTop0_1.PerformClick() : Drag(144, 144, 432, 360)
+            w.selTop0.PerformClick() : w.selTop0_1.PerformClick() : Drag(144, 600, 432, 900)
             w.saveDefFile(c, c.DefNo, c.Def, plan)
             NewCanvas(w.mnuNewZumen)
             Assert.Equal(1, c.G_CurCbus)
@@ -264,6 +265,9 @@ Public Class DrawingToolsTests
             Modal.Answering(Sub() w.mnuInsRoom.PerformClick(), Sub(f) Modal.ChooseFile(f, plan))
             Drag(500, 100, 800, 300)
             Assert.Equal("__SZ __PI __RM __XY XYHD XYHD XYHD XYHD XYTX", Types())
+            Modal.Answering(Sub() w.mnuInsRoom.PerformClick(), Sub(f) Modal.ChooseFile(f, plan))
+            Drag(500, 350, 530, 380)
+            Assert.Equal({144.0F, 499.5F}, {CSng(c.Def(3, Last("RM"))), CSng(c.Def(5, Last("RM")))})
             Dim tmp = CStr(c.Def(30, 1))
             Assert.Equal(Path.Combine([global].RootPath, "Temp"), Path.GetDirectoryName(tmp))
             Using img = Image.FromFile(tmp)
