@@ -68,7 +68,7 @@ Public Class COM_FUNC
     ' =====================================================================================
     '   名    称： swap
     ' =====================================================================================
-    Public Shared Sub swap(ByVal p1 As Integer, ByVal p2 As Integer)
+    Public Shared Sub swap(ByRef p1 As Integer, ByRef p2 As Integer)
         Dim iTmp As Integer
         iTmp = p2
         p2 = p1

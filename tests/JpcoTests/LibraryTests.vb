@@ -74,6 +74,9 @@ Public Class CommonLibraryTests
         Assert.Equal(5, COM_FUNC.NVL0(5, "d"))
         Assert.Equal("/no/such/dir", COM_FUNC.NVLDir("/no/such/dir/x", "/no/such/dir"))
         Assert.Equal(New RectangleF(1, 2, 9, 8), COM_FUNC.swapRect(10, 10, 1, 2))
+        Dim i1 As Integer = 1, i2 As Integer = 2
+        COM_FUNC.swap(i1, i2)
+        Assert.Equal({2, 1}, {i1, i2})
         Dim enc As String = COM_FUNC.EncryptString("顧客ID-0001", "key")
         Assert.NotEqual("顧客ID-0001", enc)
         Assert.Equal("顧客ID-0001", COM_FUNC.DecryptString(enc, "key"))
