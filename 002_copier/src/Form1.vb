@@ -44,7 +44,7 @@ Public Class Form1
 
 
             'ProcessStartInfoオブジェクトを作成する
-            Dim path As String = path1 & "\..\.."
+            Dim path As String = path1 & "\.."
             Dim psi As New ProcessStartInfo()
             'ComSpec(OSのシェル)のパスを取得して設定
             On Error Resume Next
@@ -56,9 +56,10 @@ Public Class Form1
             psi.UseShellExecute = False
             psi.CreateNoWindow = True
 
-            psi.Arguments = "/c echo y|cacls """ & path & """ /T /G everyone:F"
+            psi.Arguments = "/c echo y|cacls """ & path & """ /T /E /G everyone:C"
             '起動
             p = Process.Start(psi)
+            p.StandardOutput.ReadToEnd()
             p.WaitForExit()
 
 
