@@ -25,13 +25,13 @@ Partial Public Class SuperLinks
         If pRight = "RM" Then
             CurDef.Def(41, k) = ""
         End If
-        If pLeft = "RM" Then
-            CurDef.Def(41, k) = "RM"
+        If pRight = "MP" Then
+            CurDef.Def(41, k) = ""
         End If
         ' The left type is checked after the right type, so a left "RM" or "MP" wins over the
         ' clearing above. If neither side is RM or MP, Def(41) is not changed.
-        If pRight = "MP" Then
-            CurDef.Def(41, k) = ""
+        If pLeft = "RM" Then
+            CurDef.Def(41, k) = "RM"
         End If
         If pLeft = "MP" Then
             CurDef.Def(41, k) = "MP"
